@@ -1,0 +1,2 @@
+Partial Class DataSetAllAccInOne
+End Class

@@ -1,0 +1,2 @@
+Partial Class DataSetAccountSheet
+End Class

@@ -1,0 +1,2 @@
+Partial Class DataSetCCView
+End Class

@@ -1,0 +1,49 @@
+Partial Class DialogChartDefinition
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ButtonAccountOK As System.Windows.Forms.Button
+    Friend WithEvents ButtonClose As System.Windows.Forms.Button
+    Friend WithEvents GroupBoxAccClass As System.Windows.Forms.GroupBox
+    Friend WithEvents RadioButtonAR As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonIA As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonRA As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonEA As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonEQA As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonLA As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonAA As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonCA As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonAP As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonSA1 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonSA2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonDA As System.Windows.Forms.RadioButton
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxLevel As System.Windows.Forms.GroupBox
+    Friend WithEvents ButtonInsertLine As System.Windows.Forms.Button
+    Friend WithEvents ButtonDeleteLine As System.Windows.Forms.Button
+    Friend WithEvents DataSetChartAccounts As AccountPro3000.DataSetChartAccounts
+    Friend WithEvents TableChartAccountsBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents TableChartAccountsTableAdapter As AccountPro3000.DataSetChartAccountsTableAdapters.TableChartAccountsTableAdapter
+    Friend WithEvents TableChartAccountsBindingNavigator As System.Windows.Forms.BindingNavigator
+    Friend WithEvents BindingNavigatorAddNewItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorCountItem As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents BindingNavigatorDeleteItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorMoveFirstItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorMovePreviousItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BindingNavigatorPositionItem As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents BindingNavigatorSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BindingNavigatorMoveNextItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorMoveLastItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TableChartAccountsBindingNavigatorSaveItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TableChartAccountsDataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents AccountNumberTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents AccountNameTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonAccountErase As System.Windows.Forms.Button
+    Friend WithEvents ButtonUp As System.Windows.Forms.Button
+    Friend WithEvents ButtonDown As System.Windows.Forms.Button
+    Friend WithEvents GroupBoxLine As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBoxAccount As System.Windows.Forms.GroupBox
+    Friend WithEvents OleDbCommand1 As System.Data.OleDb.OleDbCommand
+End Class

@@ -1,0 +1,4 @@
+Partial Class DialogSearch
+    Inherits System.Windows.Forms.Form
+
+End Class

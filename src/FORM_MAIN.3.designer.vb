@@ -1,0 +1,49 @@
+Partial Class FORM_MAIN
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents OleDbConnectionMetaDataMDB As System.Data.OleDb.OleDbConnection
+    Friend WithEvents GUIToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ScrollAccountsToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintAccountsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ResetOptionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClientsToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CreateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SetDefaultClientToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripStatusLabelLicence As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ReceivablesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PayablesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OtherOpenItemsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProcessAssetServer As System.Diagnostics.Process
+    Friend WithEvents ReversedEntriesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LabelLicense As System.Windows.Forms.Label
+    Friend WithEvents ProgressBarPosting As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents TransNoLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents LabelCurrentClient As System.Windows.Forms.Label
+    Friend WithEvents ReportHeaderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AccountingSystemToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClientNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReportHeaderToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClientNameToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AccountingSystemToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PrintAllInOneToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintAccountsExtraPageAccToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PortraitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LandscapeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PortraitToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LandscapeToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AllAccountsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContinouslyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PortraitToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LandscapeToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewPageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PortaitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LandscapeToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AssignAccountingSystemsToClientToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DefineClientsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StandardTransactionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TransactionEntryFormToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VoucherSystemToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class
