@@ -358,10 +358,7 @@ Partial Public Class DialogChartDefinition
         DGVMouseEntered = False
     End Sub
 
-    ''' <summary>
-    ''' This method has no Handles clause, so it runs only if it is attached with AddHandler.
-    ''' </summary>
-    Private Sub DialogChartDefinition_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub DialogChartDefinition_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseWheel
         ' This scrolls the chart up or down according to the position of the mouse wheel
 
         Try
@@ -599,6 +596,49 @@ Done:
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' True, with a message, when the level-2 option is chosen and another level-2 row already
+    ''' carries the typed name (group names join detail accounts to their group).
+    ''' </summary>
+    Private Function L2GroupNameExists() As Boolean
+        Return GroupNameExists(RadioButtonSA2.Checked, CONTROL_LEVEL2)
+    End Function
+
+    Private Function L1GroupNameExists() As Boolean
+        Return GroupNameExists(RadioButtonSA1.Checked, CONTROL_LEVEL1)
+    End Function
+
+    Private Function GroupNameExists(ByVal LevelChosen As Boolean, ByVal GroupLevel As String) As Boolean
+
+        If Not LevelChosen Or Trim(AccountNameTextBox.Text) = "" Then Return False
+
+        For Each RowSelected As DataGridViewRow In TableChartAccountsDataGridView.Rows
+
+            If RowSelected IsNot TableChartAccountsDataGridView.CurrentRow AndAlso _
+               RowSelected.Cells(4).Value IsNot Nothing AndAlso RowSelected.Cells(4).Value.ToString = GroupLevel AndAlso _
+               RowSelected.Cells(3).Value IsNot Nothing AndAlso Trim(RowSelected.Cells(3).Value.ToString) = Trim(AccountNameTextBox.Text) Then
+
+                Select Case FORM_MAIN.CurrentLanguage
+                    Case "de", "de-DE"
+                        MessageBox.Show("Dieser Gruppenname ist bereits vergeben!   " & ControlChars.Lf & _
+                                        "Bitte wählen Sie einen anderen Namen.   ", _
+                                        "Gruppenname bereits vergeben", _
+                                        MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    Case Else
+                        MessageBox.Show("Group name exists already!   " & ControlChars.Lf & _
+                                        "Please choose another name.   ", _
+                                        "Group name exists", _
+                                        MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                End Select
+                Return True
+
+            End If
+        Next
+
+        Return False
+
+    End Function
 
     Private Sub FormatPaddingLeft()
 

@@ -105,6 +105,10 @@ Partial Public Class DialogChartDefinition
         End If
     End Sub
 
+    Private Sub RadioButtonPL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonPL.Click
+        GroupBoxAccClassUnchecked()
+    End Sub
+
     Private Sub RadioButtonCA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonCA.Click
         GroupBoxAccClassUnchecked()
     End Sub
@@ -339,6 +343,18 @@ Partial Public Class DialogChartDefinition
 #End Region
 
 #Region "BACKGROUND COLOR"
+
+    ''' <summary>
+    ''' Clears the row colours so that CellFormatting colours every row by its current level again.
+    ''' </summary>
+    Private Sub SetBackColorWhite()
+        For Each r As DataGridViewRow In TableChartAccountsDataGridView.Rows
+            For i As Integer = 2 To 6
+                r.Cells(i).Style.BackColor = Color.White
+            Next
+        Next
+        TableChartAccountsDataGridView.Invalidate()
+    End Sub
 
     ''' <summary>
     ''' Checks that the chart contains at least one row for each of eight required class IDs: 1, 2,

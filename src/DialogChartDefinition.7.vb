@@ -581,5 +581,64 @@ Partial Public Class DialogChartDefinition
         End If
     End Sub
 
+    ''' <summary>
+    ''' Level-1 twin of CheckIfAccGroupsStartWithGroup2: for each account class "1" to "5" the
+    ''' first row of the class in grid order must be a level-1 group account.
+    ''' </summary>
+    Private Sub CheckIfAccGroupsStartWithGroup1()
+        Dim ClassNames() As String
+        Dim ErrorCaption As String
+        Dim LevelString As String
+
+        Select Case FORM_MAIN.CurrentLanguage
+            Case "de", "de-DE"
+                ClassNames = New String() {"Aktivkonto", "Passivkonto", "Eigenkapital", "Ertragskonto", "Aufwandskonto"}
+                ErrorCaption = "Fehler in Kontenplanstruktur!"
+            Case Else
+                ClassNames = New String() {"Assets", "Liabilities", "Equity", "Revenues", "Expenses"}
+                ErrorCaption = "Error in Structure!"
+        End Select
+
+        For AccountClass As Integer = 1 To 5
+            LevelString = String.Empty
+
+            For Each r As DataGridViewRow In TableChartAccountsDataGridView.Rows
+                If r.Cells("AccountClassID").Value.ToString = AccountClass.ToString Then
+                    LevelString = r.Cells("Level").Value.ToString
+                    Exit For
+                End If
+            Next r
+
+            If LevelString <> "1" Then
+
+                Select Case FORM_MAIN.CurrentLanguage
+                    Case "de", "de-DE"
+                        MessageBox.Show("Gruppenkonto für Stufe 1 in der Kontoart '" & ClassNames(AccountClass - 1) & _
+                                        "' muß ganz oben am Anfang der jeweiligen Kontengruppe stehen!", _
+                                        ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    Case Else
+                        MessageBox.Show("Level 1 control account for '" & ClassNames(AccountClass - 1) & _
+                                        "' must be on top of the account group!", _
+                                        ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                End Select
+                FORM_MAIN.ChartError(1)
+                ButtonCheckStructure.Image = My.Resources.warning16x16x32
+
+            End If
+        Next AccountClass
+
+    End Sub
+
+    ''' <summary>
+    ''' Runs on demand the structure checks that closing the dialog runs.
+    ''' </summary>
+    Private Sub ButtonCheckStructure_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCheckStructure.Click
+        FORM_MAIN.ChartError(0)
+        ButtonCheckStructure.Image = Nothing
+        Call CheckIfAllAccountsDefined()
+        Call CheckIfLevel2IsComplete()
+        Call CheckIfLevel1IsComplete()
+    End Sub
+
 
 End Class

@@ -65,4 +65,9 @@ Partial Class DialogChartDefinition
     Dim PeriodStartDate As Date
     Dim PeriodEndDate As Date
 
+    ' level codes as stored in the AccountLevel cell
+    Private Const CONTROL_LEVEL1 As String = "1"
+    Private Const CONTROL_LEVEL2 As String = "2"
+    Private Const CONTROL_LEVEL3_OR_DETAILLEVEL As String = "3"
+
 End Class

@@ -353,7 +353,7 @@ DeleteTempTable:
             Dim strGetClientNumberQry As String
             ' SystemName is the current system shown on the main form. ClientName holds the name
             ' typed in for the new system.
-            strGetClientNumberQry = "SELECT ClientNumber FROM ClientSystems WHERE SystemName = '" & Replace(SystemName, "'", "''") & " ' "
+            strGetClientNumberQry = "SELECT ClientNumber FROM ClientSystems WHERE SystemName = '" & Replace(SystemName, "'", "''") & "'"
             OleDbCommandMetaData.CommandText = strGetClientNumberQry
             Dim ClientNumber As Integer = 0
             Try

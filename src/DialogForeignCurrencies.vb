@@ -173,7 +173,7 @@ Public Class DialogForeignCurrencies
 
     End Sub
 
-    Private Sub ForCurDefinitionBindingNavigatorSaveItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ForCurDefinitionBindingNavigatorSaveItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ForCurDefinitionBindingNavigatorSaveItem.Click
         Me.Validate()
         Me.ForCurDefinitionBindingSource.EndEdit()
         Me.TableAdapterManager.UpdateAll(Me.DataSetForeignCurrencies)

@@ -329,10 +329,10 @@ Public Class DialogMaintenance
         Try
             Select Case CheckBoxHidden.Checked
                 Case False
-                    Dim Directory1 As DirectoryInfo = New DirectoryInfo("c:\BeltaVikData")
+                    Dim Directory1 As DirectoryInfo = New DirectoryInfo(BeltaVikDataRoot)
                     Directory1.Attributes = FileAttributes.Normal
                 Case True
-                    Dim Directory1 As DirectoryInfo = New DirectoryInfo("c:\BeltaVikData")
+                    Dim Directory1 As DirectoryInfo = New DirectoryInfo(BeltaVikDataRoot)
                     Directory1.Attributes = FileAttributes.Hidden
             End Select
 

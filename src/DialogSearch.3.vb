@@ -586,4 +586,117 @@ Partial Public Class DialogSearch
     End Sub
 
 
+    ''' <summary>
+    ''' Builds the search over JournalTable from the chosen option, the term and the period, and shows
+    ''' the matching entries. The values go to the grid's query as parameters; the report receives the
+    ''' same query with the values written in, since its strSQL carries no parameters.
+    ''' </summary>
+    Private Sub ButtonSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSearch.Click
+
+        Dim Term As String = Trim(ComboBoxSearch.Text)
+        If Term = "" Then Exit Sub
+
+        Call BackColorClear()
+
+        Dim Criterion As String
+        Dim Value As Object = Term
+        Dim SearchColumn As Integer
+
+        Select Case Term
+            Case "Receivables - Open Items", "Offene Forderungen"
+                Criterion = "[Memo] = ?" : Value = "+|" : SearchColumn = 3
+            Case "Payables - Open Items", "Offene Verbindlichkeiten"
+                Criterion = "[Memo] = ?" : Value = "|-" : SearchColumn = 3
+            Case "Other Open Items", "Offene Posten - Allgemein"
+                Criterion = "[Memo] = ?" : Value = "O" : SearchColumn = 3
+            Case Else
+                If RadioButtonX.Checked Or RadioButtonMemo.Checked Then
+                    Criterion = "[Memo] = ?" : SearchColumn = 3
+                ElseIf RadioButtonAmount.Checked Then
+                    Try
+                        Value = CDbl(Term)
+                    Catch ex As Exception
+                        Exit Sub
+                    End Try
+                    If CheckBoxFC.Checked Then
+                        Criterion = "(FCDebitAmount = ? OR FCCreditAmount = ?)" : SearchColumn = 10
+                        JournalTableDataGridView.Columns(10).Visible = True
+                        JournalTableDataGridView.Columns(11).Visible = True
+                    Else
+                        Criterion = "Amount = ?" : SearchColumn = 6
+                    End If
+                ElseIf RadioButtonID.Checked Then
+                    Try
+                        Value = CInt(Term)
+                    Catch ex As Exception
+                        Exit Sub
+                    End Try
+                    Criterion = "JournalDataID = ?" : SearchColumn = 7
+                ElseIf RadioButtonCC.Checked Then
+                    Criterion = "CostCenter = ?" : SearchColumn = 9
+                ElseIf RadioButtonVoucher.Checked Then
+                    Criterion = "Voucher" : SearchColumn = 8
+                ElseIf RadioButtonMemoText.Checked Then
+                    Criterion = "MemoText" : SearchColumn = 14
+                Else
+                    Criterion = "Description" : SearchColumn = 2
+                End If
+                ' text columns: exact or partial per CheckBoxExact
+                If Not Criterion.Contains("?") Then
+                    If CheckBoxExact.CheckState = CheckState.Checked Then
+                        Criterion = Criterion & " = ?"
+                    Else
+                        Criterion = Criterion & " LIKE ?" : Value = "%" & Term & "%"
+                    End If
+                End If
+        End Select
+
+        Dim Values As New List(Of Object)
+        Values.Add(Value)
+        If Criterion.Contains("OR") Then Values.Add(Value)
+        Values.Add(DateTimePickerFrom.Value.Date)
+        Values.Add(DateTimePickerTo.Value.Date)
+
+        Dim SearchSQL As String = "SELECT Locked, [Date], Description, [Memo], DebitAccount, CreditAccount, Amount, JournalDataID, Voucher, CostCenter, " & _
+            "FCDebitAmount, FCCreditAmount, FCRate, FCSymbol, MemoText, PostedBy, Tag FROM JournalTable WHERE " & Criterion & _
+            " AND [Date] BETWEEN ? AND ? ORDER BY [Date], JournalDataID"
+
+        ' the report's copy of the query, with the values written in
+        Dim Parts() As String = SearchSQL.Split("?"c)
+        SQLSearchString = Parts(0)
+        For i As Integer = 0 To Values.Count - 1
+            Select Case True
+                Case TypeOf Values(i) Is Date
+                    SQLSearchString &= "#" & CDate(Values(i)).ToString("M/d/yyyy", CultureInfo.InvariantCulture) & "#"
+                Case TypeOf Values(i) Is String
+                    SQLSearchString &= "'" & Replace(CStr(Values(i)), "'", "''") & "'"
+                Case Else
+                    SQLSearchString &= Convert.ToString(Values(i), CultureInfo.InvariantCulture)
+            End Select
+            SQLSearchString &= Parts(i + 1)
+        Next
+
+        strSearchFor = Term
+        strReportTitle = Me.Text
+        Select Case My.Settings.ReportLanguage
+            Case "de", "DE"
+                Period = "Zeitraum: " & DateTimePickerFrom.Value.ToShortDateString & " - " & DateTimePickerTo.Value.ToShortDateString
+            Case Else
+                Period = "Period: " & DateTimePickerFrom.Value.ToShortDateString & " - " & DateTimePickerTo.Value.ToShortDateString
+        End Select
+
+        JournalTableDataGridView.Columns(SearchColumn).DefaultCellStyle.BackColor = Color.LightYellow
+
+        OleDbCommand1.Parameters.Clear()
+        For Each v As Object In Values
+            OleDbCommand1.Parameters.AddWithValue("?", v)
+        Next
+        Try
+            PerformSearch(SearchSQL)
+        Finally
+            OleDbCommand1.Parameters.Clear()
+        End Try
+
+    End Sub
+
 End Class

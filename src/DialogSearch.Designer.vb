@@ -72,9 +72,6 @@ Partial Class DialogSearch
     Friend WithEvents RadioButtonX As System.Windows.Forms.RadioButton
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
 
-    <DllImport("gdi32.dll", EntryPoint:="BitBlt")> _
-    Private Shared Function BitBlt(ByVal hDestDC As IntPtr, ByVal x As Integer, ByVal y As Integer, ByVal nWith As Integer, ByVal nHeight As Integer, ByVal hSrcDC As IntPtr, ByVal xSrc As Integer, ByVal ySrc As Integer, ByVal dwRop As Integer) As Integer
-    End Function 'BitBlt
     Private SQLSearchString As String
     Private strSearchFor As String = String.Empty
     Private Period As String = String.Empty

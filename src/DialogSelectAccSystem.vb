@@ -582,7 +582,7 @@ GoAway:
             If FolderBrowserDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
 
                 ' Static SystemMetaData.MDB
-                Dim pathDefaultMetaDataMDB As String = "c:\BeltaVikData\AccountServer\ClientReports\AccountServerData\SystemMetaData.mdb"
+                Dim pathDefaultMetaDataMDB As String = BeltaVikDataRoot & "\AccountServer\ClientReports\AccountServerData\SystemMetaData.mdb"
                 'Check whether the system file exists or not
                 Dim pathMetaDataMDB As String = FolderBrowserDialog1.SelectedPath & "\SystemMetaData.mdb"
 
@@ -604,7 +604,7 @@ GoAway:
                     End Select
                 End If
                 ' Copy the static MyReports.mdb to desired directory
-                Dim pathDefaultMyReports As String = "c:\BeltaVikData\AccountServer\ClientReports\AccountServerData\MyReports.mdb"
+                Dim pathDefaultMyReports As String = BeltaVikDataRoot & "\AccountServer\ClientReports\AccountServerData\MyReports.mdb"
                 Dim pathMyReports As String = FolderBrowserDialog1.SelectedPath & "\MyReports.mdb"
 
                 If File.Exists(pathMyReports) = False Then
@@ -686,7 +686,7 @@ GoAway:
                 Case Windows.Forms.DialogResult.OK
                     ' Unlike ButtonChangeDirectory_Click, nothing is copied here. The support
                     ' databases must already be in the chosen folder.
-                    FolderBrowserDialog1.SelectedPath = "c:\BeltaVikData\AccountServer\ClientReports\AccountServerData"
+                    FolderBrowserDialog1.SelectedPath = BeltaVikDataRoot & "\AccountServer\ClientReports\AccountServerData"
 
                     FolderBrowserDialog1.Description = FORM_MAIN.rm.GetString("String18")
                     FolderBrowserDialog1.ShowNewFolderButton = False
@@ -745,14 +745,14 @@ GoAway:
             ' no Click event, so CheckBoxHidden_Click does not run a second time.
             Select Case CheckBoxHidden.Checked
                 Case False
-                    Dim dir As New DirectoryInfo("c:\BeltaVikData")
+                    Dim dir As New DirectoryInfo(BeltaVikDataRoot)
                     ' Assigning Attributes replaces the whole set of flags, so any other flag on
                     ' the folder is dropped.
                     dir.Attributes = FileAttributes.Hidden
                     CheckBoxHidden.Checked = True
                     PictureBox1.Image = My.Resources.notcertificate_40x56
                 Case True
-                    Dim dir As New DirectoryInfo("c:\BeltaVikData")
+                    Dim dir As New DirectoryInfo(BeltaVikDataRoot)
                     dir.Attributes = FileAttributes.Normal
                     CheckBoxHidden.Checked = False
                     PictureBox1.Image = My.Resources.notcertificate_gray_40x56
@@ -766,7 +766,7 @@ GoAway:
         Dim FileAttributes As FileAttributes
         ' File.GetAttributes throws if this folder is missing. The Load handler catches that and
         ' leaves the check box unchecked.
-        Dim DBFileName As String = "c:\BeltaVikData"
+        Dim DBFileName As String = BeltaVikDataRoot
         FileAttributes = File.GetAttributes(DBFileName)
         ' OR-ing in Hidden leaves the value unchanged only when the Hidden bit is already set. For
         ' example, Directory|Hidden (18) OR Hidden gives 18, which is equal, so True; Directory
@@ -784,11 +784,11 @@ GoAway:
             ' wants.
             Select Case CheckBoxHidden.Checked
                 Case False
-                    Dim dir As New DirectoryInfo("c:\BeltaVikData")
+                    Dim dir As New DirectoryInfo(BeltaVikDataRoot)
                     dir.Attributes = FileAttributes.Normal
                     PictureBox1.Image = My.Resources.notcertificate_gray_40x56
                 Case True
-                    Dim dir As New DirectoryInfo("c:\BeltaVikData")
+                    Dim dir As New DirectoryInfo(BeltaVikDataRoot)
                     dir.Attributes = FileAttributes.Hidden
                     PictureBox1.Image = My.Resources.notcertificate_40x56
             End Select
@@ -817,7 +817,7 @@ GoAway:
         Dim pathSuccessInc20xxMDB As String
 
         Try 'Check whether the static template system file exists
-            pathDefaultSuccessInc20xxMDB = "c:\BeltaVikData\AccountServer\ClientReports\AccountServerData\SuccessInc20xx.mdb"
+            pathDefaultSuccessInc20xxMDB = BeltaVikDataRoot & "\AccountServer\ClientReports\AccountServerData\SuccessInc20xx.mdb"
             pathSuccessInc20xxMDB = My.Settings.SelectedDBPath & "\SuccessInc20xx.mdb"
             'Copy a client template database file
             If File.Exists(pathDefaultSuccessInc20xxMDB) = True Then

@@ -90,9 +90,9 @@ Partial Public Class FORM_MAIN
       Case "5379"
         '1. Create Default Settings
         Try
-          My.Settings.DBPathAndName = "c:\BeltaVikData\AccountServer\ClientReports\AccountServerData\SuccessInc20xx.mdb"
-          My.Settings.EcoWareConnectionStringConfig = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=c:\BeltaVikData\AccountServer\ClientReports\AccountServerData\SuccessInc20xx.mdb;Password=;User ID=Admin"
-          My.Settings.SelectedDBPath = "c:\BeltaVikData\AccountServer\ClientReports\AccountServerData"
+          My.Settings.DBPathAndName = BeltaVikDataRoot & "\AccountServer\ClientReports\AccountServerData\SuccessInc20xx.mdb"
+          My.Settings.RendaToConnectionStringConfig = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & BeltaVikDataRoot & "\AccountServer\ClientReports\AccountServerData\SuccessInc20xx.mdb;Password=;User ID=Admin"
+          My.Settings.SelectedDBPath = BeltaVikDataRoot & "\AccountServer\ClientReports\AccountServerData"
         Catch ex As Exception
         End Try
         '2. Set New Install Information to NEW_INSTALLATION_DATE -> Demonstration Period
@@ -115,7 +115,7 @@ Partial Public Class FORM_MAIN
       Dim ObjReg As Microsoft.Win32.RegistryKey
       Dim myKey As Microsoft.Win32.RegistryKey
       myKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software", True)
-      ObjReg = myKey.CreateSubKey("Isaac\Security")
+      ObjReg = myKey.CreateSubKey("Pelnorix\Security")
       ' Today.ToString uses the current culture's date format, so whatever reads "Ind" back must
       ' parse it in the same culture.
       ObjReg.SetValue("Ind", Encrypt(Today.ToString))
@@ -166,7 +166,7 @@ Partial Public Class FORM_MAIN
     Try
       Try
         Dim ObjReg As Microsoft.Win32.RegistryKey
-        ObjReg = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Isaac\Security", False)
+        ObjReg = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Pelnorix\Security", False)
         strRegParameter = ObjReg.GetValue(strValueName)
       Catch ex As Exception
       End Try
@@ -191,7 +191,7 @@ Partial Public Class FORM_MAIN
     Try
       Try
         Dim ObjReg As Microsoft.Win32.RegistryKey
-        ObjReg = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Isaac\SecurityASAuditor", False)
+        ObjReg = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Pelnorix\SecurityASAuditor", False)
         strRegParameter = ObjReg.GetValue(strValueName)
       Catch ex As Exception
       End Try

@@ -364,7 +364,7 @@ Partial Public Class FORM_MAIN
 
                 If result = Windows.Forms.DialogResult.Yes Then
 
-                    Dim fol As New IO.DirectoryInfo("c:\BeltaVikData")
+                    Dim fol As New IO.DirectoryInfo(BeltaVikDataRoot)
                     fol.Attributes = IO.FileAttributes.Normal
 
                 ElseIf result = Windows.Forms.DialogResult.No Then

@@ -101,14 +101,14 @@ Partial Public Class FORM_MAIN
                 Try
                     'Get the highest (last) AutoID (row number of database), put it into the available account number table (e.g. "310000")
                     'This gives us the total number of entries in a table
-                    strGetColumnNameFirstRow = "SELECT MAX(AutoID) FROM [" & Trans_SubLedgerAccountName.Replace("]", "") & "]"
+                    strGetColumnNameFirstRow = "SELECT MAX(AutoID) FROM [AC" & Trans_SubLedgerAccountName.Replace("]", "") & "]"
                     OleDbCommand1.CommandText = strGetColumnNameFirstRow
                     ' An empty account table gives DBNull here, which throws on conversion and
                     ' lands in the Catch with a balance of 0.
                     amountofentries = OleDbCommand1.ExecuteScalar()
 
                     'get data from last entry in table
-                    strGetAutoIdLastEntry = "SELECT Balance FROM [" & Trans_SubLedgerAccountName.Replace("]", "") & "] WHERE AutoID = " & amountofentries
+                    strGetAutoIdLastEntry = "SELECT Balance FROM [AC" & Trans_SubLedgerAccountName.Replace("]", "") & "] WHERE AutoID = " & amountofentries
                     OleDbCommand1.CommandText = strGetAutoIdLastEntry
                     ' The Balance of the latest row becomes the account's balance; a null Balance
                     ' also throws and ends as 0.

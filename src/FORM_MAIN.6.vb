@@ -26,7 +26,7 @@ Partial Public Class FORM_MAIN
     Private Sub GetPeriodStartEndDate()
         Try
             'STARTDATE
-            OleDbConnection1.ConnectionString = strConnPW()
+            OleDbConnection1.ConnectionString = Module1_DBInfo.strConnPW()
             If OleDbConnection1.State = ConnectionState.Closed Then OleDbConnection1.Open()
             Dim strSQL As String = "SELECT PeriodStartDate FROM SystemInfo"
             OleDbCommand1.CommandText = strSQL

@@ -415,7 +415,7 @@ Partial Public Class FORM_MAIN
         resources.ApplyResources(EnterRegistrationCodeToolStripMenuItem, "EnterRegistrationCodeToolStripMenuItem")
         resources.ApplyResources(ContactUsToolStripMenuItem, "ContactUsToolStripMenuItem")
         resources.ApplyResources(AboutAccountPro3000ToolStripMenuItem, "AboutAccountPro3000ToolStripMenuItem")
-        resources.ApplyResources(WwwmelbevanorgToolStripMenuItem, "WwwmelbevanorgToolStripMenuItem")
+        resources.ApplyResources(WwwaccountserverorgToolStripMenuItem, "WwwaccountserverorgToolStripMenuItem")
 
         ' toolstrip
         resources.ApplyResources(ToolStripButtonFiles, "ToolStripButtonFiles")

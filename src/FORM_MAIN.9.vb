@@ -97,7 +97,7 @@ Partial Public Class FORM_MAIN
 
     End Sub
 
-    Private Sub WwwmelbevanorgToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WwwmelbevanorgToolStripMenuItem.Click
+    Private Sub WwwaccountserverorgToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WwwaccountserverorgToolStripMenuItem.Click
         Me.ToolStrip1.Refresh()
         Try
             Dim HomepageAddress As String = ""

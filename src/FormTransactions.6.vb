@@ -26,7 +26,7 @@ Partial Public Class FormTransactions
                     'Insert SQL command for credit entry in CC, depending on class type
                     If CreditAccClassID = "4" Or CreditAccClassID = "5" Then 'only expense or revenue
                         'SQL command for credit entry in CC
-                        SQLCCCreditEntry = "INSERT INTO CC" & CCNumber & " (TransDate, AccountNumber, AccountName, Debit, Credit, Tag) VALUES (" & strTransDate & ", '" & CreditAccTable & "', '" & "KontoName" & "', 0, " & strAmount & ", 'CD')"
+                        SQLCCCreditEntry = "INSERT INTO CC" & CCNumber & " (TransDate, AccountNumber, Debit, Credit, Tag) VALUES (" & strTransDate & ", '" & CreditAccTable & "', 0, " & strAmount & ", 'CD')"
                         OleDbCommand1.CommandText = SQLCCCreditEntry
                         OleDbCommand1.ExecuteNonQuery()
                     End If

@@ -119,13 +119,13 @@ Partial Public Class FormTransactions
                 End Select
 
 
-                If DialogMemoTransaction.CheckBoxGeneral.Checked = True Then
+                If CheckBoxGeneralChecked = True Then
                     JournalTableDataGridView.CurrentRow.Cells(4).Value = "O"
                 End If
-                If DialogMemoTransaction.CheckBoxReceivable.Checked = True Then
+                If CheckBoxReceivableChecked = True Then
                     JournalTableDataGridView.CurrentRow.Cells(4).Value = "+|"
                 End If
-                If DialogMemoTransaction.CheckBoxPayable.Checked = True Then
+                If CheckBoxPayableChecked = True Then
                     JournalTableDataGridView.CurrentRow.Cells(4).Value = "|-"
                 End If
                 ' These flags are reset here, but the markers above are taken from the dialog's

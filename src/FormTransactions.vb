@@ -92,9 +92,6 @@ Partial Public Class FormTransactions
     ''' context and returns zero on failure. Both handles must be valid device contexts for the
     ''' whole call, and whoever obtained them remains responsible for releasing them afterwards.
     ''' </summary>
-    Private Declare Function BitBlt Lib "gdi32.dll" (ByVal hDestDC As IntPtr, ByVal x As Integer, ByVal y _
-   As Integer, ByVal nWith As Integer, ByVal nHeight As Integer, ByVal hSrcDC _
-   As IntPtr, ByVal xSrc As Integer, ByVal ySrc As Integer, ByVal dwRop As Integer) As Integer
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

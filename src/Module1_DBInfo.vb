@@ -7,6 +7,8 @@ Module Module1_DBInfo
     Dim strConn As String
     Public connNextYear As String
     Public strConnSystemDataMDB As String
+    ' the standard data root (on Windows c:\BeltaVikData), in the user's home directory here
+    Public ReadOnly BeltaVikDataRoot As String = Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) & "/BeltaVikData"
 
     Public Function BuildConnectionString()
         Dim str As New OleDbConnectionStringBuilder
@@ -158,7 +160,7 @@ Module Module1_DBInfo
 
         For intStringPosition As Integer = 0 To Username.Length - 1
 
-            sCharacter = Username.Item(intStringPosition)
+            sCharacter = Username.Chars(intStringPosition)
 
             bCharacterIsValid = sCharacter Like "#" _
              Or sCharacter Like "[A-Z]" _
