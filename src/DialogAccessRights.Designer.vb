@@ -123,7 +123,7 @@ Partial Class DialogAccessRights
         Me.MinimizeBox = False
         Me.Name = "DialogAccessRights"
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -51,7 +51,7 @@ Public Class DialogAccessRights
             LabelRights.ForeColor = Color.Firebrick
             If blnGerman Then
                 LabelRights.Text = "Das Datenverzeichnis existiert nicht."
-                TextBoxInfo.Text = "Bitte wählen Sie mit 'Datenverzeichnis wählen' ein vorhandenes Verzeichnis für die Buchhaltungsdaten."
+                TextBoxInfo.Text = "Bitte wählen Sie unter 'Ordner für Buchhaltungsdaten' ein vorhandenes Verzeichnis."
             Else
                 LabelRights.Text = "The data folder does not exist."
                 TextBoxInfo.Text = "Please choose an existing folder for the accounting data ('Folder for accounting data')."
@@ -60,7 +60,7 @@ Public Class DialogAccessRights
         End If
 
         ' The same test the program makes at start and before a new system is created (with the
-        ' option 'Check access rights').
+        ' option 'Check access rights at start').
         Dim blnFullControl As Boolean = FORM_MAIN.FullControlAllowed()
 
         If blnFullControl = True Then
@@ -99,14 +99,14 @@ Public Class DialogAccessRights
             If blnGerman Then
                 LabelRights.Text = "Schreiben im Datenverzeichnis ist möglich, die Sicherheitseinstellungen bestätigen aber keinen Vollzugriff für Sie."
                 If blnSettingsReadable = False Then
-                    TextBoxInfo.Text = "Die Sicherheitseinstellungen des Verzeichnisses können auf diesem System nicht gelesen werden. Schalten Sie die Option 'Zugriffsrechte prüfen' aus, damit die Prüfung beim Start und beim Anlegen eines Systems nicht scheitert."
+                    TextBoxInfo.Text = "Die Sicherheitseinstellungen des Verzeichnisses können auf diesem System nicht gelesen werden. Schalten Sie die Option 'Zugriffsrechte beim Start prüfen' aus, damit die Prüfung beim Start und beim Anlegen eines Systems nicht scheitert."
                 Else
                     TextBoxInfo.Text = strChange
                 End If
             Else
                 LabelRights.Text = "Writing to the data folder works, but the security settings do not confirm full control for you."
                 If blnSettingsReadable = False Then
-                    TextBoxInfo.Text = "The folder's security settings cannot be read on this system. Switch off the option 'Check access rights' so the check at start and when creating a system does not fail."
+                    TextBoxInfo.Text = "The folder's security settings cannot be read on this system. Switch off the option 'Check access rights at start' so the check at start and when creating a system does not fail."
                 Else
                     TextBoxInfo.Text = strChange
                 End If

@@ -173,7 +173,7 @@ Partial Class DialogLicense
         Me.MinimizeBox = False
         Me.Name = "DialogLicense"
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

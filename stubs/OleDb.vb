@@ -30,13 +30,7 @@ Namespace Global.System.Data.OleDb
         Shared Sub New()
             JetSql.Register()
             ' Jet removes the lock file when the last connection goes, also at the end of the program.
-            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub(s, e)
-                                                                SyncLock Locks
-                                                                    For Each ldb As String In Locks.Keys
-                                                                        Try : File.Delete(ldb) : Catch : End Try
-                                                                    Next
-                                                                End SyncLock
-                                                            End Sub
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Array.ForEach(Locks.Keys.ToArray(), AddressOf File.Delete)
         End Sub
 
         Public Sub New()

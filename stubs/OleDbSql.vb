@@ -45,8 +45,7 @@ Namespace Global.System.Data.OleDb
                 Case TypeCode.Boolean : Return If(CBool(v), -1L, 0L)
                 Case TypeCode.DateTime : Return CDate(v).ToString(DateFormat, CultureInfo.InvariantCulture)
                 Case TypeCode.Decimal, TypeCode.Single : Return Convert.ToDouble(v)
-                Case TypeCode.Byte, TypeCode.SByte, TypeCode.Int16, TypeCode.UInt16, TypeCode.Int32, TypeCode.UInt32, TypeCode.Int64 : Return Convert.ToInt64(v)
-                Case TypeCode.Char : Return v.ToString()
+                Case TypeCode.Byte, TypeCode.Int16, TypeCode.Int32 : Return Convert.ToInt64(v)
             End Select
             Return v
         End Function

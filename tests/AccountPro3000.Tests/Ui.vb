@@ -1,0 +1,88 @@
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Runs a test body on its own STA thread, as the program's UI thread, and answers the message boxes
+''' and modal dialogs the program shows on the way, the way a user would.
+''' </summary>
+Public Class Ui
+
+    ''' <summary>Texts of every message box shown during the run, in order.</summary>
+    Public Shared Messages As New List(Of String)
+    ''' <summary>Answers for the next message boxes (OK/Yes when none is queued).</summary>
+    Public Shared Answers As New Queue(Of DialogResult)
+    ''' <summary>Called for a modal form other than a message box; returns True when it handled it.</summary>
+    Public Shared OnDialog As Func(Of Form, Boolean)
+
+    Private Shared WithEvents Ticker As Timer
+    Private Shared Busy As Boolean
+
+    Public Shared Sub Run(ByVal body As Action)
+        Dim failure As Exception = Nothing
+        Messages.Clear()
+        Answers.Clear()
+        Dim t As New Thread(Sub()
+                                Ticker = New Timer With {.Interval = 150}
+                                Ticker.Start()
+                                Try
+                                    body()
+                                Catch ex As Exception
+                                    failure = ex
+                                Finally
+                                    Ticker.Stop()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                        Try
+                                            f.Dispose()
+                                        Catch
+                                        End Try
+                                    Next
+                                    OnDialog = Nothing
+                                End Try
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        If Not t.Join(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("UI test did not finish")
+        If failure IsNot Nothing Then Throw New Exception(failure.Message & " | messages: " & String.Join(" / ", Messages), failure)
+    End Sub
+
+    ''' <summary>Lets the message loop run for a while (timers, pending events).</summary>
+    Public Shared Sub Pump(Optional ByVal ms As Integer = 300)
+        Dim until As Date = Now.AddMilliseconds(ms)
+        Do While Now < until
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+    End Sub
+
+    Private Shared Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
+        If Busy Then Return
+        Dim act As Action = Nothing
+        Busy = True
+        Try
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                If Not f.Visible Then Continue For
+                If f.GetType().Name = "MessageBoxForm" Then
+                    Dim fld As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                    Messages.Add(f.Text & ": " & If(fld Is Nothing, "", CStr(fld.GetValue(f))))
+                    Dim wanted As DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.None)
+                    Dim buttons = f.Controls.OfType(Of Button)().ToList()
+                    Dim b As Button = buttons.FirstOrDefault(Function(x) x.DialogResult = wanted)
+                    If b Is Nothing Then b = buttons.FirstOrDefault(Function(x) x.DialogResult = DialogResult.Yes OrElse x.DialogResult = DialogResult.OK)
+                    If b Is Nothing Then b = buttons.FirstOrDefault()
+                    Dim box As Form = f
+                    act = Sub() If b IsNot Nothing Then b.PerformClick() Else box.Close()
+                    Exit For
+                ElseIf f.Modal AndAlso OnDialog IsNot Nothing Then
+                    Dim dlg As Form = f
+                    Dim handler = OnDialog
+                    act = Sub() handler(dlg)
+                End If
+            Next
+        Catch
+        Finally
+            Busy = False
+        End Try
+        If act IsNot Nothing Then act()
+    End Sub
+
+End Class
