@@ -14,7 +14,7 @@ Public Class Ui
     ''' <summary>Called for a modal form other than a message box; returns True when it handled it.</summary>
     Public Shared OnDialog As Func(Of Form, Boolean)
 
-    Private Shared WithEvents Ticker As Timer
+    Private Shared WithEvents Ticker As System.Windows.Forms.Timer
     Private Shared Busy As Boolean
 
     Public Shared Sub Run(ByVal body As Action)
@@ -22,7 +22,7 @@ Public Class Ui
         Messages.Clear()
         Answers.Clear()
         Dim t As New Thread(Sub()
-                                Ticker = New Timer With {.Interval = 150}
+                                Ticker = New System.Windows.Forms.Timer With {.Interval = 150}
                                 Ticker.Start()
                                 Try
                                     body()
