@@ -7,6 +7,11 @@ Public Class DialogRDLDesignerHelp
     Private Sub DialogRDLDesignerHelp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim strRdlFolder As String = My.Settings.RdlFolder
+        Try
+            ' A relative folder is shown as the full path it stands for.
+            strRdlFolder = IO.Path.GetFullPath(strRdlFolder)
+        Catch ex As Exception
+        End Try
         Dim strDataFile As String = My.Settings.DBPathAndName
         Dim strUser As String = ComputerUser()
 
@@ -17,7 +22,7 @@ Public Class DialogRDLDesignerHelp
                 TextBoxHelp.Lines = New String() { _
                     "BERICHTSDESIGNER", _
                     "", _
-                    "Berichte > Berichtsdesigner öffnet den Designer (RdlDesigner.exe im Programmverzeichnis) im Berichtsverzeichnis:", _
+                    "Berichte > RDL-Berichtsdesigner öffnet den Designer (RdlDesigner.exe im Programmverzeichnis) im Berichtsverzeichnis:", _
                     "    " & strRdlFolder, _
                     "Vor dem Start erneuert das Programm die Tabelle AccountBalances im aktuellen Buchhaltungssystem", _
                     "(alle Konten der Ebene 3 des Kontenplans mit ihrem Saldo, Spalte AccountBalance), damit eigene Berichte aktuelle Salden lesen können.", _
@@ -62,7 +67,7 @@ Public Class DialogRDLDesignerHelp
                 TextBoxHelp.Lines = New String() { _
                     "REPORT DESIGNER", _
                     "", _
-                    "Reports > Report designer opens the designer (RdlDesigner.exe in the program folder) in the report folder:", _
+                    "Reports > RDL report designer opens the designer (RdlDesigner.exe in the program folder) in the report folder:", _
                     "    " & strRdlFolder, _
                     "Before it starts, the program refreshes the table AccountBalances in the current accounting system", _
                     "(all level-3 accounts of the chart with their balance, column AccountBalance), so your own reports can read current balances.", _

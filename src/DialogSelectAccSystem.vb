@@ -209,7 +209,7 @@ Public Class DialogSelectAccSystem
     End Sub
 
     Private Sub DialogSelectAccSystem_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If FORM_MAIN.ToolStripButtonTrans.Enabled = False Then
+        If FORM_MAIN.ToolStripButtonTrans.Enabled = False And FORM_MAIN.Enabled Then ' Mono disables the main form while a dialog is modal
             FORM_MAIN.LabelCurrentClient.Text = String.Empty
             FORM_MAIN.LabelAccSystem.Text = String.Empty
             FORM_MAIN.LabelPeriod.Text = String.Empty

@@ -176,27 +176,32 @@ Public Class DialogSelectAccountToView
     End Sub
 
     Private Sub ConvertAccNameToNumber()
-        Dim strKey As String = TextBoxAccountNumber.Text.Trim
-        If strKey = String.Empty Then Exit Sub
+        If TextBoxAccountNumber.Text.Trim = String.Empty Then Exit Sub
+        TextBoxAccountNumber.Text = AccountNumberOf(TextBoxAccountNumber.Text)
+    End Sub
+
+    ''' <summary>
+    ''' The account number an entry stands for: an account name gives its number, "1000  Cash"
+    ''' gives "1000", and a number typed alone passes through.
+    ''' </summary>
+    Private Function AccountNumberOf(ByVal strText As String) As String
+        Dim strKey As String = strText.Trim
+        If strKey = String.Empty Then Return String.Empty
         Try
             For Each row As DataRow In dsChart3.Tables("ChartTable3").Rows
-                If row.Item(1).ToString = strKey Then
-                    TextBoxAccountNumber.Text = row.Item(0).ToString
-                    Exit Sub
-                End If
+                If row.Item(1).ToString = strKey Then Return row.Item(0).ToString
             Next
         Catch ex As Exception
         End Try
-        ' "1000  Cash" becomes "1000"; a number typed alone passes through.
-        TextBoxAccountNumber.Text = strKey.Split(New Char() {" "c})(0)
-    End Sub
+        Return strKey.Split(New Char() {" "c})(0)
+    End Function
 
     ''' <summary>
     ''' Looks the number up among the level-3 accounts. Sets the name, the currency symbol and the
     ''' foreign-currency option; returns False for an unknown number.
     ''' </summary>
     Private Function SetAccountName() As Boolean
-        Dim strAccount As String = TextBoxAccountNumber.Text.Trim
+        Dim strAccount As String = AccountNumberOf(TextBoxAccountNumber.Text)
         Dim blnFound As Boolean = False
         If strAccount <> String.Empty Then
             Try

@@ -124,6 +124,11 @@ Public Class AccessApplication
             IsVisible = value
             If value Then
                 GetWindow().Show()
+            ElseIf Window IsNot Nothing AndAlso CurrentConnection Is Nothing Then
+                ' With no database open the window holds nothing; it is made anew when needed.
+                Dim hidden As AccessStandInWindow = Window
+                Window = Nothing
+                hidden.Dispose()
             ElseIf Window IsNot Nothing Then
                 Window.Hide()
             End If

@@ -16,9 +16,26 @@ Public Class Ui
 
     Private Shared WithEvents Ticker As System.Windows.Forms.Timer
     Private Shared Busy As Boolean
+    Private Shared Trace As Boolean = Environment.GetEnvironmentVariable("UI_TRACE") <> ""
+    Private Shared Handling As New HashSet(Of Form)
+
+    ''' <summary>The standard data folder, made and filled with the shipped templates as ./start does.</summary>
+    Public Shared ReadOnly Property DataFolder As String
+        Get
+            Dim folder As String = AccountPro3000.Module1_DBInfo.BeltaVikDataRoot & "/AccountServer/ClientReports/AccountServerData"
+            If Not Directory.Exists(folder) Then
+                Directory.CreateDirectory(folder)
+                For Each f As String In Directory.GetFiles(Path.Combine(Path.GetDirectoryName(GetType(Ui).Assembly.Location), "Templates"))
+                    File.Copy(f, Path.Combine(folder, Path.GetFileName(f)))
+                Next
+            End If
+            Return folder
+        End Get
+    End Property
 
     Public Shared Sub Run(ByVal body As Action)
         Dim failure As Exception = Nothing
+        Dim unused As String = DataFolder
         Messages.Clear()
         Answers.Clear()
         Dim t As New Thread(Sub()
@@ -39,6 +56,7 @@ Public Class Ui
                                     OnDialog = Nothing
                                 End Try
                             End Sub)
+        t.IsBackground = True
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
         If Not t.Join(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("UI test did not finish")
@@ -57,13 +75,16 @@ Public Class Ui
     Private Shared Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
         If Busy Then Return
         Dim act As Action = Nothing
+        Dim target As Form = Nothing
         Busy = True
         Try
             For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                If Trace Then Console.WriteLine("UI: " & f.GetType().Name & " visible=" & f.Visible & " modal=" & f.Modal & " enabled=" & f.Enabled)
                 If Not f.Visible Then Continue For
                 If f.GetType().Name = "MessageBoxForm" Then
                     Dim fld As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                     Messages.Add(f.Text & ": " & If(fld Is Nothing, "", CStr(fld.GetValue(f))))
+                    If Trace Then Console.WriteLine("MSG: " & Messages.Last())
                     Dim wanted As DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.None)
                     Dim buttons = f.Controls.OfType(Of Button)().ToList()
                     Dim b As Button = buttons.FirstOrDefault(Function(x) x.DialogResult = wanted)
@@ -71,18 +92,28 @@ Public Class Ui
                     If b Is Nothing Then b = buttons.FirstOrDefault()
                     Dim box As Form = f
                     act = Sub() If b IsNot Nothing Then b.PerformClick() Else box.Close()
+                    target = box
                     Exit For
-                ElseIf f.Modal AndAlso OnDialog IsNot Nothing Then
+                ElseIf f.Modal AndAlso f.Enabled AndAlso OnDialog IsNot Nothing AndAlso Not Handling.Contains(f) Then
                     Dim dlg As Form = f
                     Dim handler = OnDialog
-                    act = Sub() handler(dlg)
+                    target = dlg
+                    Handling.Add(dlg)
+                    act = Sub()
+                              Try
+                                  handler(dlg)
+                              Finally
+                                  Handling.Remove(dlg)
+                              End Try
+                          End Sub
                 End If
             Next
         Catch
         Finally
             Busy = False
         End Try
-        If act IsNot Nothing Then act()
+        ' posted, not run inside the tick: Mono fires no tick while one is running
+        If act IsNot Nothing Then target.BeginInvoke(act)
     End Sub
 
 End Class
