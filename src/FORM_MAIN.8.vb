@@ -306,6 +306,7 @@ Partial Public Class FORM_MAIN
             LabelPeriod.Text = String.Empty
 
             LoginFormStart.ShowDialog()
+            If AuditorMode Then SetAuditorMode() ' Mono raises no Activated without a window manager
             If LoginFormStart.AllowFullControl = True Then
                 Try
                     DialogSelectAccSystem.ShowDialog()

@@ -130,6 +130,8 @@ Public Class LoginFormStart
         If Form_Main.ReleasePasswordWindow Then
             Exit Sub
         End If
+        ' Application.Exit below closes this form again; the program is ending already then.
+        If e.CloseReason = CloseReason.ApplicationExitCall Then Exit Sub
 
         Dim Result As Boolean
         Result = PasswordIsCorrect()

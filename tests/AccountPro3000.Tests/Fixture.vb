@@ -62,4 +62,65 @@ Friend Module Fixture
         Return Path.Combine(Ui.DataFolder, name & ".mdb")
     End Function
 
+    ''' <summary>
+    ''' The chart DefineChart makes (number, name, level 1/2/3, class button), top to bottom:
+    ''' level-1 and level-2 groups on top of each class 1-5 and the detail accounts
+    ''' 1000 Cash, 1100 Bank, 1200 Receivables (receivable), 1500 VAT receivable (asset),
+    ''' 2000 Loans, 2100 Payables (payable), 2200 VAT payable (liability), 3000 Capital,
+    ''' 4000 Sales, 5000 Office expenses, 5100 Rent, 9000 Opening balance (class 70, opening
+    ''' balance sheet account), 9100 Profit and loss (class 80), 9200 Interim (class 90).
+    ''' </summary>
+    Public ReadOnly ChartAccounts As String(,) = {
+        {"", "Assets", "1", "AA"}, {"", "Current assets", "2", "AA"}, {"1000", "Cash", "3", "AA"},
+        {"1100", "Bank", "3", "AA"}, {"1200", "Receivables", "3", "AR"}, {"1500", "VAT receivable", "3", "AA"},
+        {"", "Liabilities", "1", "LA"}, {"", "Current liabilities", "2", "LA"}, {"2000", "Loans", "3", "LA"},
+        {"2100", "Payables", "3", "AP"}, {"2200", "VAT payable", "3", "LA"},
+        {"", "Equity", "1", "EQA"}, {"", "Owner's equity", "2", "EQA"}, {"3000", "Capital", "3", "EQA"},
+        {"", "Revenues", "1", "RA"}, {"", "Sales revenues", "2", "RA"}, {"4000", "Sales", "3", "RA"},
+        {"", "Expenses", "1", "EA"}, {"", "Operating expenses", "2", "EA"}, {"5000", "Office expenses", "3", "EA"},
+        {"5100", "Rent", "3", "EA"},
+        {"9000", "Opening balance", "3", "CA"}, {"9100", "Profit and loss", "3", "PL"}, {"9200", "Interim", "3", "IA"}}
+
+    ''' <summary>
+    ''' On the open system, defines ChartAccounts through Structure > Chart of accounts (toolbar
+    ''' Chart) as a user does, and closes the dialog, which checks and saves the chart.
+    ''' </summary>
+    Public Sub DefineChart()
+        Dim previous = Ui.OnDialog
+        Ui.OnDialog = Function(f As Form)
+                          If TypeOf f Is DialogChartDefinition Then
+                              Dim d = CType(f, DialogChartDefinition)
+                              For i As Integer = 0 To ChartAccounts.GetLength(0) - 1
+                                  EnterChartLine(d, i, ChartAccounts(i, 0), ChartAccounts(i, 1), ChartAccounts(i, 2), ChartAccounts(i, 3))
+                              Next
+                              d.ButtonClose.PerformClick()
+                              Return True
+                          End If
+                          Return If(previous IsNot Nothing, previous(f), False)
+                      End Function
+        Forms.FORM_MAIN.ToolStripButtonChart.PerformClick()
+        Ui.OnDialog = previous
+    End Sub
+
+    ''' <summary>
+    ''' In the open chart dialog, selects grid row "row" (inserting a line above the last blank one
+    ''' when no blank row is left there), types number and name, clicks the level (1, 2, 3) and
+    ''' class button (AA, AR, LA, AP, EQA, RA, EA, CA, PL, IA) and clicks OK.
+    ''' </summary>
+    Public Sub EnterChartLine(ByVal d As DialogChartDefinition, ByVal row As Integer, ByVal number As String, ByVal name As String, ByVal level As String, ByVal cls As String)
+        Dim g As DataGridView = d.TableChartAccountsDataGridView
+        If row >= g.Rows.Count - 1 Then
+            g.CurrentCell = g.Rows(g.Rows.Count - 1).Cells(3)
+            d.ButtonInsertLine.PerformClick()
+        Else
+            g.CurrentCell = g.Rows(row).Cells(3)
+        End If
+        d.AccountNumberTextBox.Text = number
+        d.AccountNameTextBox.Text = name
+        Dim levelButton As RadioButton = If(level = "1", d.RadioButtonSA1, If(level = "2", d.RadioButtonSA2, d.RadioButtonDA))
+        levelButton.PerformClick()
+        CType(d.Controls.Find("RadioButton" & cls, True)(0), RadioButton).PerformClick()
+        d.ButtonAccountOK.PerformClick()
+    End Sub
+
 End Module
