@@ -350,8 +350,8 @@
         '
         'ForCurAccountsBindingSource
         '
-        Me.ForCurAccountsBindingSource.DataMember = "ForCurDefinition_ForCurAccounts"
-        Me.ForCurAccountsBindingSource.DataSource = Me.ForCurDefinitionBindingSource
+        Me.ForCurAccountsBindingSource.DataMember = "ForCurAccounts"
+        Me.ForCurAccountsBindingSource.DataSource = Me.DataSetForeignCurrencies
         '
         'ForCurAccountsDataGridView
         '

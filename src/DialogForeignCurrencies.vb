@@ -249,6 +249,8 @@ Public Class DialogForeignCurrencies
         End Try
 
         Dim ForCurSymbol As String = FCSymbolTextBox.Text
+        ' Only the accounts of the shown currency are listed (the grid is bound to all of ForCurAccounts).
+        ForCurAccountsBindingSource.Filter = "FCSymbol = '" & Replace(ForCurSymbol, "'", "''") & "'"
         Select Case ForCurSymbol
             Case Is = String.Empty
                 Select Case FORM_MAIN.CurrentLanguage

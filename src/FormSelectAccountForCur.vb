@@ -99,10 +99,12 @@ Public Class FormSelectAccountForCur
                 End If
 
                 'Add row with selected Account number to data grid view in Form 
-                DialogForeignCurrencies.ForCurAccountsBindingSource.AddNew()
-                DialogForeignCurrencies.ForCurAccountsDataGridView.CurrentRow.Cells(1).Value = FCSymbol
-                DialogForeignCurrencies.ForCurAccountsDataGridView.CurrentRow.Cells(2).Value = SelAccNumber
-                DialogForeignCurrencies.ForCurAccountsDataGridView.CurrentRow.Cells(3).Value = SelAccName
+                ' The new row is filled through the item AddNew returns, which is the new row whatever the grid's current row is.
+                Dim NewAccountRow As DataRowView = CType(DialogForeignCurrencies.ForCurAccountsBindingSource.AddNew(), DataRowView)
+                NewAccountRow(1) = FCSymbol
+                NewAccountRow(2) = SelAccNumber
+                NewAccountRow(3) = SelAccName
+                NewAccountRow.EndEdit()
                 ' EndEdit must come before Update, otherwise the new row is still pending and is
                 ' not written to ForCurAccounts.
                 DialogForeignCurrencies.ForCurAccountsBindingSource.EndEdit()

@@ -65,7 +65,9 @@ Partial Public Class FormTransactions
                     Me.Cursor = Cursors.WaitCursor
 
                     'erase blank lines in DataGridView
-                    For Each GridRow In JournalTableDataGridView.Rows
+                    ' A copy of the rows, removed through the binding source: under Mono the row enumerator
+                    ' throws after a removal, and Rows.Remove drops the grid row but not its entry.
+                    For Each GridRow In JournalTableDataGridView.Rows.Cast(Of DataGridViewRow).ToList()
                         Try
                             ' Or does not short-circuit, so all three cells are read. A cell whose
                             ' Value is Nothing throws, and the catch keeps that row rather than
@@ -73,7 +75,7 @@ Partial Public Class FormTransactions
                             If GridRow.Cells(5).Value.ToString = "" Or _
                                GridRow.Cells(6).Value.ToString = "" Or _
                                GridRow.Cells(7).Value.ToString = "" Then
-                                JournalTableDataGridView.Rows.Remove(GridRow)
+                                JournalTableBindingSource.RemoveAt(GridRow.Index)
                             End If
                         Catch ex As Exception
                         End Try

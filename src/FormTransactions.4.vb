@@ -160,6 +160,17 @@ Partial Public Class FormTransactions
 
     End Sub
 
+    ''' <summary>
+    ''' Under Mono BindingSource.AddNew leaves the position where it was, and the grid adds one more
+    ''' row for every ItemAdded, also for the one raised when the pending new row is committed. The
+    ''' code here relies on the Windows behaviour: one grid row per entry and the new row current.
+    ''' </summary>
+    Private Sub JournalTableBindingSource_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles JournalTableBindingSource.ListChanged
+        If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded Then Exit Sub
+        If JournalTableDataGridView.Rows.Count <> JournalTableBindingSource.Count OrElse JournalTableDataGridView.CurrentRow Is Nothing Then JournalTableBindingSource.ResetBindings(False)
+        JournalTableBindingSource.MoveLast()
+    End Sub
+
     '_________________________________________Additional Code using Columns from DataSetTransactions_________________
 
     Private Sub SetJournalTableDataGridViewColumnWidth()
@@ -271,14 +282,16 @@ Partial Public Class FormTransactions
                 PostingInProgress(1) 'Update DataBase to indicate PostingInProgress
                 Me.Cursor = Cursors.WaitCursor
                 '________________________________Remove Empty Row From DataGridView___________________________________
-                For Each tReihe As DataGridViewRow In JournalTableDataGridView.Rows
+                ' A copy of the rows, removed through the binding source: under Mono the row enumerator
+                ' throws after a removal, and Rows.Remove drops the grid row but not its entry.
+                For Each tReihe As DataGridViewRow In JournalTableDataGridView.Rows.Cast(Of DataGridViewRow).ToList()
                     Try
                         ' A row is dropped if column 5, 6 or 7 is blank. A Nothing cell value
                         ' makes ToString throw, and the Catch then keeps that row.
                         If tReihe.Cells(5).Value.ToString = "" Or _
                            tReihe.Cells(6).Value.ToString = "" Or _
                            tReihe.Cells(7).Value.ToString = "" Then
-                            JournalTableDataGridView.Rows.Remove(tReihe)
+                            JournalTableBindingSource.RemoveAt(tReihe.Index)
                         End If
                     Catch ex As Exception
                         'ignore empty row

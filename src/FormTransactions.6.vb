@@ -114,7 +114,7 @@ Partial Public Class FormTransactions
             Select Case MessageBox.Show(CancelLineMsg, "AccountServer", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                 Case Windows.Forms.DialogResult.OK
                     'delete gridline
-                    Me.JournalTableDataGridView.Rows.Remove(Me.JournalTableDataGridView.CurrentRow)
+                    Me.JournalTableBindingSource.RemoveAt(Me.JournalTableDataGridView.CurrentRow.Index)
                     'delete text fields
                     DeleteTextBoxEntries()
                     ' confirm the deletion

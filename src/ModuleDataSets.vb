@@ -82,7 +82,7 @@ Module ModuleDataSets
         dsCostCenter.Clear()
         Dim myConnection As New OleDb.OleDbConnection(strConnPW)
         Dim myCommand As OleDbDataAdapter
-        Dim mySQL As String = "SELECT * FROM CostCenters WHERE CCNumber <>''"
+        Dim mySQL As String = "SELECT RowIndex, CCNumber, Description, StartDate, EndDate, Status, Tag, AutoID FROM CostCenters WHERE CCNumber <>''"
         myCommand = New OleDbDataAdapter(mySQL, myConnection)
         ' Any error from opening is dropped, and Fill then tries to open the connection itself.
         Try : myConnection.Open() : Catch ex As Exception : End Try

@@ -123,4 +123,54 @@ Friend Module Fixture
         d.ButtonAccountOK.PerformClick()
     End Sub
 
+    ''' <summary>
+    ''' Enters one transaction in Transactions > Enter (FormTransactions) as a user does and posts
+    ''' it: voucher (when given; "AB 7" puts the prefix in the voucher box), date, description,
+    ''' debit and credit account, amount (or, on a foreign-currency account, the FC amount), cost
+    ''' centre, then Enter and Post to journal (the program's questions answered OK), and closes
+    ''' the form. Each field is left by moving the focus on, so the form's own checks run. A field
+    ''' the form has disabled is not typed into (InstallTimeOut disables the description).
+    ''' </summary>
+    Public Sub Post(ByVal debit As String, ByVal credit As String, ByVal amount As String, ByVal day As Date,
+                    ByVal description As String, Optional ByVal voucher As String = "",
+                    Optional ByVal costCenter As String = "", Optional ByVal fcAmount As String = "")
+        Dim previous = Ui.OnDialog
+        Dim entered As Boolean = False
+        Ui.OnDialog = Function(f As Form)
+                          If TypeOf f Is FormTransactions Then
+                              Dim t = CType(f, FormTransactions)
+                              If Not entered Then
+                                  entered = True
+                                  If voucher <> "" Then
+                                      Dim parts = voucher.Split(" "c)
+                                      If parts.Length > 1 Then TypeInto(t.VoucherComboBox, parts(0))
+                                      TypeInto(t.VoucherTextBox, parts(parts.Length - 1))
+                                  End If
+                                  t.DateDateTimePicker.Focus()
+                                  t.DateDateTimePicker.Value = day
+                                  TypeInto(t.DescriptionTextBox, description)
+                                  TypeInto(t.DebitAccountTextBox, debit)
+                                  TypeInto(t.CreditAccountTextBox, credit)
+                                  If t.FCAmountTextBox.Visible AndAlso fcAmount <> "" Then TypeInto(t.FCAmountTextBox, fcAmount) Else TypeInto(t.AmountTextBox, amount)
+                                  If costCenter <> "" Then TypeInto(t.CostCenterComboBox, costCenter)
+                                  t.ButtonEnter.Focus()
+                                  t.ButtonEnter.PerformClick()
+                                  If t.ButtonPostToJournal.Enabled Then t.ButtonPostToJournal.PerformClick()
+                              End If
+                              t.ButtonClose.PerformClick()
+                              Return True
+                          End If
+                          Return If(previous IsNot Nothing, previous(f), False)
+                      End Function
+        Forms.FORM_MAIN.TransactionsToolStripMenuItem1.PerformClick()
+        Ui.OnDialog = previous
+    End Sub
+
+    ''' <summary>Focuses an enabled control and types the text into it, as a user does.</summary>
+    Public Sub TypeInto(ByVal c As Control, ByVal text As String)
+        If Not c.Enabled Then Return
+        c.Focus()
+        c.Text = text
+    End Sub
+
 End Module
