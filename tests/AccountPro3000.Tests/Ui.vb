@@ -53,6 +53,16 @@ Public Class Ui
                                         Catch
                                         End Try
                                     Next
+                                    ' closed default instances too: Mono fails when the finalizer disposes them at exit
+                                    Dim defaults As Object = AccountPro3000.My.MyProject.Forms
+                                    For Each fld As FieldInfo In defaults.GetType().GetFields(BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance)
+                                        If GetType(Form).IsAssignableFrom(fld.FieldType) AndAlso fld.GetValue(defaults) IsNot Nothing Then
+                                            Try
+                                                CType(fld.GetValue(defaults), Form).Dispose()
+                                            Catch
+                                            End Try
+                                        End If
+                                    Next
                                     OnDialog = Nothing
                                 End Try
                             End Sub)
