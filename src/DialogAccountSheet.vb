@@ -526,6 +526,7 @@ Public Class DialogAccountSheet
         '-----set default value for SearchValue if string is not found
         '-----------------------------------------------------------------------------------------
         Dim SearchValue As Integer = -1
+        AccountSheetTempDataGridView.ClearSelection() ' .NET clears the row selection when SelectionMode changes below; Mono keeps it
 
         ' All three branches differ only in their texts. The compared strings must match those set
         ' in TextBoxSearchString_Click, TextBoxSearchString_TextChanged and the resources, or a
@@ -838,6 +839,7 @@ Public Class DialogAccountSheet
         ' This call is required by the designer.
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
+        TextBoxSearchString.TextBox.MinimumSize = New Size(120, 0)  ' Mono sizes an empty tool strip text box to zero width
     End Sub
     Private Sub ToolStripButtonClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonClose.Click
 

@@ -146,7 +146,7 @@ Public Class DialogBackUp
         Try
             ' With no selected item, ToString throws and the Catch swallows it, so nothing is
             ' deleted and the list is only reloaded.
-            System.IO.File.Delete(Application.LocalUserAppDataPath & "\" & ListBoxBackup.SelectedItem.ToString)
+            System.IO.File.Delete(Application.LocalUserAppDataPath & "\" & ListBoxBackup.SelectedItem.Name) ' Mono's FileInfo.ToString is the full path
 
         Catch ex As Exception
             'no action

@@ -343,16 +343,15 @@ Partial Public Class DialogSearch
 
         ' SHOW REVERSED ENTRIES?
         If FORM_MAIN.ShowReversedEntries = True Then
+            ' The click resets the title (RadioButtonX_Click cancels the search), so it comes first.
+            RadioButtonX.PerformClick()
             Select Case FORM_MAIN.CurrentLanguage
                 Case "de", "de-DE"
                     Me.Text = "Stornobuchungen"
-                    RadioButtonX.PerformClick()
                 Case "en", "en-EN"
                     Me.Text = "Reversed Entries"
-                    RadioButtonX.PerformClick()
                 Case Else
                     Me.Text = "Reversed Entries"
-                    RadioButtonX.PerformClick()
             End Select
             ButtonSearch.PerformClick()
         End If

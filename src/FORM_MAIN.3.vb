@@ -58,6 +58,11 @@ Partial Public Class FORM_MAIN
 
   End Sub
 
+  Private Sub FORM_MAIN_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    ' Mono's Application.Exit (File > Exit, toolbar Exit) raises FormClosing but no FormClosed.
+    If e.CloseReason = CloseReason.ApplicationExitCall Then Form1_MAIN_FormClosed(sender, New FormClosedEventArgs(e.CloseReason))
+  End Sub
+
 #End Region
 
 #Region "Form Initialization"

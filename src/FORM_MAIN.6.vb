@@ -301,9 +301,10 @@ Partial Public Class FORM_MAIN
                 ' Only a .temp file whose attributes are exactly Archive (32) is removed.
                 ' AutoBackupTodayTemp sets this value alone on the daily copy, and a file with any
                 ' other flag set is kept.
-                If FileAttribute = 32 Then
+                ' Mono sets no Archive flag: there the daily copy reads Normal (128).
+                If FileAttribute = 32 Or FileAttribute = 128 Then
                     Try
-                        System.IO.File.Delete(Application.LocalUserAppDataPath & "\" & tempfile.ToString)
+                        System.IO.File.Delete(Application.LocalUserAppDataPath & "\" & tempfile.Name) ' Mono's ToString is the full path
                     Catch ex As Exception
                     End Try
                 End If

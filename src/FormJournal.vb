@@ -710,6 +710,7 @@ Partial Public Class FormJournal
     ''' </summary>
     Private Sub Search()
         Dim i As Integer = -1
+        JournalTableDataGridView1.ClearSelection() ' .NET clears the row selection when SelectionMode changes below; Mono keeps it
         Select Case FORM_MAIN.CurrentLanguage
             Case Is = "en", "en-US"
                 If ComboBoxSearch.Text.ToString() <> "" Then
