@@ -527,7 +527,7 @@ Public Class DialogForeignCurrencies
             If AccountEmpty = True Then
                 Try
                     'FCAccount löschen
-                    ForCurAccountsDataGridView.Rows.Remove(ForCurAccountsDataGridView.CurrentRow)
+                    ForCurAccountsBindingSource.RemoveAt(ForCurAccountsDataGridView.CurrentRow.Index)
                 Catch ex As Exception
                 End Try
                 'Updaten und ClientDataSet neu fuellen

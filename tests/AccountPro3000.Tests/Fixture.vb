@@ -151,6 +151,7 @@ Friend Module Fixture
                                   TypeInto(t.DescriptionTextBox, description)
                                   TypeInto(t.DebitAccountTextBox, debit)
                                   TypeInto(t.CreditAccountTextBox, credit)
+                                  t.SelectNextControl(t.CreditAccountTextBox, True, True, True, True)
                                   If t.FCAmountTextBox.Visible AndAlso fcAmount <> "" Then TypeInto(t.FCAmountTextBox, fcAmount) Else TypeInto(t.AmountTextBox, amount)
                                   If costCenter <> "" Then TypeInto(t.CostCenterComboBox, costCenter)
                                   t.ButtonEnter.Focus()
@@ -171,6 +172,112 @@ Friend Module Fixture
         If Not c.Enabled Then Return
         c.Focus()
         c.Text = text
+    End Sub
+
+    ''' <summary>Raises a control's Click as a mouse click on it does (e.g. a grid row the user clicks).</summary>
+    Public Sub ClickOn(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Cost center > Define (DialogDefineCostCenters): clicks a blank line (Insert when none is left),
+    ''' types number and description, Save, Close. The centre is open from today.
+    ''' </summary>
+    Public Sub DefineCostCenter(ByVal number As String, ByVal description As String)
+        InDialog(Of DialogDefineCostCenters)(Sub(d)
+                                                 ClickBlankRow(d.CostCentersDataGridView, 2, d.ButtonInsertLine)
+                                                 TypeInto(d.TextBoxCCNumber, number)
+                                                 TypeInto(d.TextBoxCCDescription, description)
+                                                 d.ButtonCCOK.PerformClick()
+                                                 d.ButtonClose.PerformClick()
+                                             End Sub, Forms.FORM_MAIN.DefineToolStripMenuItem)
+    End Sub
+
+    ''' <summary>
+    ''' Options > VAT settings > input tax (receivable True) or sales tax (receivable False): a blank
+    ''' line (Insert when none is left) gets rate, VAT account, control letter (may be ""), turnover
+    ''' account and the Linked box; OK, Close. Fixture chart: 1500 VAT receivable, 2200 VAT payable.
+    ''' </summary>
+    Public Sub DefineVAT(ByVal receivable As Boolean, ByVal percent As String, ByVal vatAccount As String, ByVal ctrl As String, ByVal turnoverAccount As String, Optional ByVal linked As Boolean = False)
+        Dim fill = Sub(f As Form)
+                       Dim c = Function(n As String) f.Controls.Find(n, True)(0)
+                       ClickBlankRow(CType(c(If(receivable, "VATReceivableDataGridView", "VATPayableDataGridView")), DataGridView), 1, CType(c("ButtonInsertLine"), Button))
+                       TypeInto(c("TextBoxPercent"), percent)
+                       TypeInto(c("TextBoxVATPayable"), vatAccount)
+                       TypeInto(c("ComboBoxCtrl"), ctrl)
+                       TypeInto(c("TextBoxSales"), turnoverAccount)
+                       CType(c("CheckBoxLinked"), CheckBox).Focus()
+                       CType(c("CheckBoxLinked"), CheckBox).Checked = linked
+                       CType(c("ButtonOK"), Button).PerformClick()
+                       CType(c("ButtonClose"), Button).PerformClick()
+                   End Sub
+        If receivable Then
+            InDialog(Of DialogVATReceivable)(Sub(d) fill(d), Forms.FORM_MAIN.VATReceivableToolStripMenuItem)
+        Else
+            InDialog(Of DialogVATPayable)(Sub(d) fill(d), Forms.FORM_MAIN.VATPayableToolStripMenuItem)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Options > Foreign currencies > Define: a blank line (Add when none is left) gets name, symbol
+    ''' (A-Z, up to 3) and rate (home currency per unit), Save; then, when account is given, Assign
+    ''' picks that (empty) account in FormSelectAccountForCur. Close.
+    ''' </summary>
+    Public Sub DefineCurrency(ByVal symbol As String, ByVal name As String, ByVal rate As String, Optional ByVal account As String = "")
+        Dim previous = Ui.OnDialog
+        Ui.OnDialog = Function(f As Form)
+                          If TypeOf f Is FormSelectAccountForCur Then
+                              Dim s = CType(f, FormSelectAccountForCur)
+                              For Each b In {s.ButtonAssets, s.ButtonAR, s.ButtonLiabilities, s.ButtonAP, s.ButtonRevenues, s.ButtonExpenses}
+                                  b.PerformClick()
+                                  Dim row = s.TableChartAccountsDataGridView.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) r.Cells(2).Value.ToString = account)
+                                  If row IsNot Nothing Then
+                                      s.TableChartAccountsDataGridView.CurrentCell = row.Cells(3)
+                                      ClickOn(s.TableChartAccountsDataGridView)
+                                      Exit For
+                                  End If
+                              Next
+                              If s.Visible Then s.Close()
+                              Return True
+                          End If
+                          Return If(previous IsNot Nothing, previous(f), False)
+                      End Function
+        InDialog(Of DialogForeignCurrencies)(Sub(d)
+                                                 ClickBlankRow(d.ForCurDefinitionDataGridView, 2, d.ButtonAdd)
+                                                 TypeInto(d.FCNameTextBox, name)
+                                                 TypeInto(d.FCSymbolTextBox, symbol)
+                                                 TypeInto(d.ExchangeRateTextBox, rate)
+                                                 d.ButtonOK.PerformClick()
+                                                 If account <> "" Then d.ButtonAddAccount.PerformClick()
+                                                 d.ButtonClose.PerformClick()
+                                             End Sub, Forms.FORM_MAIN.DefineForeignCurrenciesToolStripMenuItem1)
+        Ui.OnDialog = previous
+    End Sub
+
+    ''' <summary>Clicks the first row whose cell "column" is empty, adding one with "add" when there is none.</summary>
+    Private Sub ClickBlankRow(ByVal g As DataGridView, ByVal column As Integer, ByVal add As Button)
+        Dim blank = Function() g.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) r.Cells(column).Value.ToString = "")
+        If blank() Is Nothing Then add.PerformClick()
+        g.CurrentCell = blank().Cells(column)
+        ClickOn(g)
+    End Sub
+
+    ''' <summary>Opens a modal dialog with a menu item and runs body on it (body closes it).</summary>
+    Public Sub InDialog(Of T As Form)(ByVal body As Action(Of T), ByVal menu As ToolStripMenuItem)
+        Dim previous = Ui.OnDialog
+        Ui.OnDialog = Function(f As Form)
+                          If TypeOf f Is T Then
+                              Try
+                                  body(CType(f, T))
+                              Finally
+                                  If f.Visible Then f.Close()
+                              End Try
+                              Return True
+                          End If
+                          Return If(previous IsNot Nothing, previous(f), False)
+                      End Function
+        menu.PerformClick()
+        Ui.OnDialog = previous
     End Sub
 
 End Module
