@@ -161,14 +161,28 @@ Partial Public Class FormTransactions
     End Sub
 
     ''' <summary>
-    ''' Under Mono BindingSource.AddNew leaves the position where it was, and the grid adds one more
-    ''' row for every ItemAdded, also for the one raised when the pending new row is committed. The
-    ''' code here relies on the Windows behaviour: one grid row per entry and the new row current.
+    ''' Under Mono BindingSource.AddNew leaves the position where it was, the grid adds one more row
+    ''' for every ItemAdded, also for the one raised when the pending new row is committed, and after
+    ''' a removal the grid's current row can stay apart from the position. The code here relies on
+    ''' the Windows behaviour: one grid row per entry, the current row at the position and the new
+    ''' row current. The new row is committed at once, so a later click on another row commits
+    ''' nothing (a reset of the grid during its own change of the current cell fails under Mono).
     ''' </summary>
     Private Sub JournalTableBindingSource_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles JournalTableBindingSource.ListChanged
-        If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded Then Exit Sub
-        If JournalTableDataGridView.Rows.Count <> JournalTableBindingSource.Count OrElse JournalTableDataGridView.CurrentRow Is Nothing Then JournalTableBindingSource.ResetBindings(False)
-        JournalTableBindingSource.MoveLast()
+        Select Case e.ListChangedType
+            Case System.ComponentModel.ListChangedType.ItemAdded
+                If JournalTableDataGridView.Rows.Count <> JournalTableBindingSource.Count Then
+                    JournalTableBindingSource.ResetBindings(False)
+                Else
+                    If JournalTableDataGridView.CurrentRow Is Nothing Then JournalTableBindingSource.ResetBindings(False)
+                    JournalTableBindingSource.MoveLast()
+                    JournalTableBindingSource.EndEdit()
+                End If
+            Case System.ComponentModel.ListChangedType.ItemDeleted
+                If JournalTableBindingSource.Position >= 0 AndAlso JournalTableDataGridView.CurrentRow IsNot Nothing AndAlso JournalTableDataGridView.CurrentRow.Index <> JournalTableBindingSource.Position Then
+                    JournalTableDataGridView.CurrentCell = JournalTableDataGridView.Rows(JournalTableBindingSource.Position).Cells(0)
+                End If
+        End Select
     End Sub
 
     '_________________________________________Additional Code using Columns from DataSetTransactions_________________

@@ -108,7 +108,7 @@ Module ModuleDataSets
         dsVATPayable.Clear()
         Dim myConnection As New OleDb.OleDbConnection(strConnPW)
         Dim myCommand As OleDbDataAdapter
-        Dim mySQL As String = "SELECT * FROM VATPayable WHERE VATAccNumber <> ''"
+        Dim mySQL As String = "SELECT VATPercent, VATAccNumber, Ctrl, TurnoverAccNumber, Linked, Tag, RowIndex, AutoID FROM VATPayable WHERE VATAccNumber <> ''"
         myCommand = New OleDbDataAdapter(mySQL, myConnection)
         myCommand.Fill(dsVATPayable, "Table1")
     End Sub
@@ -119,7 +119,7 @@ Module ModuleDataSets
         dsVATReceivable.Clear()
         Dim myConnection As New OleDb.OleDbConnection(strConnPW)
         Dim myCommand As OleDbDataAdapter
-        Dim mySQL As String = "SELECT * FROM VATReceivable WHERE VATAccNumber <> ''"
+        Dim mySQL As String = "SELECT VATPercent, VATAccNumber, Ctrl, TurnoverAccNumber, Linked, Tag, RowIndex, AutoID FROM VATReceivable WHERE VATAccNumber <> ''"
         myCommand = New OleDbDataAdapter(mySQL, myConnection)
         myCommand.Fill(dsVATReceivable, "Table1")
     End Sub
