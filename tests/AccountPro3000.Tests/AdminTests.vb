@@ -227,6 +227,24 @@ Public Class AdminTests
             SetPasswords("geheim".GetHashCode().ToString(), "pruefer".GetHashCode().ToString())
             Ui.Run(Sub()
                        AsProgramUser()
+                       Dim systemsShown As Boolean = False
+                       Ui.OnDialog = Function(f As Form)
+                                         If TypeOf f Is LoginFormStart Then CType(f, LoginFormStart).PasswordTextBox.Text = "falsch" : f.Close() : Return True
+                                         If TypeOf f Is DialogSelectAccSystem Then systemsShown = True : f.Close() : Return True
+                                         Return False
+                                     End Function
+                       Dim m = Forms.FORM_MAIN
+                       Try
+                           m.Show()
+                       Catch ex As ObjectDisposedException ' the program ended while its window was opening
+                       End Try
+                       Ui.Pump(500)
+                       Assert.False(systemsShown) ' closing the login with a wrong password ends the program
+                       Assert.False(m.Visible)
+                       Assert.DoesNotContain("needs to be restarted", Messages())
+                   End Sub)
+            Ui.Run(Sub()
+                       AsProgramUser()
                        Start(name, "pruefer")
                        Assert.True(Forms.FORM_MAIN.AuditorMode)
                        Assert.True(Forms.FORM_MAIN.AuditorModeLabel.Visible)
@@ -462,8 +480,9 @@ Public Class AdminTests
                End Sub)
     End Sub
 
-    ' J25: a backup needs a folder first; Back up now then copies the system there, and leaving the
-    ' program (File > Exit) keeps today's daily copy and drops copies older than the days to keep.
+    ' J25: a backup needs a folder first; Back up now then copies the system there; a daily copy is
+    ' deleted from the list; leaving the program (File > Exit) keeps today's daily copy and drops
+    ' copies older than the days to keep.
     <Fact>
     Public Sub BackupAndDailyCopies()
         Dim name As String = NewName("Backup")
@@ -490,6 +509,17 @@ Public Class AdminTests
                        Assert.Single(Directory.GetFiles(folder, "BackUp_*_" & name & ".mdb"))
                        File.WriteAllText(old, "")
                        File.SetLastWriteTime(old, Today.AddDays(-10))
+                       Dim listed As String = Path.Combine(daily, "Listed" & name & ".mdb.2.temp")
+                       File.WriteAllText(listed, "")
+                       Answer(Of DialogBackUp)(Sub(d)
+                                                   d.TabControlBackup.SelectedIndex = 1
+                                                   d.ListBoxBackup.SelectedItem = d.ListBoxBackup.Items.Cast(Of Object)().First(Function(i) Path.GetFileName(i.ToString) = Path.GetFileName(listed))
+                                                   d.ButtonDelete.PerformClick()
+                                                   d.TabControlBackup.SelectedIndex = 0
+                                                   d.Cancel_Button.PerformClick()
+                                               End Sub)
+                       Forms.FORM_MAIN.BackupCurrentAccountingSystemToolStripMenuItem.PerformClick()
+                       Assert.False(File.Exists(listed))
                        Forms.FORM_MAIN.ExitToolStripMenuItem.PerformClick()
                        Ui.Pump(300)
                    End Sub)
