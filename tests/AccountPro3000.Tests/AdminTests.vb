@@ -163,7 +163,7 @@ Public Class AdminTests
     ' nothing; the trial runs 60 days from the install date, after that posting is blocked.
     <Fact>
     Public Sub LicenceKeyAndTrialRules()
-        Dim installed As Object = Registry.CurrentUser.CreateSubKey(SecurityKey).GetValue("Ind")
+        Dim installed As Object = Nothing
         Dim name As String = NewName("Key")
         Try
             Ui.Run(Sub()
@@ -189,6 +189,7 @@ Public Class AdminTests
                        Next
                        Assert.Null(Registry.CurrentUser.CreateSubKey("Software\BeltaVik\AccountServer").GetValue("Dif"))
                    End Sub)
+            installed = Registry.CurrentUser.CreateSubKey(SecurityKey).GetValue("Ind") ' as the first start wrote it
             For Each days As Integer In {59, 61}
                 Registry.CurrentUser.CreateSubKey(SecurityKey).SetValue("Ind", ModuleLicense.Encrypt(Today.AddDays(-days).ToString))
                 Ui.Run(Sub()
@@ -478,6 +479,7 @@ Public Class AdminTests
                    Assert.Equal("Muster", Settings.ClientNameSelected)
                    Assert.Contains("Muster", Forms.FORM_MAIN.LabelCurrentClient.Text)
                End Sub)
+        Settings.ClientNameSelected = ""
     End Sub
 
     ' J25: a backup needs a folder first; Back up now then copies the system there; a daily copy is
