@@ -1,6 +1,11 @@
 Partial Public Class FormTransactions
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>
+    ''' GDI BitBlt copies a pixel block from the source device context to the destination device
+    ''' context and returns zero on failure. Both handles must be valid device contexts for the
+    ''' whole call, and whoever obtained them remains responsible for releasing them afterwards.
+    ''' </summary>
     Private Declare Function BitBlt Lib "gdi32.dll" (ByVal hDestDC As IntPtr, ByVal x As Integer, _
                        ByVal y As Integer, ByVal nWith As Integer, ByVal nHeight As Integer, _
                        ByVal hSrcDC As IntPtr, ByVal xSrc As Integer, ByVal ySrc As Integer, _

@@ -128,8 +128,8 @@ Partial Public Class FormTransactions
                 If CheckBoxPayableChecked = True Then
                     JournalTableDataGridView.CurrentRow.Cells(4).Value = "|-"
                 End If
-                ' These flags are reset here, but the markers above are taken from the dialog's
-                ' own check boxes.
+                ' The markers above come from the flags DialogMemoTransaction set; they are reset
+                ' here so that a marker applies to this line only.
                 CheckBoxGeneralChecked = False
                 CheckBoxReceivableChecked = False
                 CheckBoxPayableChecked = False

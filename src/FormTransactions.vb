@@ -87,12 +87,6 @@ Partial Public Class FormTransactions
     Dim NumberLenght As Integer
     Dim FullLenght As Integer
 
-    ''' <summary>
-    ''' GDI BitBlt copies a pixel block from the source device context to the destination device
-    ''' context and returns zero on failure. Both handles must be valid device contexts for the
-    ''' whole call, and whoever obtained them remains responsible for releasing them afterwards.
-    ''' </summary>
-
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)

@@ -197,6 +197,7 @@ Public Class ChartTests
                    Post("5000", "1000", "250", New Date(Today.Year, 4, 1), "Flyers", costCenter:="100")
                    Assert.Equal(1, Query(name, "SELECT * FROM CC100").Rows.Count)
                    Dim shown As String = "", parameters As String = "", rdlcTitle As String = "", info As String = ""
+                   AccountPro3000.My.MySettings.Default.SearchTotal = False ' another test may have switched the total rows on
                    InDialog(Of DialogSelectCCToView)(Sub(d)
                                                          TypeInto(d.TextBoxCCNumber, "100")
                                                          d.ButtonRDLReport.Focus()
