@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Balance sheet as an RDL report: the balances of the asset accounts (AccountClassID '1') against
-''' those of the liability and equity accounts ('2' and '3') on the chosen date, by detail account or
-''' by control account of level 2 or 1. CreateAccountBalancesTable builds the balances table that
+''' those of the liability and equity accounts ('2' and '3') and the profit and loss account ('80')
+''' on the chosen date, by detail account or by control account of level 2 or 1. CreateAccountBalancesTable builds the balances table that
 ''' this report and FormRDLIncomeStatement read.
 ''' </summary>
 Public Class FormRDLBalanceSheet
@@ -112,7 +112,8 @@ Public Class FormRDLBalanceSheet
     ''' (Re)creates the table AccountBalances &amp; ComputerUser(): every row of the chart of accounts
     ''' with the column AccountBalance, its balance on strDate ("#M/d/yyyy#"). A detail account
     ''' (level 3) has the Balance of its last entry in AC&lt;number&gt; on or before that date (0 if
-    ''' there is none); a control account of level 2 or 1 has the sum of the detail accounts of its
+    ''' there is none), the profit and loss account its dated entries plus the revenue and expense
+    ''' balances; a control account of level 2 or 1 has the sum of the detail accounts of its
     ''' group (L2GroupName / L1GroupName = its name). Works without the form being shown.
     ''' </summary>
     Public Sub CreateAccountBalancesTable(ByVal strDate As String)
@@ -138,14 +139,16 @@ Public Class FormRDLBalanceSheet
             cmd.CommandText = "ALTER TABLE " & strTable & " ADD COLUMN AccountBalance DOUBLE"
             cmd.ExecuteNonQuery()
 
-            Dim adapter As New OleDb.OleDbDataAdapter("SELECT ChartDataID, AccountNumber, AccountName, AccountLevel, L2GroupName, L1GroupName FROM " & strTable, conn)
+            Dim adapter As New OleDb.OleDbDataAdapter("SELECT ChartDataID, AccountNumber, AccountName, AccountLevel, AccountClassID, L2GroupName, L1GroupName FROM " & strTable, conn)
             adapter.Fill(dtAccounts)
             dtAccounts.Columns.Add("Balance", GetType(Double))
+            Dim YearResult As Double = 0
 
             For Each row As DataRow In dtAccounts.Rows
-                If row("AccountLevel").ToString = "3" Then
+                If row("AccountLevel").ToString = "3" And row("AccountClassID").ToString <> "80" Then
                     Dim Balance As Double = GetAccountBalance(conn, row("AccountNumber").ToString, BalanceDate)
                     row("Balance") = Balance
+                    If row("AccountClassID").ToString = "4" Or row("AccountClassID").ToString = "5" Then YearResult += Balance
                     Dim L2Group As String = row("L2GroupName").ToString
                     Dim L1Group As String = row("L1GroupName").ToString
                     If L2Group <> String.Empty Then L2Sums(L2Group) = If(L2Sums.ContainsKey(L2Group), L2Sums(L2Group), 0) + Balance
@@ -158,6 +161,15 @@ Public Class FormRDLBalanceSheet
                 Dim AccountName As String = row("AccountName").ToString
                 Select Case row("AccountLevel").ToString
                     Case "3"
+                        If row("AccountClassID").ToString = "80" Then
+                            ' The profit and loss account: its dated entries (the result carried over)
+                            ' and the year's result of the revenue and expense accounts up to the date.
+                            ' Its undated '2PL' row holds the whole year's result and is left out.
+                            Dim cmdPL As New OleDb.OleDbCommand("SELECT SUM(Debit - Credit) FROM AC" & row("AccountNumber").ToString & " WHERE TransDate <= ?", conn)
+                            cmdPL.Parameters.AddWithValue("@TransDate", BalanceDate)
+                            Dim PLPosted As Object = cmdPL.ExecuteScalar()
+                            row("Balance") = If(PLPosted Is DBNull.Value OrElse PLPosted Is Nothing, 0, CDbl(PLPosted)) + YearResult
+                        End If
                         Balance = CDbl(row("Balance"))
                     Case "2"
                         If L2Sums.ContainsKey(AccountName) Then Balance = L2Sums(AccountName)
@@ -195,10 +207,11 @@ Public Class FormRDLBalanceSheet
     End Function
 
     ''' <summary>
-    ''' Query of one side of the balance sheet at the current level, with or without zero balances.
+    ''' Query of one side of the balance sheet at the current level, with or without zero balances;
+''' strResultCondition adds the profit and loss account, which has no control accounts.
     ''' </summary>
-    Private Function BalanceSheetSQL(ByVal strClassCondition As String) As String
-        Dim strSQL As String = "SELECT * FROM AccountBalances" & ComputerUser() & " WHERE " & strClassCondition & " AND AccountLevel = '" & intLevel & "'"
+    Private Function BalanceSheetSQL(ByVal strClassCondition As String, Optional ByVal strResultCondition As String = "") As String
+        Dim strSQL As String = "SELECT * FROM AccountBalances" & ComputerUser() & " WHERE (" & strClassCondition & " AND AccountLevel = '" & intLevel & "'" & strResultCondition & ")"
         If ZeroValues Then strSQL = strSQL & " AND AccountBalance <> 0"
         Return strSQL & " ORDER BY RowIndex"
     End Function
@@ -250,7 +263,7 @@ Public Class FormRDLBalanceSheet
             RdlViewerBalance.SourceFile = strReportPath
             ' Parameters are "name=value" pairs joined by "&"; the names are those declared in the
             ' RDL files.
-            RdlViewerBalance.Parameters = "ConnectionString=" & strConnPW & "&BalanceDate=" & BalanceDate.ToString("d", ReportCulture) & "&DSAssets=" & BalanceSheetSQL("AccountClassID = '1'") & "&DSLiabilities=" & BalanceSheetSQL("(AccountClassID = '2' OR AccountClassID = '3')") & "&Level=" & strDSResult & "&AccSystem=" & strAccSystem
+            RdlViewerBalance.Parameters = "ConnectionString=" & strConnPW & "&BalanceDate=" & BalanceDate.ToString("d", ReportCulture) & "&DSAssets=" & BalanceSheetSQL("AccountClassID = '1'") & "&DSLiabilities=" & BalanceSheetSQL("(AccountClassID = '2' OR AccountClassID = '3')", " OR AccountClassID = '80'") & "&Level=" & strDSResult & "&AccSystem=" & strAccSystem
             RdlViewerBalance.ShowParameterPanel = False
             RdlViewerBalance.Refresh()
             RdlViewerBalance.Rebuild()

@@ -328,7 +328,8 @@ Public Class ViewTests
     End Sub
 
     ' J17: View > Balance sheet (toolbar Balance) shows the asset accounts against the liability and
-    ' equity accounts on the chosen date, by detail account or control account, and saves it.
+    ' equity accounts and the year's result on the chosen date, by detail account or control account,
+    ' and saves it; both sides balance.
     <Fact>
     Public Sub BalanceSheetIsShownByLevelAndSaved()
         Ui.Run(Sub()
@@ -343,7 +344,7 @@ Public Class ViewTests
                                                         r.CSVToolStripMenuItem.PerformClick()
                                                     End Sub)
                    Assert.Equal({"1000|Cash|Asset|700.00", "1100|Bank|Asset|200.00", "1200|Receivables|Receivable|250.50", "|||1,150.50",
-                                 "Liabilities and Equity", "2100|Payables|Payable|-80.00", "3000|Capital|Equity|-1,000.00", "|||-1,080.00"}, detail.Skip(4).ToArray())
+                                 "Liabilities and Equity", "2100|Payables|Payable|-80.00", "3000|Capital|Equity|-1,000.00", "9100|Profit and loss|P+L-Account|-70.50", "|||-1,150.50"}, detail.Skip(4).ToArray())
                    Assert.Contains("Control Accounts (Level 2)", level2)
                    Assert.Contains("|Current assets|Asset|1,150.50", level2)
                    Assert.Contains("Current liabilities,Liability,-80.00", File.ReadAllText(csv))
