@@ -547,7 +547,7 @@ Partial Class FormTransactions
         Me.LabelDebitBalance.AutoEllipsis = True
         resources.ApplyResources(Me.LabelDebitBalance, "LabelDebitBalance")
         Me.LabelDebitBalance.ForeColor = System.Drawing.SystemColors.ActiveCaption
-        Me.LabelDebitBalance.MaximumSize = New System.Drawing.Size(140, 13)
+        Me.LabelDebitBalance.MaximumSize = New System.Drawing.Size(140, 17)
         Me.LabelDebitBalance.Name = "LabelDebitBalance"
         HelpProvider1.SetShowHelp(Me.LabelDebitBalance, CType(resources.GetObject("LabelDebitBalance.ShowHelp"), Boolean))
         Me.ToolTip1.SetToolTip(Me.LabelDebitBalance, resources.GetString("LabelDebitBalance.ToolTip"))

@@ -546,7 +546,7 @@ Public Class ViewTests
     ' Rules of the balances (AccountBalances<user>, built by the balance sheet and the income
     ' statement for their date): a detail account has its ledger balance on that date, a level-2
     ' control account the sum of its group's detail accounts, a level-1 one the sum of its groups;
-    ' each report's footer is the sum of the rows shown.
+    ' each report's footer is the sum of the rows shown, and the balance sheet's sides balance.
     <Fact>
     Public Sub ControlAccountsSumTheirGroupsOnTheChosenDate()
         Ui.Run(Sub()
@@ -569,7 +569,7 @@ Public Class ViewTests
                                 "1|Revenues|-450.5;2|Sales revenues|-450.5;1|Expenses|380;2|Operating expenses|380", sheet)
                    Assert.Equal("1|Assets|1150.5;2|Current assets|1150.5;1|Liabilities|0;2|Current liabilities|0;1|Equity|-1000;2|Owner's equity|-1000;" &
                                 "1|Revenues|-450.5;2|Sales revenues|-450.5;1|Expenses|300;2|Operating expenses|300", income)
-                   Assert.Equal({"|||1,150.50", "|||-1,080.00", "||300.00", "||-450.50"}, footers.ToArray())
+                   Assert.Equal({"|||1,150.50", "|||-1,150.50", "||300.00", "||-450.50"}, footers.ToArray())
                End Sub)
     End Sub
 
