@@ -1,8 +1,8 @@
 ''' <summary>
 ''' Balance sheet as an RDL report: the balances of the asset accounts (AccountClassID '1') against
 ''' those of the liability and equity accounts ('2' and '3') and the profit and loss account ('80')
-''' on the chosen date, by detail account or by control account of level 2 or 1. CreateAccountBalancesTable builds the balances table that
-''' this report and FormRDLIncomeStatement read.
+''' on the chosen date, by detail account or by control account of level 2 or 1.
+''' CreateAccountBalancesTable builds the balances table that this report and FormRDLIncomeStatement read.
 ''' </summary>
 Public Class FormRDLBalanceSheet
     Dim strConnPW As String = Module1_DBInfo.strConnPW()
@@ -208,7 +208,7 @@ Public Class FormRDLBalanceSheet
 
     ''' <summary>
     ''' Query of one side of the balance sheet at the current level, with or without zero balances;
-''' strResultCondition adds the profit and loss account, which has no control accounts.
+    ''' strResultCondition adds the profit and loss account, which has no control accounts.
     ''' </summary>
     Private Function BalanceSheetSQL(ByVal strClassCondition As String, Optional ByVal strResultCondition As String = "") As String
         Dim strSQL As String = "SELECT * FROM AccountBalances" & ComputerUser() & " WHERE (" & strClassCondition & " AND AccountLevel = '" & intLevel & "'" & strResultCondition & ")"

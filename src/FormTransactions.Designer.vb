@@ -547,7 +547,7 @@ Partial Class FormTransactions
         Me.LabelDebitBalance.AutoEllipsis = True
         resources.ApplyResources(Me.LabelDebitBalance, "LabelDebitBalance")
         Me.LabelDebitBalance.ForeColor = System.Drawing.SystemColors.ActiveCaption
-        Me.LabelDebitBalance.MaximumSize = New System.Drawing.Size(140, 17)
+        Me.LabelDebitBalance.MaximumSize = New System.Drawing.Size(140, 17) ' 17, not 13: Mono draws no text in a 13 px label with its font
         Me.LabelDebitBalance.Name = "LabelDebitBalance"
         HelpProvider1.SetShowHelp(Me.LabelDebitBalance, CType(resources.GetObject("LabelDebitBalance.ShowHelp"), Boolean))
         Me.ToolTip1.SetToolTip(Me.LabelDebitBalance, resources.GetString("LabelDebitBalance.ToolTip"))

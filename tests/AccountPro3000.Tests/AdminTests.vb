@@ -325,7 +325,7 @@ Public Class AdminTests
 
     ''' <summary>Sum of Debit - Credit of the opening rows ('1OB') of an account in a system.</summary>
     Private Shared Function Opening(ByVal system As String, ByVal account As String) As Double
-        Dim t = ChartTests.Query(system, "SELECT SUM(Debit - Credit), COUNT(*) FROM AC" & account & " WHERE Tag = '1OB'")
+        Dim t = Query(system, "SELECT SUM(Debit - Credit), COUNT(*) FROM AC" & account & " WHERE Tag = '1OB'")
         Return If(IsDBNull(t.Rows(0)(0)), 0, CDbl(t.Rows(0)(0)))
     End Function
 
@@ -344,8 +344,8 @@ Public Class AdminTests
                    CarryOver(name, nextYear)
                    Assert.Contains("A system with this name already exists!", String.Join(" / ", Ui.Messages))
                    Assert.True(File.Exists(SystemFile(nextYear)), String.Join(" / ", Ui.Messages))
-                   Assert.Equal(New Date(Today.Year + 1, 1, 1), CDate(ChartTests.Query(nextYear, "SELECT PeriodStartDate FROM SystemInfo").Rows(0)(0)))
-                   Assert.Equal(nextYear, ChartTests.Query(name, "SELECT NextSystemName FROM SystemInfo WHERE ID = 1").Rows(0)(0).ToString)
+                   Assert.Equal(New Date(Today.Year + 1, 1, 1), CDate(Query(nextYear, "SELECT PeriodStartDate FROM SystemInfo").Rows(0)(0)))
+                   Assert.Equal(nextYear, Query(name, "SELECT NextSystemName FROM SystemInfo WHERE ID = 1").Rows(0)(0).ToString)
                    Assert.Equal(1000, Opening(nextYear, "1000"))
                    Assert.Equal(name, Forms.FORM_MAIN.LabelAccSystem.Text)
                    Post("1000", "3000", "250", day.AddDays(1), "More capital")
@@ -380,9 +380,9 @@ Public Class AdminTests
                    For Each a In expected
                        Assert.Equal(a.Value, Opening(name & "b", a.Key))
                    Next
-                   Assert.Equal(0, ChartTests.Query(name & "b", "SELECT * FROM AC4000").Rows.Count)
-                   Assert.Equal(0, ChartTests.Query(name & "b", "SELECT * FROM AC5100").Rows.Count)
-                   Assert.Equal(9, ChartTests.Query(name & "b", "SELECT * FROM JournalTable WHERE Tag = '1OB'").Rows.Count)
+                   Assert.Equal(0, Query(name & "b", "SELECT * FROM AC4000").Rows.Count)
+                   Assert.Equal(0, Query(name & "b", "SELECT * FROM AC5100").Rows.Count)
+                   Assert.Equal(9, Query(name & "b", "SELECT * FROM JournalTable WHERE Tag = '1OB'").Rows.Count)
                End Sub)
     End Sub
 
@@ -562,10 +562,10 @@ Public Class AdminTests
                    Forms.FORM_MAIN.GlobalSettingsToolStripMenuItem.PerformClick()
                    Assert.Equal(2, Ui.Messages.Count) ' the question and "Reset!", none for the reset without a choice
                    Assert.Contains("Reset!", Messages())
-                   Assert.Equal(0L, CLng(ChartTests.Query(name, "SELECT Posting FROM SystemInfo").Rows(0)(0)))
+                   Assert.Equal(0L, CLng(Query(name, "SELECT Posting FROM SystemInfo").Rows(0)(0)))
                    Assert.True(File.GetLastWriteTime(SystemFile(name)) > before)
                    Assert.False(File.Exists(SystemFile(name) & ".BAK"))
-                   Assert.Equal(name, ChartTests.Query(name, "SELECT SystemName FROM SystemInfo").Rows(0)(0).ToString)
+                   Assert.Equal(name, Query(name, "SELECT SystemName FROM SystemInfo").Rows(0)(0).ToString)
                    Assert.Equal("/opt/assets/AssetServer.exe", Settings.AssetServerProgramPath)
                End Sub)
         Settings.FAUseConfigSettingsPath = False
@@ -626,7 +626,7 @@ Public Class AdminTests
                    Assert.Contains("AccountBalances", Forms.DialogRDLDesignerHelp.TextBoxHelp.Text)
                    Forms.DialogRDLDesignerHelp.ButtonClose.PerformClick()
                    m.RDLEportDesignerToolStripMenuItem.PerformClick()
-                   Assert.Equal(0, ChartTests.Query(name, "SELECT * FROM AccountBalances").Rows.Count)
+                   Assert.Equal(0, Query(name, "SELECT * FROM AccountBalances").Rows.Count)
                    m.ToolStripButtonCalculator.PerformClick()
                    m.WwwaccountserverorgToolStripMenuItem.PerformClick()
                    m.ContactUsToolStripMenuItem.PerformClick()

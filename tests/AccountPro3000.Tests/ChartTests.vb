@@ -2,18 +2,6 @@ Imports AccountPro3000
 
 Public Class ChartTests
 
-    ''' <summary>Rows of a query on a system's database file.</summary>
-    Friend Shared Function Query(ByVal system As String, ByVal sql As String) As DataTable
-        Dim t As New DataTable
-        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & SystemFile(system) & ";Version=3")
-            cn.Open()
-            Using da As New Mono.Data.Sqlite.SqliteDataAdapter(sql, cn)
-                da.Fill(t)
-            End Using
-        End Using
-        Return t
-    End Function
-
     ''' <summary>Opens Structure > Chart of accounts (toolbar Chart), runs body in it and closes it with Close.</summary>
     Private Shared Sub InChart(ByVal body As Action(Of DialogChartDefinition))
         Dim failure As Exception = Nothing

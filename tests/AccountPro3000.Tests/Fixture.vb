@@ -62,6 +62,23 @@ Friend Module Fixture
         Return Path.Combine(Ui.DataFolder, name & ".mdb")
     End Function
 
+    ''' <summary>Rows of a query on a system's database file.</summary>
+    Public Function Query(ByVal system As String, ByVal sql As String) As DataTable
+        Dim t As New DataTable
+        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & SystemFile(system) & ";Version=3")
+            cn.Open()
+            Using da As New Mono.Data.Sqlite.SqliteDataAdapter(sql, cn)
+                da.Fill(t)
+            End Using
+        End Using
+        Return t
+    End Function
+
+    ''' <summary>Index of the first grid row whose cell in column col shows text.</summary>
+    Public Function RowOf(ByVal g As DataGridView, ByVal col As Integer, ByVal text As String) As Integer
+        Return g.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(col).Value) = text).Index
+    End Function
+
     ''' <summary>
     ''' The chart DefineChart makes (number, name, level 1/2/3, class button), top to bottom:
     ''' level-1 and level-2 groups on top of each class 1-5 and the detail accounts

@@ -35,7 +35,7 @@ Public Class MyReportsTests
         d.ListBox1.SelectedItem = Report
         d.DateTimePicker1.Value = day
         d.ButtonReport.PerformClick()
-        Return ChartTests.Query("MyReports", "SELECT AccountNumber, Balance FROM DataMatrix").Rows.Cast(Of DataRow).ToDictionary(Function(r) r(0).ToString, Function(r) CDbl(r(1)))
+        Return Query("MyReports", "SELECT AccountNumber, Balance FROM DataMatrix").Rows.Cast(Of DataRow).ToDictionary(Function(r) r(0).ToString, Function(r) CDbl(r(1)))
     End Function
 
     ' J29: with the client directory created, My reports lists the report of MyReports.mdb; Add keeps
@@ -57,11 +57,11 @@ Public Class MyReportsTests
                    WithMyReports(Sub(d)
                                      listed.AddRange(d.ListBoxAllReports.Items.Cast(Of String))
                                      Assign(d, d.ListBoxAllReports, d.ButtonAdd)
-                                     added = ChartTests.Query("SystemMetaData", assigned)
+                                     added = Query("SystemMetaData", assigned)
                                      balances = RunReport(d, day)
-                                     info = ChartTests.Query("MyReports", "SELECT PeriodStartDate, ReportDate FROM REPORTINFO")
+                                     info = Query("MyReports", "SELECT PeriodStartDate, ReportDate FROM REPORTINFO")
                                      Assign(d, d.ListBoxSystemReports, d.ButtonRemove)
-                                     removed = ChartTests.Query("SystemMetaData", assigned)
+                                     removed = Query("SystemMetaData", assigned)
                                  End Sub)
                    Assert.Equal({Report}, listed)
                    Assert.Equal(Report, added.Rows(0)(0).ToString)
@@ -92,7 +92,7 @@ Public Class MyReportsTests
                                      before = RunReport(d, day.AddDays(-1))
                                      first = RunReport(d, day)
                                      both = RunReport(d, day.AddDays(10))
-                                     balances1 = ChartTests.Query("MyReports", "SELECT [1000], [5000] FROM BALANCES1")
+                                     balances1 = Query("MyReports", "SELECT [1000], [5000] FROM BALANCES1")
                                  End Sub)
                    Assert.All(before.Values, Sub(v) Assert.Equal(0.0, v))
                    Assert.Equal({1500.0, 0.0}, {first("1000"), first("5000")})

@@ -3,20 +3,12 @@ Imports System.Reflection
 
 Public Class TransactionTests
 
-    Private Shared Function Query(ByVal system As String, ByVal sql As String) As DataTable
-        Return ChartTests.Query(system, sql)
-    End Function
-
     ''' <summary>A mouse click on a grid cell: the cell becomes current, then CellClick and Click.</summary>
     Private Shared Sub ClickCell(ByVal g As DataGridView, ByVal row As Integer, ByVal col As Integer)
         g.CurrentCell = g.Rows(row).Cells(col)
         GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New DataGridViewCellEventArgs(col, row)})
         ClickOn(g)
     End Sub
-
-    Private Shared Function RowOf(ByVal g As DataGridView, ByVal col As Integer, ByVal text As String) As Integer
-        Return g.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells(col).Value.ToString = text).Index
-    End Function
 
     ''' <summary>Transactions > Enter, act on the open form, then close it (answers OK).</summary>
     Private Shared Sub InTransactions(ByVal act As Action(Of FormTransactions))

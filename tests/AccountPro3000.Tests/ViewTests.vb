@@ -62,10 +62,6 @@ Public Class ViewTests
         GetType(DataGridView).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, New Object() {New DataGridViewCellEventArgs(col, row)})
     End Sub
 
-    Private Shared Function RowOf(ByVal g As DataGridView, ByVal col As Integer, ByVal text As String) As Integer
-        Return g.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(col).Value) = text).Index
-    End Function
-
     Private Shared Function TempFile(ByVal name As String) As String
         Return Path.Combine(Path.GetTempPath(), NewName(name))
     End Function
@@ -249,7 +245,7 @@ Public Class ViewTests
                    Assert.True(searchWidth > 0)
                    Assert.Contains("|Capital paid in|O|3000|1,000.00||1,000.00|1|", sheet(0))
                    Assert.Equal("Account: 5100 Name:  Rent", info)
-                   Dim memo = ChartTests.Query(name, "SELECT j.Memo, j.MemoText, a.Memorandum FROM JournalTable j, AC1000 a WHERE j.JournalDataID = 1 AND a.JournalDataID = 1").Rows(0)
+                   Dim memo = Query(name, "SELECT j.Memo, j.MemoText, a.Memorandum FROM JournalTable j, AC1000 a WHERE j.JournalDataID = 1 AND a.JournalDataID = 1").Rows(0)
                    Assert.Equal({"O", "paid in cash", "O"}, memo.ItemArray.Select(Function(v) CStr(v)).ToArray())
                    Dim saved As String = File.ReadAllText(csv)
                    Assert.Contains("Account: 1200 Receivables", saved)
@@ -348,7 +344,7 @@ Public Class ViewTests
                    Assert.Contains("Control Accounts (Level 2)", level2)
                    Assert.Contains("|Current assets|Asset|1,150.50", level2)
                    Assert.Contains("Current liabilities,Liability,-80.00", File.ReadAllText(csv))
-                   Assert.Equal(14, ChartTests.Query(name, "SELECT * FROM AccountBalances" & ComputerUser() & " WHERE AccountLevel = '3' AND AccountNumber <> ''").Rows.Count)
+                   Assert.Equal(14, Query(name, "SELECT * FROM AccountBalances" & ComputerUser() & " WHERE AccountLevel = '3' AND AccountNumber <> ''").Rows.Count)
                End Sub)
     End Sub
 
@@ -515,7 +511,7 @@ Public Class ViewTests
         Ui.Run(Sub()
                    Dim name As String = Books("Run")
                    Dim sheets As New List(Of String)
-                   Dim table = Function() String.Join(";", ChartTests.Query(name, "SELECT Description, Debit, Credit, Balance FROM tempAcc" & ComputerUser() & " ORDER BY AutoID").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)))
+                   Dim table = Function() String.Join(";", Query(name, "SELECT Description, Debit, Credit, Balance FROM tempAcc" & ComputerUser() & " ORDER BY AutoID").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)))
                    Ui.OnDialog = Function(f As Form)
                                      If TypeOf f Is DialogSelectAccountToView Then
                                          Dim d = CType(f, DialogSelectAccountToView)
@@ -551,7 +547,7 @@ Public Class ViewTests
     Public Sub ControlAccountsSumTheirGroupsOnTheChosenDate()
         Ui.Run(Sub()
                    Dim name As String = Books("Lev")
-                   Dim balances = Function() String.Join(";", ChartTests.Query(name, "SELECT AccountLevel, AccountName, AccountBalance FROM AccountBalances" & ComputerUser() & " WHERE AccountLevel IN ('1', '2') ORDER BY RowIndex").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)))
+                   Dim balances = Function() String.Join(";", Query(name, "SELECT AccountLevel, AccountName, AccountBalance FROM AccountBalances" & ComputerUser() & " WHERE AccountLevel IN ('1', '2') ORDER BY RowIndex").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)))
                    Dim sheet As String = "", income As String = "", footers As New List(Of String)
                    InForm(Of FormRDLBalanceSheet)(Forms.FORM_MAIN.ToolStripButtonBalance, "",
                                                     Sub(r)
@@ -585,7 +581,7 @@ Public Class ViewTests
                    InForm(Of FormRDLAccountSums)(Forms.FORM_MAIN.SumsAndBalancesToolStripMenuItem, "",
                                                    Sub(r)
                                                        footers.Add(Shown(r.RdlViewerSums).Last())
-                                                       bank = String.Join("|", ChartTests.Query(name, "SELECT Debit, Credit, Balance FROM AccountSums" & ComputerUser() & " WHERE AccountNumber = '1100'").Rows(0).ItemArray)
+                                                       bank = String.Join("|", Query(name, "SELECT Debit, Credit, Balance FROM AccountSums" & ComputerUser() & " WHERE AccountNumber = '1100'").Rows(0).ItemArray)
                                                        r.DateTimePickerSums.Value = #2/28/2026#
                                                        r.ToolStripButtonRefresh.PerformClick()
                                                        footers.Add(Shown(r.RdlViewerSums).Last())
