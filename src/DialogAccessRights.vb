@@ -75,12 +75,6 @@ Public Class DialogAccessRights
             Exit Sub
         End If
 
-        Dim blnSettingsReadable As Boolean = True
-        Try
-            Directory.GetAccessControl(strFolder)
-        Catch ex As Exception
-            blnSettingsReadable = False
-        End Try
         Dim blnWritable As Boolean = FolderWritable(strFolder)
 
         Dim strChange As String
@@ -98,19 +92,10 @@ Public Class DialogAccessRights
             LabelRights.ForeColor = Color.DarkOrange
             If blnGerman Then
                 LabelRights.Text = "Schreiben im Datenverzeichnis ist möglich, die Sicherheitseinstellungen bestätigen aber keinen Vollzugriff für Sie."
-                If blnSettingsReadable = False Then
-                    TextBoxInfo.Text = "Die Sicherheitseinstellungen des Verzeichnisses können auf diesem System nicht gelesen werden. Schalten Sie die Option 'Zugriffsrechte beim Start prüfen' aus, damit die Prüfung beim Start und beim Anlegen eines Systems nicht scheitert."
-                Else
-                    TextBoxInfo.Text = strChange
-                End If
             Else
                 LabelRights.Text = "Writing to the data folder works, but the security settings do not confirm full control for you."
-                If blnSettingsReadable = False Then
-                    TextBoxInfo.Text = "The folder's security settings cannot be read on this system. Switch off the option 'Check access rights at start' so the check at start and when creating a system does not fail."
-                Else
-                    TextBoxInfo.Text = strChange
-                End If
             End If
+            TextBoxInfo.Text = strChange
         Else
             LabelRights.ForeColor = Color.Firebrick
             If blnGerman Then
@@ -126,7 +111,7 @@ Public Class DialogAccessRights
     ''' <summary>
     ''' Creates and deletes a small file in the folder; True when both work.
     ''' </summary>
-    Private Function FolderWritable(ByVal strFolder As String) As Boolean
+    Friend Shared Function FolderWritable(ByVal strFolder As String) As Boolean
         Dim strTestFile As String = strFolder & "\~AccessCheck" & ComputerUser() & ".tmp"
         Try
             File.WriteAllText(strTestFile, String.Empty)

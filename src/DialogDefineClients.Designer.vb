@@ -519,8 +519,8 @@ Partial Class DialogDefineClients
         '
         'ClientSystemsBindingSource
         '
-        Me.ClientSystemsBindingSource.DataMember = "Beziehung1"
         Me.ClientSystemsBindingSource.DataSource = Me.ClientsBindingSource
+        Me.ClientSystemsBindingSource.DataMember = "Beziehung1" ' after DataSource: Mono drops a DataMember set before a BindingSource as DataSource
         '
         'Label1
         '

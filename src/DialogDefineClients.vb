@@ -342,6 +342,7 @@ Public Class DialogDefineClients
 
         Try
             Me.ClientsBindingSource.AddNew()
+            Me.ClientsBindingSource.MoveLast() ' Mono's AddNew does not move to the new row
 
         Catch ex As Exception
             Me.ClientsBindingSource.CancelEdit()
@@ -759,6 +760,7 @@ Public Class DialogDefineClients
             MsgBox(strMessageBoxText_02, MsgBoxStyle.Exclamation, "AccountServer")
             Me.ClientsBindingSource.CancelEdit()
             Me.ClientsBindingSource.AddNew()
+            Me.ClientsBindingSource.MoveLast() ' Mono's AddNew does not move to the new row
             ClientNumberTextBox.ReadOnly = False
             Call LabelClientsRefresh()
             e.Cancel = True
@@ -772,6 +774,7 @@ Public Class DialogDefineClients
                 MsgBox(strMessageBoxText_01, MsgBoxStyle.Exclamation, "AccountServer")
                 Me.ClientsBindingSource.CancelEdit()
                 Me.ClientsBindingSource.AddNew()
+                Me.ClientsBindingSource.MoveLast() ' Mono's AddNew does not move to the new row
                 ClientNumberTextBox.ReadOnly = False
                 Call LabelClientsRefresh()
                 e.Cancel = True

@@ -60,6 +60,7 @@ Public Class DialogSelectAccSystem
         End Try
 
         TextBoxSelectedDirectory.Text = My.Settings.SelectedDBPath
+        If FORM_MAIN.AuditorMode Then SetAuditorMode() ' Mono raises no Activated without a window manager
 
     End Sub
 

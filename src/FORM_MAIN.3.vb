@@ -152,8 +152,16 @@ Partial Public Class FORM_MAIN
 
   Private Function App_PrevInstance() As Boolean
     'Stellt fest ob Applikation schon ausgeführt/(oder besser oft geöffnet) wird
-    If UBound(Process.GetProcessesByName _
-    (Process.GetCurrentProcess.ProcessName)) > 0 Then
+    Dim intCopies As Integer = UBound(Process.GetProcessesByName _
+    (Process.GetCurrentProcess.ProcessName))
+    ' Mono lists the other copies as "mono-sgen"; their command line names the program
+    For Each p As Process In Process.GetProcessesByName("mono-sgen")
+      Try
+        If IO.File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(IO.Path.GetFileName(Application.ExecutablePath)) Then intCopies += 1
+      Catch ex As Exception
+      End Try
+    Next
+    If intCopies > 0 Then
       Return True
     Else
       Return False
@@ -297,6 +305,8 @@ Partial Public Class FORM_MAIN
       Return False
 
     Catch ex As Exception
+      ' Mono cannot read the access rules: there the folder must be writable
+      If TypeOf ex Is NotSupportedException Then Return DialogAccessRights.FolderWritable(My.Settings.SelectedDBPath)
     End Try
   End Function
 

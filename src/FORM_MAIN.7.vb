@@ -313,7 +313,9 @@ Partial Public Class FORM_MAIN
         ' file menu
         resources.ApplyResources(DateiToolStripMenuItem, "DateiToolStripMenuItem")
 
+        resources.ApplyResources(ClientsToolStripMenuItem, "ClientsToolStripMenuItem")
         resources.ApplyResources(ÖffnenToolStripMenuItem, "ÖffnenToolStripMenuItem")
+        resources.ApplyResources(CreateToolStripMenuItem, "CreateToolStripMenuItem")
         resources.ApplyResources(BackupToolStripMenuItem, "BackupToolStripMenuItem")
         resources.ApplyResources(BackUpFolderToolStripMenuItem, "BackUpFolderToolStripMenuItem")
         resources.ApplyResources(BackupCurrentAccountingSystemToolStripMenuItem, "BackupCurrentAccountingSystemToolStripMenuItem")
@@ -383,6 +385,7 @@ Partial Public Class FORM_MAIN
 
         'report settings menu
         resources.ApplyResources(GlobalSettingsToolStripMenuItem, "GlobalSettingsToolStripMenuItem")
+        resources.ApplyResources(ResetOptionsToolStripMenuItem, "ResetOptionsToolStripMenuItem")
         resources.ApplyResources(GUIToolStripMenuItem, "GUIToolStripMenuItem")
         resources.ApplyResources(ReportHeaderToolStripMenuItem, "ReportHeaderToolStripMenuItem")
         resources.ApplyResources(ClientNameToolStripMenuItem, "ClientNameToolStripMenuItem")
@@ -406,6 +409,7 @@ Partial Public Class FORM_MAIN
         resources.ApplyResources(ReportsToolStripMenuItem, "ReportsToolStripMenuItem")
         resources.ApplyResources(ReportLanguageToolStripMenuItem1, "ReportLanguageToolStripMenuItem1")
         resources.ApplyResources(RDLEportDesignerToolStripMenuItem, "RDLEportDesignerToolStripMenuItem")
+        resources.ApplyResources(HelpToolStripMenuItem1, "HelpToolStripMenuItem1")
 
         ' help
         resources.ApplyResources(HelpToolStripMenuItem, "HelpToolStripMenuItem")

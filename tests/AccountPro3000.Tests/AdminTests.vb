@@ -37,6 +37,7 @@ Public Class AdminTests
                           End If
                           If TypeOf f Is DialogSelectAccSystem Then
                               Dim s = CType(f, DialogSelectAccSystem)
+                              NewSystemOffered = s.ButtonNewSystem.Enabled
                               If system IsNot Nothing Then s.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text.Trim() = system).Selected = True
                               s.ButtonOpen.PerformClick()
                               Return True
@@ -47,6 +48,9 @@ Public Class AdminTests
         Ui.Pump(500)
         Ui.OnDialog = Nothing
     End Sub
+
+    ''' <summary>Whether the system dialog Start answered offered New... (the auditor's does not).</summary>
+    Private Shared NewSystemOffered As Boolean
 
     ''' <summary>Answers the next modal dialog of type T with the given action.</summary>
     Private Shared Sub Answer(Of T As Form)(ByVal act As Action(Of T))
@@ -215,8 +219,8 @@ Public Class AdminTests
         End Try
     End Sub
 
-    ' Password rules: the auditor password opens the read-only auditor mode; it does not open the
-    ' password settings; "No" there removes both passwords.
+    ' Password rules: the auditor password opens the read-only auditor mode, whose system dialog
+    ' offers no New...; it does not open the password settings; "No" there removes both passwords.
     <Fact>
     Public Sub PasswordRules()
         Dim name As String = NewName("Audit")
@@ -248,6 +252,7 @@ Public Class AdminTests
                        AsProgramUser()
                        Start(name, "pruefer")
                        Assert.True(Forms.FORM_MAIN.AuditorMode)
+                       Assert.False(NewSystemOffered)
                        Assert.True(Forms.FORM_MAIN.AuditorModeLabel.Visible)
                        Assert.False(Forms.FORM_MAIN.TransactionsToolStripMenuItem.Visible)
                        Assert.False(Forms.FORM_MAIN.PasswordOptionsToolStripMenuItem.Visible)
@@ -256,6 +261,7 @@ Public Class AdminTests
                        AsProgramUser()
                        Start(name, "geheim")
                        Assert.False(Forms.FORM_MAIN.AuditorMode)
+                       Assert.True(NewSystemOffered)
                        Assert.True(Forms.FORM_MAIN.TransactionsToolStripMenuItem.Visible)
                        Dim optionsShown As Boolean = False
                        Ui.OnDialog = Function(f As Form)
@@ -427,13 +433,42 @@ Public Class AdminTests
                    Forms.FORM_MAIN.FolderForAccountingDataToolStripMenuItem.PerformClick()
                    Assert.Contains(Forms.FORM_MAIN.rm.GetString("String12"), Messages())
                    Assert.Equal(Plain(Ui.DataFolder), Plain(Settings.SelectedDBPath))
-                   Assert.StartsWith("Writing to the data folder works", rights)
+                   Assert.StartsWith("You have the rights needed", rights)
                    Assert.Equal(second, Forms.FORM_MAIN.LabelAccSystem.Text)
                End Sub)
     End Sub
 
+    ' Access check on (Options > Global settings): a writable data folder lets File > New create a
+    ' system; a folder that cannot be written is refused with the check's message.
+    <Fact>
+    Public Sub AccessCheckDecidesByWhetherTheFolderCanBeWritten()
+        Dim name As String = NewName("Rights")
+        Ui.Run(Sub()
+                   AsProgramUser()
+                   StartWithSystem(name)
+                   Settings.DataAccessCheck = True
+                   Try
+                       For Each folder In {Ui.DataFolder, Path.Combine(Ui.DataFolder, "Missing")}
+                           Settings.SelectedDBPath = folder
+                           Answer(Of DialogNewSystem)(Sub(d)
+                                                          d.TextBoxSystemName.Text = name & "b"
+                                                          d.ButtonCreate.PerformClick()
+                                                          If d.Visible Then d.Close()
+                                                      End Sub)
+                           Forms.FORM_MAIN.ClientsToolStripMenuItem.PerformClick() ' File > New accounting system
+                       Next
+                   Finally
+                       Settings.DataAccessCheck = False
+                       Settings.SelectedDBPath = Ui.DataFolder
+                   End Try
+                   Assert.True(File.Exists(SystemFile(name & "b")), Messages())
+                   Assert.Equal(1, Ui.Messages.Where(Function(m) m.Contains("are not sufficient!")).Count)
+               End Sub)
+    End Sub
+
     ' J4: File > Clients > Create makes the client directory; a client defined there (after a save
-    ' without a name) gets the system and becomes the default client.
+    ' without a name) gets the system, which its grid lists and removes (and is given again); a
+    ' second client is added beside it; the first becomes the default client.
     <Fact>
     Public Sub ClientsAreDefinedAndGetTheirSystems()
         Dim name As String = NewName("Client")
@@ -444,6 +479,7 @@ Public Class AdminTests
                    StartWithSystem(name)
                    Forms.FORM_MAIN.CreateToolStripMenuItem.PerformClick()
                    Assert.True(File.Exists(meta), Messages())
+                   Dim listed As String = "", removed As Integer = -1, shown As Integer
                    Answer(Of DialogDefineClients)(Sub(d)
                                                       d.ButtonAddNew.PerformClick()
                                                       TypeInto(d.ClientNumberTextBox, "7")
@@ -455,21 +491,41 @@ Public Class AdminTests
                                                       d.TabControl1.SelectedIndex = 1
                                                       d.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text.Trim() = name).Selected = True
                                                       d.ButtonAdd.PerformClick()
+                                                      Dim g = d.ClientSystemsDataGridView
+                                                      listed = String.Join(",", g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(3).Value)))
+                                                      g.CurrentCell = g.Rows(0).Cells(3)
+                                                      GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+                                                      d.ButtonRemove.PerformClick()
+                                                      removed = g.Rows.Count
+                                                      ClickOn(d.ListView1)
+                                                      d.ButtonAdd.PerformClick()
                                                       d.TabControl1.SelectedIndex = 0
+                                                      d.ButtonAddNew.PerformClick()
+                                                      TypeInto(d.ClientNumberTextBox, "8")
+                                                      TypeInto(d.ClientNameTextBox, "Nordic Bakery")
+                                                      d.ButtonSave.Focus()
+                                                      d.ButtonSave.PerformClick()
+                                                      shown = d.ClientsBindingSource.Count
                                                       d.ButtonClose.PerformClick()
                                                   End Sub)
                    Forms.FORM_MAIN.DefineClientsToolStripMenuItem.PerformClick()
                    Assert.Contains("Please enter a client name!", Messages())
                    Assert.Contains("Client 7 saved!", Messages())
-                   Dim t As New DataTable
-                   Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & meta & ";Version=3")
-                       cn.Open()
-                       Using da As New Mono.Data.Sqlite.SqliteDataAdapter("SELECT ClientNumber, ClientName, SystemName FROM ClientSystems", cn)
-                           da.Fill(t)
-                       End Using
-                   End Using
-                   Assert.Equal(1, t.Rows.Count)
-                   Assert.Equal("7 Muster " & name, t.Rows(0)(0).ToString & " " & t.Rows(0)(1).ToString & " " & t.Rows(0)(2).ToString)
+                   Assert.Equal(name, listed)
+                   Assert.Equal(0, removed)
+                   Assert.Equal(2, shown)
+                   Dim rows = Function(sql As String)
+                                  Dim t As New DataTable
+                                  Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & meta & ";Version=3")
+                                      cn.Open()
+                                      Using da As New Mono.Data.Sqlite.SqliteDataAdapter(sql, cn)
+                                          da.Fill(t)
+                                      End Using
+                                  End Using
+                                  Return String.Join(",", t.Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString))
+                              End Function
+                   Assert.Equal("7 Muster " & name, rows("SELECT ClientNumber || ' ' || ClientName || ' ' || SystemName FROM ClientSystems"))
+                   Assert.Equal("7 Muster,8 Nordic Bakery", rows("SELECT ClientNumber || ' ' || ClientName FROM Clients ORDER BY ClientNumber"))
                    Answer(Of DialogSelectAccSystem)(Sub(d)
                                                         d.ClientNameComboBox.SelectedIndex = d.ClientNameComboBox.FindStringExact("Muster")
                                                         d.TabControl1.SelectedIndex = 0
@@ -572,6 +628,11 @@ Public Class AdminTests
         Settings.AssetServerProgramPath = ""
     End Sub
 
+    ''' <summary>File > New, File > Clients > Create, the report designer's Help and Reset options.</summary>
+    Private Shared Function Items(ByVal m As FORM_MAIN) As String
+        Return String.Join("|", {m.ClientsToolStripMenuItem, m.CreateToolStripMenuItem, m.HelpToolStripMenuItem1, m.ResetOptionsToolStripMenuItem}.Select(Function(i) i.Text))
+    End Function
+
     ' J30: the screens switch to German and back, the report language, report header and colour
     ' scheme change, and the clock shows the date.
     <Fact>
@@ -584,6 +645,7 @@ Public Class AdminTests
                    Try
                        m.GermanToolStripMenuItem.PerformClick()
                        Assert.Equal("&Datei", m.DateiToolStripMenuItem.Text)
+                       Assert.Equal("&Neue Buchhaltung...|Mandantenverzeichnis &anlegen|&Hilfe|Optionen zurücksetzen", Items(m))
                        Assert.StartsWith("Geschäftsjahr", m.LabelPeriod.Text)
                        Assert.Equal("de", Settings.Language)
                        m.GermanToolStripMenuItem1.PerformClick()
@@ -603,6 +665,7 @@ Public Class AdminTests
                        Settings.LabelForeColor = Color.DarkSlateBlue
                    End Try
                    Assert.Equal("&File", m.DateiToolStripMenuItem.Text)
+                   Assert.Equal("&New accounting system...|&Create client directory|&Help|Reset options", Items(m))
                    Assert.Equal("Report Language: EN", m.ReportLanguageLabel.Text)
                    Assert.True(Settings.ReportHeaderClient)
                End Sub)

@@ -148,6 +148,29 @@ Public Class ChartTests
                End Sub)
     End Sub
 
+    ' Standard column widths: the other columns get their standard widths and the name column the
+    ' rest of the grid, the same from the widths the dialog opens with and from a widened column.
+    <Fact>
+    Public Sub StandardColumnWidthsLeaveTheNameColumnReadable()
+        Ui.Run(Sub()
+                   StartWithSystem(NewName("Widths"))
+                   Dim fromStart As Integer, fromWide As Integer, others As String = ""
+                   InChart(Sub(d)
+                               Dim link = d.LinkLabelColumnWidth
+                               Dim click = Sub() GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(link, New Object() {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+                               click()
+                               fromStart = d.DataGridViewTextBoxColumn4.Width
+                               d.DataGridViewTextBoxColumn3.Width = 400
+                               click()
+                               fromWide = d.DataGridViewTextBoxColumn4.Width
+                               others = String.Join(",", {d.DataGridViewTextBoxColumn2, d.DataGridViewTextBoxColumn3, d.Level, d.DataGridViewTextBoxColumn6, d.DataGridViewTextBoxColumn7}.Select(Function(c) c.Width))
+                           End Sub)
+                   Assert.Equal("45,90,45,80,110", others)
+                   Assert.True(fromStart > 150, fromStart.ToString)
+                   Assert.Equal(fromStart, fromWide)
+               End Sub)
+    End Sub
+
     ' J6: Structure > Chart of accounts report shows the detail accounts with their classes and groups.
     <Fact>
     Public Sub ChartReportListsTheAccounts()
