@@ -898,7 +898,13 @@ Namespace Global.ReportStandIn
                     If row.DefaultCellStyle.Font IsNot Nothing Then row.DefaultCellStyle.Font = New Drawing.Font(f, Drawing.FontStyle.Bold)
                 Next
                 For Each col As DataGridViewColumn In grid.Columns
-                    col.AutoSizeMode = If(fillWidth, DataGridViewAutoSizeColumnMode.Fill, DataGridViewAutoSizeColumnMode.AllCells)
+                    col.MinimumWidth = 5 ' the framework's default
+                    col.AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
+                    If fillWidth Then
+                        ' a filled column keeps the width its content needs; beyond that the grid scrolls sideways
+                        col.MinimumWidth = col.Width
+                        col.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+                    End If
                 Next
             Next
         End Sub

@@ -4,7 +4,7 @@
 ' RefreshReport reads LocalReport.ReportPath, takes the rows of the data sources the program
 ' added (DataTable or BindingSource, matched to the file's data sets by name) and the parameters
 ' set with SetParameters, and shows them plainly (stubs/ReportStandIn.vb). Its small toolbar
-' exports the shown rows to a file. PrintDialog returns without printing.
+' exports the shown rows to a file. PrintDialog shows the print dialog and prints as RdlViewer does.
 
 Namespace Global.Microsoft.Reporting.WinForms
 
@@ -149,9 +149,16 @@ Namespace Global.Microsoft.Reporting.WinForms
             Return True
         End Function
 
-        ''' <summary>No printer is driven by this stand-in: returns Cancel without printing.</summary>
+        ''' <summary>Shows the print dialog; on OK prints the shown report with its document.</summary>
         Public Function PrintDialog() As DialogResult
-            Return DialogResult.Cancel
+            If rendered Is Nothing Then Return DialogResult.Cancel
+            Using doc As New System.Drawing.Printing.PrintDocument, dialog As New System.Windows.Forms.PrintDialog
+                doc.DocumentName = LocalReport.DisplayName
+                dialog.Document = doc
+                Dim result As DialogResult = dialog.ShowDialog
+                If result = DialogResult.OK Then Global.ReportStandIn.ReportEngine.PrintReport(rendered, doc)
+                Return result
+            End Using
         End Function
 
         Private Sub ExportClick(sender As Object, e As EventArgs)
