@@ -472,7 +472,7 @@ Public Class AdminTests
     <Fact>
     Public Sub ClientsAreDefinedAndGetTheirSystems()
         Dim name As String = NewName("Client")
-        Dim meta As String = Path.Combine(Ui.DataFolder, "SystemMetaData.mdb")
+        Dim meta As String = SystemFile("SystemMetaData")
         Ui.Run(Sub()
                    AsProgramUser()
                    If File.Exists(meta) Then File.Delete(meta) ' a folder without client directory yet
@@ -514,16 +514,7 @@ Public Class AdminTests
                    Assert.Equal(name, listed)
                    Assert.Equal(0, removed)
                    Assert.Equal(2, shown)
-                   Dim rows = Function(sql As String)
-                                  Dim t As New DataTable
-                                  Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & meta & ";Version=3")
-                                      cn.Open()
-                                      Using da As New Mono.Data.Sqlite.SqliteDataAdapter(sql, cn)
-                                          da.Fill(t)
-                                      End Using
-                                  End Using
-                                  Return String.Join(",", t.Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString))
-                              End Function
+                   Dim rows = Function(sql As String) String.Join(",", Query("SystemMetaData", sql).Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString))
                    Assert.Equal("7 Muster " & name, rows("SELECT ClientNumber || ' ' || ClientName || ' ' || SystemName FROM ClientSystems"))
                    Assert.Equal("7 Muster,8 Nordic Bakery", rows("SELECT ClientNumber || ' ' || ClientName FROM Clients ORDER BY ClientNumber"))
                    Answer(Of DialogSelectAccSystem)(Sub(d)
