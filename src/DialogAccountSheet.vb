@@ -116,10 +116,10 @@ Public Class DialogAccountSheet
         Dim PeriodInfo As String = String.Empty
         Dim FCInfo As String = String.Empty
         Dim strHeadlin As String
-        ' Only "en" and "en-EN" get English text; any other code, "en-US" included, falls to the
-        ' German Case Else.
+        ' Only "en", "en-EN" and "en-US" get English text; any other code falls to the German
+        ' Case Else.
         Select Case FORM_MAIN.CurrentLanguage
-            Case "en", "en-EN"
+            Case "en", "en-EN", "en-US"
 
                 strHeadlin = "Account: " & strAccount & " " & strName
 
@@ -755,9 +755,8 @@ Public Class DialogAccountSheet
 
             Try
                 ' One row above the first match is scrolled to the top, so a match in row 5 puts
-                ' row 4 first. A match in row 0 gives -1, which throws, is caught, and leaves the
-                ' scroll position unchanged.
-                AccountSheetTempDataGridView.FirstDisplayedScrollingRowIndex = SearchValue - 1
+                ' row 4 first. A match in row 0 puts row 0 first.
+                AccountSheetTempDataGridView.FirstDisplayedScrollingRowIndex = Math.Max(SearchValue - 1, 0)
 
             Catch ex As Exception
             End Try
@@ -790,7 +789,7 @@ Public Class DialogAccountSheet
 
     ''' <summary>
     ''' Any edit re-arms the button for a new search without resetting the selection mode. Only the
-    ''' exact codes "en" and "de" match here; any other code gets "Search".
+    ''' exact codes "en", "de" and "de-DE" match here; any other code gets "Search".
     ''' </summary>
     Private Sub TextBoxSearchString_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxSearchString.TextChanged
         '-----------------------------------------------------------------
@@ -800,7 +799,7 @@ Public Class DialogAccountSheet
         Select Case FORM_MAIN.CurrentLanguage
             Case "en"
                 ButtonSearch.Text = "Search"
-            Case "de"
+            Case "de", "de-DE"
                 ButtonSearch.Text = "Suchen"
             Case Else
                 ButtonSearch.Text = "Search"
@@ -883,6 +882,10 @@ Public Class DialogAccountSheet
         ' set variable to check if the sheet entrie can begin storned
         ' get Journal-ID, account type and Date of Transaction
         '----------------------------------------------------------------
+        If AccountSheetTempDataGridView.CurrentRow Is Nothing Then
+            MsgBox(S2, MsgBoxStyle.Information)
+            Exit Sub
+        End If
         Dim ReasonField As String = AccountSheetTempDataGridView.CurrentRow.Cells(2).Value.ToString
         ' A memo marker of "X" means the entry was already reversed or is itself a reversal, and
         ' "-" means it was deleted. Both are refused before the journal is queried.
@@ -895,8 +898,9 @@ Public Class DialogAccountSheet
             Exit Sub
         End If
         ' LabelNumber holds the JournalDataID of the row last clicked. It is empty after Load
-        ' because the selection is cleared there, and a click sets it.
-        If LabelNumber.Text = String.Empty Then
+        ' because the selection is cleared there, and a click sets it. It must match the current
+        ' row, which DialogStorno reverses.
+        If LabelNumber.Text = String.Empty OrElse LabelNumber.Text <> Convert.ToString(AccountSheetTempDataGridView.CurrentRow.Cells(7).Value) Then
             MsgBox(S2, MsgBoxStyle.Information)
             Exit Sub
         End If
