@@ -359,6 +359,7 @@ Partial Public Class DialogChartDefinition
                     If AccountNumberTextValue = "" And RadioButtonDA.Checked Then
                         MessageBox.Show(WarningMessage2, WarningMessage3, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         AccountNumberTextBox.Focus()
+                        Exit Sub
                     End If
 
                     'Opening Balance Sheet Account / Eröffnungsbilanzkonto / EBK
@@ -587,7 +588,7 @@ CONTINUE_WITH_OTHER_PROCEDURE:
     End Sub
 
     ''' <summary>
-    ''' Creates the ledger table "AC" plus the account number. All errors are swallowed.
+    ''' Creates the ledger table "AC" plus the account number. Errors are shown in a message box.
     ''' </summary>
     Private Sub CreateAccount(ByVal AccountNumber As String)
         Dim cmd As String
@@ -634,11 +635,11 @@ CONTINUE_WITH_OTHER_PROCEDURE:
                 MsgBox(Err.Description)
             End Try
 
-            ' Any failure is swallowed by the outer Catch, including a table of the same name that
-            ' already exists. An Open failure shows its message above and then fails again here
-            ' silently.
+            ' Any failure is shown by the outer Catch, including a table of the same name that
+            ' already exists. An Open failure shows its message above and then fails again here.
             OleDbCommand1.ExecuteNonQuery()
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             ' The connection is closed even if it was already open before this call, so callers
             ' cannot rely on it staying open.
