@@ -75,6 +75,9 @@ Partial Public Class DialogChartDefinition
         ' manual save.
         Me.TableChartAccountsBindingNavigatorSaveItem.PerformClick()
 
+        ' Rows still marked as changed mean the update did not complete, so the edits are kept.
+        If Me.DataSetChartAccounts.HasChanges() Then Exit Sub
+
         Me.DataSetChartAccounts.Clear()
 
         Try
@@ -420,6 +423,7 @@ Partial Public Class DialogChartDefinition
 
 
         Catch ex As Exception
+            MessageBox.Show("'Save' failed!" & vbLf & vbLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
         End Try
     End Sub
@@ -626,6 +630,13 @@ Partial Public Class DialogChartDefinition
             LoadDataSetAccountEmptyCheck(AccountNumberToDelete)         'load data into dataset from SQL and uses TmpTableNameAccountEmptyCheck
 
         Catch ex As Exception
+            ' A missing ledger table (no account number yet) counts as empty; a database that cannot
+            ' be opened refuses.
+            If OleDbConnection1.State <> ConnectionState.Open Then
+                MessageBox.Show("'AccountEmpty' failed" & vbLf & vbLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Return False
+            End If
+            If Not dsAccountEmptyCheck.Tables.Contains("AccountTable") Then dsAccountEmptyCheck.Tables.Add("AccountTable")
 
         Finally
             OleDbConnection1.Close()
