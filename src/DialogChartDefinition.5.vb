@@ -35,7 +35,7 @@ Partial Public Class DialogChartDefinition
 
         Dim AccountEmptyQuery As Boolean
 
-        ' An exception while checking is swallowed, and the conversion below then goes ahead.
+        ' An exception while checking stops the conversion below.
         Try
             Dim AccountNumberToDelete As String = TableChartAccountsDataGridView.CurrentRow.Cells(2).Value.ToString()
             AccountEmptyQuery = AccountEmpty(AccountNumberToDelete)
@@ -52,6 +52,8 @@ Partial Public Class DialogChartDefinition
             End If
 
         Catch ex As Exception
+
+            Exit Sub
 
         End Try
 
@@ -143,7 +145,7 @@ Partial Public Class DialogChartDefinition
 
         Dim AccountEmptyQuery As Boolean
 
-        ' An exception while checking is swallowed, and the conversion below then goes ahead.
+        ' An exception while checking stops the conversion below.
         Try
             Dim AccountNumber As String = TableChartAccountsDataGridView.CurrentRow.Cells(2).Value.ToString()
             AccountEmptyQuery = AccountEmpty(AccountNumber)
@@ -160,6 +162,8 @@ Partial Public Class DialogChartDefinition
             End If
 
         Catch ex As Exception
+
+            Exit Sub
 
         End Try
 
@@ -273,13 +277,14 @@ Partial Public Class DialogChartDefinition
     End Sub
 
     Private Sub AccountNameTextBox_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AccountNameTextBox.LostFocus
-        ' 40 is the indentation FormatPaddingLeft gives level 3 rows. It is applied here whatever
-        ' level the row has.
+        ' 40 is the indentation FormatPaddingLeft gives level 3 rows. Level 2 and level 1 rows
+        ' get 20 and 0, as there.
         Try
             'Format account 
 
+            Dim Level As String = Convert.ToString(TableChartAccountsDataGridView.CurrentRow.Cells(4).Value)
             TableChartAccountsDataGridView.CurrentRow.Cells(3).Style.Padding = _
-            New Padding(40, 0, 0, 0)
+            New Padding(If(Level = "2", 20, If(Level = "1", 0, 40)), 0, 0, 0)
 
         Catch ex As Exception
 
