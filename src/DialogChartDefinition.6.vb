@@ -1,6 +1,9 @@
 Partial Public Class DialogChartDefinition
     Inherits System.Windows.Forms.Form
 
+    'Rückgängig-Verschiebung läuft
+    Private mblnUndoMove As Boolean = False
+
 #Region "EVENTS"
 
     ''' <summary>
@@ -230,12 +233,14 @@ Partial Public Class DialogChartDefinition
             FormatPaddingLeft()
 
             'Kontenklassen geändert?
-            Dim blnReturn As Boolean = ChartStructureIsOK()
+            Dim blnReturn As Boolean = mblnUndoMove OrElse ChartStructureIsOK()
             ' The move is undone by clicking ButtonDown from code. PerformClick raises Click only
-            ' while the button is enabled and visible. The nested click runs its own
-            ' ChartStructureIsOK check and SetBackColorWhite.
+            ' while the button is enabled and visible. The nested click skips its own
+            ' ChartStructureIsOK check and runs SetBackColorWhite.
             If blnReturn = False Then
+                mblnUndoMove = True
                 Me.ButtonDown.PerformClick()
+                mblnUndoMove = False
                 'Kontoklasse wurde geändert
                 Select Case FORM_MAIN.CurrentLanguage
                     Case "en", "en-EN"
@@ -315,11 +320,13 @@ Partial Public Class DialogChartDefinition
             FormatPaddingLeft()
 
             'Kontenklassen geändert?
-            Dim blnReturn As Boolean = ChartStructureIsOK()
+            Dim blnReturn As Boolean = mblnUndoMove OrElse ChartStructureIsOK()
             If blnReturn = False Then
-                ' The undo goes through ButtonUp, whose own failure branch would click ButtonDown
-                ' again. The loop ends only once ChartStructureIsOK returns True.
+                ' The undo goes through ButtonUp, which skips its own check while mblnUndoMove
+                ' is set, so it does not click ButtonDown again.
+                mblnUndoMove = True
                 Me.ButtonUp.PerformClick()
+                mblnUndoMove = False
                 Select Case FORM_MAIN.CurrentLanguage
                     Case "en", "en-EN"
                         MessageBox.Show("Account must stay in the same account class!", "Account Class", MessageBoxButtons.OK, MessageBoxIcon.Information)
