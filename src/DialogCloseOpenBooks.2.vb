@@ -340,29 +340,33 @@ Partial Public Class DialogCloseOpenBooks
             '########################################################
 
             Try
-                ' Each step has its own Try, so a failing step only shows a message and the later
-                ' steps still run.
+                ' Each step has its own Try, so a failing step shows a message and then stops the
+                ' later steps.
                 CreateNewCloneSystem()
             Catch ex As Exception
                 MsgBox("'CreateNewCloneSystem' failed!" & vbLf & vbLf & ex.Message)
+                Throw
             End Try
 
             Try
                 SetSystemInfo()
             Catch ex As Exception
                 MsgBox("'SetSystemInfo' failed!" & vbLf & vbLf & ex.Message)
+                Throw
             End Try
 
             Try
                 SetNextSystemInfoInOldYear()
             Catch ex As Exception
                 MsgBox("'SetNextSystemInfoInOldYear' failed!" & vbLf & vbLf & ex.Message)
+                Throw
             End Try
 
             Try
                 CloneAllCCAccounts()
             Catch ex As Exception
                 MsgBox("'CloneAllCCAccounts' failed!" & vbLf & vbLf & ex.Message)
+                Throw
             End Try
 
             Try
@@ -458,7 +462,7 @@ Partial Public Class DialogCloseOpenBooks
                 vbLf & "Please check whether the path to the Database file is valid!", _
                 "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
             ' Leaving here skips the connection closing below.
-            Exit Sub
+            Throw
         End Try
 
         If OleDbConnectionOldYear.State = ConnectionState.Open Then OleDbConnectionOldYear.Close()
@@ -477,6 +481,7 @@ Partial Public Class DialogCloseOpenBooks
             If OleDbConnectionNewYear.State = ConnectionState.Closed Then OleDbConnectionNewYear.Open()
         Catch ex As Exception
             MsgBox(ex.Message)
+            Throw
         End Try
 
         LoadModuleDataSetChart1()
