@@ -252,6 +252,7 @@ Partial Public Class DialogCloseOpenBooks
                 Try
                     OleDbDataAdapterQueryCC.Fill(dsQueryCC, "CDTable")
                 Catch ex As Exception
+                    If Not dsQueryCC.Tables.Contains("CDTable") Then dsQueryCC.Tables.Add("CDTable")
                 End Try
 
                 'delete an existing table
