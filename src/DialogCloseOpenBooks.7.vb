@@ -248,6 +248,8 @@ Partial Public Class DialogCloseOpenBooks
 
         Catch ex As Exception
             MsgBox(Err.Description)
+            FORM_MAIN.PleaseWait(False)
+            Cursor = Cursors.Default
             Exit Sub
         End Try
 
@@ -284,11 +286,11 @@ Partial Public Class DialogCloseOpenBooks
         'Create new Costcenters in new year
 
         Try
-            ' Errors here are dropped silently, and the balance steps still run.
+            ' Errors here are reported, and the balance steps still run.
             CreateAddedCostCenters()
 
         Catch ex As Exception
-
+            MsgBox("5 " & ex.Message)
         End Try
         '-------------------------------------------------------------------------
         Try
@@ -548,8 +550,14 @@ Partial Public Class DialogCloseOpenBooks
 
             Dim dacNextYearChart As OleDbDataAdapter = New OleDbDataAdapter(strSQLNextYearChartTable, OleDbConnectionInNextYear)
 
-            If OleDbConnectionInNextYear.State = ConnectionState.Closed Then OleDbConnectionInNextYear.Open()
-            dacNextYearChart.Fill(dsNextYearChart, "NextYearChartTable")
+            Try
+                If OleDbConnectionInNextYear.State = ConnectionState.Closed Then OleDbConnectionInNextYear.Open()
+                dacNextYearChart.Fill(dsNextYearChart, "NextYearChartTable")
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+                OleDbConnectionInNextYear.Close()
+                Return False
+            End Try
             OleDbConnectionInNextYear.Close()
 
             Dim CurrentYearChartAccNumber As String = String.Empty
