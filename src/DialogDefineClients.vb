@@ -13,6 +13,8 @@ Public Class DialogDefineClients
     ''' </summary>
     Dim TotalClients As Integer
     Dim CurrentClientNumber As Integer
+    ' Set by UpdateClientData: True only when the client row was found and every field was written.
+    Dim ClientDataSaved As Boolean
 
     ' ------------------------------------------------------------------------
     Private Sub DialogDefineClients_FormClosing(ByVal sender As Object, _
@@ -298,12 +300,21 @@ Public Class DialogDefineClients
             ' Direct accress to the database is necessary.
             Call UpdateClientData()
 
-            ' Reached when UpdateAll throws. UpdateClientData has already written the fields by
-            ' number, so the message reports success.
-            MsgBox(strMessageBoxText_06, MsgBoxStyle.Information, "AccountServer")  ' "Saved" = OK
+            ' Reached when UpdateAll throws. Success is reported only when UpdateClientData found
+            ' the client by number and wrote every field; otherwise the UpdateAll error is shown.
+            If ClientDataSaved Then
+                MsgBox(strMessageBoxText_06, MsgBoxStyle.Information, "AccountServer")  ' "Saved" = OK
+            Else
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "AccountServer")
+            End If
             ' Drops the pending edit left in the data set, so a later UpdateAll does not send the
-            ' failed change again.
+            ' failed change again. The refill shows what the database now holds.
             Me.ClientsBindingSource.CancelEdit()
+            Me.DataSetClientSystems.Clients.RejectChanges()
+            Try
+                Me.ClientsTableAdapter.FillByClientNumber(Me.DataSetClientSystems.Clients)
+            Catch exFill As Exception
+            End Try
 
             ' Go to the existing client
             Dim i As Integer = -1
@@ -480,6 +491,7 @@ Public Class DialogDefineClients
         ' ----------------------------------------------------------------------------
         ' Depends on OLEDB.ADO references and "Imports System.Data.OleDb"
 
+        ClientDataSaved = False
         Dim intClientNumber As Integer = CInt(ClientNumberTextBox.Text)  ' Number of the Client to edit
 
         ' Called only from the Save error path, after the number has passed IsNumeric; the CInt
@@ -495,8 +507,8 @@ Public Class DialogDefineClients
 
             Dim sqlUpdateUsers As String
 
-            ' Each field is written in its own Try. A failure on one column still leaves the other
-            ' columns updated, and such failures are not reported.
+            ' Each field is written in its own Try. A failure on one column is passed to the outer
+            ' Catch, which reports it and skips the remaining columns.
             Try
                 Dim TempClientName As String = ClientNameTextBox.Text
                 ' OleDb binds '?' placeholders by position, not by name. Each statement here has
@@ -505,7 +517,7 @@ Public Class DialogDefineClients
                 Me.OleDbCommand1.CommandText = sqlUpdateUsers
                 Me.OleDbCommand1.Parameters.Clear()
                 Me.OleDbCommand1.Parameters.AddWithValue("?", TempClientName)
-                Me.OleDbCommand1.ExecuteNonQuery()
+                ClientDataSaved = Me.OleDbCommand1.ExecuteNonQuery() > 0
 
                 Dim sqlUpdateClientSystemsClientName As String
                 ' The client name is also stored on each ClientSystems row, and this statement
@@ -517,6 +529,7 @@ Public Class DialogDefineClients
                 Me.OleDbCommand1.ExecuteNonQuery()
 
             Catch ex As Exception
+                Throw
             End Try
 
             Try
@@ -528,6 +541,7 @@ Public Class DialogDefineClients
                 Me.OleDbCommand1.ExecuteNonQuery()
 
             Catch ex As Exception
+                Throw
             End Try
 
             Try
@@ -539,6 +553,7 @@ Public Class DialogDefineClients
                 Me.OleDbCommand1.ExecuteNonQuery()
 
             Catch ex As Exception
+                Throw
             End Try
 
             Try
@@ -550,6 +565,7 @@ Public Class DialogDefineClients
                 Me.OleDbCommand1.ExecuteNonQuery()
 
             Catch ex As Exception
+                Throw
             End Try
 
             Try
@@ -561,6 +577,7 @@ Public Class DialogDefineClients
                 Me.OleDbCommand1.ExecuteNonQuery()
 
             Catch ex As Exception
+                Throw
             End Try
 
             Try
@@ -572,6 +589,7 @@ Public Class DialogDefineClients
                 Me.OleDbCommand1.ExecuteNonQuery()
 
             Catch ex As Exception
+                Throw
             End Try
 
             Try
@@ -583,9 +601,11 @@ Public Class DialogDefineClients
                 Me.OleDbCommand1.ExecuteNonQuery()
 
             Catch ex As Exception
+                Throw
             End Try
 
         Catch ex As Exception
+            ClientDataSaved = False
             MsgBox(ex.Message)
 
         Finally
@@ -1061,6 +1081,7 @@ Public Class DialogDefineClients
             OleDbCommand1.ExecuteNonQuery()
 
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         Finally
             Me.OleDbConnection1.Close()
