@@ -86,6 +86,8 @@ Public Class DialogDefineCostCenters
             Me.TableAdapterManager.Connection.ConnectionString = strConnPW
             Me.CostCentersBindingNavigatorSaveItem.PerformClick()
         Catch ex As Exception
+            MsgBox(String.Concat("ButtonInsertLine_Click()" & vbLf & vbLf & ex.Message))
+            Exit Sub
         End Try
         Try
             ' Refilling loads the rows as the database stored them, including the AutoID values it
