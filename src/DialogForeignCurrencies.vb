@@ -138,6 +138,7 @@ Public Class DialogForeignCurrencies
             ForCurDefinitionBindingSource.EndEdit()
             TableAdapterManager.UpdateAll(DataSetForeignCurrencies)
         Catch ex As Exception
+            MsgBox("ButtonOK_Click" & Chr(10) & Chr(10) & ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
         Try
@@ -169,6 +170,7 @@ Public Class DialogForeignCurrencies
             ForCurDefinitionDataGridView.CurrentRow.Cells(4).Value = decExchangeRate
             ForCurDefinitionDataGridView.CurrentRow.Cells(5).Value = datRateDate
         Catch ex As Exception
+            MsgBox("EnterDataInForCurDefDGV" & Chr(10) & Chr(10) & ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -541,6 +543,8 @@ Public Class DialogForeignCurrencies
                                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
         Catch ex As Exception
+            DataSetForeignCurrencies.ForCurAccounts.RejectChanges()
+            MsgBox("ButtonDeleteAccount_Click" & Chr(10) & Chr(10) & ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
