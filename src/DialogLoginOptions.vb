@@ -57,6 +57,7 @@ Public Class DialogLoginOptions
         Try
             regSoftware = Registry.CurrentUser.OpenSubKey("Software\Pelnorix\Security", False)
             valueADM = regSoftware.GetValue(valueUser)
+            regSoftware.Close()
         Catch ex As Exception
 
         End Try
@@ -287,6 +288,8 @@ Public Class DialogLoginOptions
             regSoftware = Registry.CurrentUser.OpenSubKey("Software", True)
             regADM = regSoftware.CreateSubKey("Pelnorix\Security")
             regADM.SetValue(user, PW)
+            regADM.Close()
+            regSoftware.Close()
         Catch ex As Exception
 
         End Try
@@ -303,6 +306,8 @@ Public Class DialogLoginOptions
             regSoftware = Registry.CurrentUser.OpenSubKey("Software", True)
             regAuditor = regSoftware.CreateSubKey("Pelnorix\SecurityASAuditor")
             regAuditor.SetValue(user, PWAuditor)
+            regAuditor.Close()
+            regSoftware.Close()
         Catch ex As Exception
 
         End Try
