@@ -45,6 +45,7 @@ Public Class DialogMaintenance
 
     End Sub
     Private Sub Reset()
+        Dim ResetFailed As Boolean = False
 
         If RadioButton1.Checked = True Then
             Try
@@ -56,13 +57,20 @@ Public Class DialogMaintenance
                 OleDbCommand1.CommandText = StrSql
                 OleDbCommand1.ExecuteNonQuery()
             Catch ex As Exception
+                MsgBox(ex.Message)
+                ResetFailed = True
             Finally
                 OleDbConnection1.Close()
             End Try
         End If
 
         If RadioButton2.Checked = True Then
-            PostingInProgress(0)
+            Try
+                PostingInProgress(0)
+            Catch ex As Exception
+                MsgBox(ex.Message)
+                ResetFailed = True
+            End Try
         End If
 
         If RadioButton3.Checked = True Then
@@ -86,19 +94,27 @@ Public Class DialogMaintenance
             Try
                 ReleaseStdTrans(CtrlToRelease)
             Catch ex As Exception
+                MsgBox(ex.Message)
+                ResetFailed = True
             End Try
             Try
                 ReleaseVATPayable(CtrlToRelease)
             Catch ex As Exception
+                MsgBox(ex.Message)
+                ResetFailed = True
             End Try
             Try
                 ReleaseVATReceivable(CtrlToRelease)
             Catch ex As Exception
+                MsgBox(ex.Message)
+                ResetFailed = True
             End Try
 
         End If
-        ' Errors above are swallowed, so this message appears whether or not the updates took
-        ' effect.
+        ' This message appears only when the updates above took effect.
+        If ResetFailed Then
+            Exit Sub
+        End If
         Select Case FORM_MAIN.CurrentLanguage
             Case "en", "en-EN"
                 MsgBox("Reset!")
@@ -122,7 +138,7 @@ Public Class DialogMaintenance
             OleDbCommand1.Parameters.AddWithValue("@Ctrl", CtrlToDelete & " ")
             OleDbCommand1.ExecuteNonQuery()
         Catch ex As Exception
-
+            Throw
         Finally
             OleDbCommand1.Parameters.Clear()
             OleDbConnection1.Close()
@@ -139,7 +155,7 @@ Public Class DialogMaintenance
             OleDbCommand1.Parameters.AddWithValue("@Ctrl", CtrlToDelete & " ")
             OleDbCommand1.ExecuteNonQuery()
         Catch ex As Exception
-
+            Throw
         Finally
             OleDbCommand1.Parameters.Clear()
             OleDbConnection1.Close()
@@ -156,7 +172,7 @@ Public Class DialogMaintenance
             OleDbCommand1.Parameters.AddWithValue("@Ctrl", CtrlToDelete & " ")
             OleDbCommand1.ExecuteNonQuery()
         Catch ex As Exception
-
+            Throw
         Finally
             OleDbCommand1.Parameters.Clear()
             OleDbConnection1.Close()
@@ -248,6 +264,7 @@ Public Class DialogMaintenance
             OleDbCommand1.CommandText = SQLString
             OleDbCommand1.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             OleDbConnection1.Close()
         End Try
