@@ -170,7 +170,7 @@ Partial Class DialogMemo
         '
         'DialogMemo
         '
-        Me.AcceptButton = Me.ButtonCancel
+        Me.AcceptButton = Me.ButtonOK
         Me.AccessibleDescription = Nothing
         Me.AccessibleName = Nothing
         resources.ApplyResources(Me, "$this")
