@@ -61,7 +61,7 @@ Public Class DialogMemo
         Try
             UpdateOpenItemMemo()
         Catch expError As Exception
-
+            MsgBox(expError.Message)
         End Try
 
         Me.Close()
