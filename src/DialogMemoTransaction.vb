@@ -111,9 +111,10 @@ Public Class DialogMemoTransaction
 
             FormTransactions.JournalTableDataGridView.CurrentRow.Cells(12).Value = RichTextBoxMemoTrans.Text
 
-            ' The marker is first set from the text, then a checked category overrides it, even
-            ' when the text is empty (empty text with Payable gives "|-").
-            If Not RichTextBoxMemoTrans.Text = String.Empty Then
+            ' Unless it is the locking marker, the marker is first set from the text, then a checked
+            ' category overrides it, even when the text is empty (empty text with Payable gives "|-").
+            If FormTransactions.JournalTableDataGridView.CurrentRow.Cells(4).Value.ToString = "X" Then
+            ElseIf Not RichTextBoxMemoTrans.Text = String.Empty Then
 
                 FormTransactions.JournalTableDataGridView.CurrentRow.Cells(4).Value = "M"
 
