@@ -224,10 +224,13 @@ Public Class DialogMyReportsAccess
     Private Sub CreateMyReportsDatabase2007()
 
         MyReportsMDBPathandName = My.Settings.SelectedDBPath & "\MyReports.accdb"
+        My.Settings.strConnMyReportsMDB = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & MyReportsMDBPathandName
+        OleDbConnectionMyReports.ConnectionString = My.Settings.strConnMyReportsMDB
 
         Try
             Dim cat As New ADOX.Catalog()
             cat.Create("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & MyReportsMDBPathandName)
+            cat.ActiveConnection = Nothing
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
