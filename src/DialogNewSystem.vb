@@ -11,6 +11,11 @@ Public Class DialogNewSystem
     ''' </summary>
     Dim strConnPW As String = Module1_DBInfo.strConnPW()
 
+    ''' <summary>
+    ''' True once the create or clone step has built the new file.
+    ''' </summary>
+    Dim NewSystemCreated As Boolean = False
+
     Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.DialogResult = DialogResult.Cancel
         Me.Close()
@@ -205,6 +210,8 @@ Public Class DialogNewSystem
         End If
 
 
+        NewSystemCreated = False
+
         ' Create  an empty system
         If Me.RadioButtonEmptySystem.Checked = True Then
             CreateNewEmptySystem()
@@ -269,6 +276,10 @@ Public Class DialogNewSystem
             End If
         End If
 
+
+        If NewSystemCreated = False Then
+            Exit Sub
+        End If
 
         ' Write the system info to the System Info Table
         SetSystemInfo()
@@ -362,6 +373,7 @@ Public Class DialogNewSystem
             OleDbCommand1.ExecuteNonQuery()
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             OleDbCommand1.Parameters.Clear()
             OleDbConnection1.Close()
@@ -434,6 +446,7 @@ Public Class DialogNewSystem
 
                         Catch ex As Exception
                             MsgBox(ex.Message)
+                            Exit Sub
                         Finally
                             ' This releases the connection that Create opened on the new file.
                             xlApp.ActiveConnection = Nothing
@@ -470,6 +483,7 @@ Public Class DialogNewSystem
 
                             ' Create the Cost Center account sheet tables
                             CreateAllCCAccounts()
+                            NewSystemCreated = True
 
                             If OleDbConnection1.State = ConnectionState.Open Then
                                 OleDbConnection1.Close()
@@ -935,6 +949,7 @@ Public Class DialogNewSystem
 
                     ' Create all empty tables
                     CreateAllEmptyTables()
+                    NewSystemCreated = True
 
                     Me.Close()
                     MsgBox(MsgCreated, MsgBoxStyle.Information)
@@ -1021,7 +1036,7 @@ Public Class DialogNewSystem
                 & "DebitAccount VARCHAR(15), " _
                 & "CreditAccount VARCHAR(15), " _
                 & "Amount DOUBLE DEFAULT 0, " _
-                & "CostCenter VARCHAR(9), " _
+                & "CostCenter VARCHAR(30), " _
                 & "Voucher VARCHAR(20), " _
                 & "FCDebitAmount DOUBLE, " _
                 & "FCCreditAmount DOUBLE, " _
@@ -1258,6 +1273,7 @@ Public Class DialogNewSystem
 
         Catch ex As Exception
             MsgBox("'CreateAllEmptyTables' failed" & vbLf & vbLf & ex.Message)
+            Throw
         Finally
             OleDbConnection1.Close()
         End Try
