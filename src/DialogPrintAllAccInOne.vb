@@ -51,6 +51,7 @@ Public Class DialogPrintAllAccInOne
             FilldsChartAllAcc()
             FilldsChartBookedAcc()
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             OleDbConnection1.Close()
         End Try
