@@ -74,6 +74,7 @@ Public Class DialogPrintAllRDLAcc
       FilldsChartAllAcc()
       FilldsChartBookedAcc()
     Catch ex As Exception
+      MsgBox(ex.Message)
     Finally
       OleDbConnection1.Close()
     End Try
@@ -131,18 +132,20 @@ Public Class DialogPrintAllRDLAcc
   End Sub
   Sub CreateRDLAccountSheet()
     AccNumberToView = TextBoxAccNumber.Text
-    ' Errors while building the temporary table are swallowed here. The report is still shown with
-    ' whatever the table holds.
+    ' Errors while building the temporary table are passed to the outer handler, which reports
+    ' them, and the report is not shown.
     Try
       Try
         CreateTempAccENTIRESheetView()
       Catch ex As Exception
+        Throw
       Finally
         OleDbConnection1.Close()
       End Try
       ShowRDLAccountSheet()
     Catch ex As Exception
       MsgBox(ex.Message)
+      StopPrinting = True
     Finally
       OleDbConnection1.Close()
     End Try
@@ -193,6 +196,7 @@ Public Class DialogPrintAllRDLAcc
       OleDbCommand1.CommandText = strAccAddLastRowIni
       OleDbCommand1.ExecuteNonQuery()
     Catch ex As Exception
+      Throw
     End Try
     AddTOTALS()
     DeleteZeroValues()
@@ -345,7 +349,7 @@ Public Class DialogPrintAllRDLAcc
   Private Sub StartPrintingNextAccount()
     ' CurrentAccToPrintIndex is set to 7777 only by PrintDocument1_PrintPage when a page is
     ' cancelled. That value ends the chain here instead of looking for another checked account.
-    If CurrentAccToPrintIndex = 7777 Then
+    If CurrentAccToPrintIndex = 7777 OrElse StopPrinting Then
       TextBoxAccNumber.Text = String.Empty
       Exit Sub
     Else
@@ -354,7 +358,11 @@ Public Class DialogPrintAllRDLAcc
         RdlViewer1.SourceFile = Nothing
       Else
         ShowThisAccReport()
-        PrintThisAccount()
+        If StopPrinting Then
+          TextBoxAccNumber.Text = String.Empty
+        Else
+          PrintThisAccount()
+        End If
       End If
     End If
   End Sub
@@ -386,6 +394,7 @@ Public Class DialogPrintAllRDLAcc
   End Function
   Private Sub ShowThisAccReport()
     CreateRDLAccountSheet()
+    If StopPrinting Then Exit Sub
     Me.RdlViewer1.Refresh()
     Me.RdlViewer1.Rebuild()
   End Sub
