@@ -118,12 +118,14 @@ Partial Public Class DialogSearch
                 JournalTableDataGridView.ClearSelection()
 
             Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
 
             ' Count Results
             NumberSearchResults()
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             OleDbConnection1.Close()
 
@@ -160,9 +162,8 @@ Partial Public Class DialogSearch
                 Else
                     LabelResults.Text = "0 Results"
                 End If
-            ' Only the exact code "de" matches here. "de-DE" falls through to the English Case
-            ' Else.
-            Case "de"
+            ' Both "de" and "de-DE" match here.
+            Case "de", "de-DE"
                 If ResultsCount > 0 Then
                     If ResultsCount = 1 Then
                         LabelResults.Text = ResultsCount & " Ergebnis"
