@@ -375,6 +375,7 @@ Partial Public Class DialogSearch
             FormRDLJournal.Show()
 
         Catch ex As Exception
+            Throw
         End Try
 
     End Sub
