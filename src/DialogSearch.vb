@@ -48,6 +48,8 @@ Partial Public Class DialogSearch
         formGraph.ReleaseHdc(dc1)
         'Release the device context from the graphics object.  
         g.ReleaseHdc(dc2)
+        g.Dispose()
+        formGraph.Dispose()
         ' Disposing the earlier preview makes the next Show open a fresh window. Any error here is
         ' ignored so the preview still appears.
         Try
