@@ -10,6 +10,8 @@ Public Class DialogSearchScreenShot
         Dim bLandscape As Boolean
         Dim sTheSystem As String = String.Empty
         sTheSystem = FORM_MAIN.LabelAccSystem.Text
+        Dim fHeading As New Font("Arial", 4, FontStyle.Regular, GraphicsUnit.Millimeter)
+        Dim pBorder As New Pen(Color.LightSteelBlue, 0.1)
         ' The date is taken for each printed page, so it shows when the page was printed, not when
         ' the image was captured.
         DTSCreen = Now
@@ -21,35 +23,37 @@ Public Class DialogSearchScreenShot
                 Case "en", "en-EN"
                     ' The font height is given in millimetres, so the heading keeps a 4 mm height
                     ' whatever the printer resolution.
-                    e.Graphics.DrawString("SEARCH RESULTS" & Chr(10) & Chr(10) & "System:  " & sTheSystem & Chr(10) & DTSCreen, New Font("Arial", 4, FontStyle.Regular, GraphicsUnit.Millimeter), Brushes.Black, 55, 60)
+                    e.Graphics.DrawString("SEARCH RESULTS" & Chr(10) & Chr(10) & "System:  " & sTheSystem & Chr(10) & DTSCreen, fHeading, Brushes.Black, 55, 60)
                 Case "de", "de-DE"
-                    e.Graphics.DrawString("SUCHERGEBNISSE" & Chr(10) & Chr(10) & "System:  " & sTheSystem & Chr(10) & DTSCreen, New Font("Arial", 4, FontStyle.Regular, GraphicsUnit.Millimeter), Brushes.Black, 55, 60)
+                    e.Graphics.DrawString("SUCHERGEBNISSE" & Chr(10) & Chr(10) & "System:  " & sTheSystem & Chr(10) & DTSCreen, fHeading, Brushes.Black, 55, 60)
                 Case Else
-                    e.Graphics.DrawString("SEARCH RESULTS" & Chr(10) & Chr(10) & "System:  " & sTheSystem & Chr(10) & DTSCreen, New Font("Arial", 4, FontStyle.Regular, GraphicsUnit.Millimeter), Brushes.Black, 55, 60)
+                    e.Graphics.DrawString("SEARCH RESULTS" & Chr(10) & Chr(10) & "System:  " & sTheSystem & Chr(10) & DTSCreen, fHeading, Brushes.Black, 55, 60)
             End Select
             ' Coordinates use the default printer unit of 1/100 inch, and the image is stretched
             ' to a fixed 710 x 330 box whatever its own aspect ratio, e.g. 7.1 x 3.3 inches.
             ' PictureBox1.Image must be set before printing, or DrawImage throws.
             e.Graphics.DrawImage(PictureBox1.Image, (55), (180), (710), (330))
-            e.Graphics.DrawRectangle(New Pen(Color.LightSteelBlue, 0.1), (55), (180), (710), (330))
+            e.Graphics.DrawRectangle(pBorder, (55), (180), (710), (330))
         Else
             ' Inside this Else branch bLandscape is always True, so this block always runs for
             ' landscape pages.
             If bLandscape = BoolangwuerdePortrait Then
                 Select Case FORM_MAIN.CurrentLanguage
                     Case "en", "en-EN"
-                        e.Graphics.DrawString("SEARCH RESULTS" & Chr(10) & Chr(10) & "System:  " & sTheSystem & Chr(10) & DTSCreen, New Font("Arial", 4, FontStyle.Regular, GraphicsUnit.Millimeter), Brushes.Black, 55, 40)
+                        e.Graphics.DrawString("SEARCH RESULTS" & Chr(10) & Chr(10) & "System:  " & sTheSystem & Chr(10) & DTSCreen, fHeading, Brushes.Black, 55, 40)
                     Case "de", "de-DE"
-                        e.Graphics.DrawString("SUCHERGEBNISSE" & Chr(10) & Chr(10) & "System:  " & sTheSystem & Chr(10) & DTSCreen, New Font("Arial", 4, FontStyle.Regular, GraphicsUnit.Millimeter), Brushes.Black, 55, 40)
+                        e.Graphics.DrawString("SUCHERGEBNISSE" & Chr(10) & Chr(10) & "System:  " & sTheSystem & Chr(10) & DTSCreen, fHeading, Brushes.Black, 55, 40)
                     Case Else
-                        e.Graphics.DrawString("SEARCH RESULTS" & Chr(10) & Chr(10) & "System:  " & sTheSystem & Chr(10) & DTSCreen, New Font("Arial", 4, FontStyle.Regular, GraphicsUnit.Millimeter), Brushes.Black, 55, 40)
+                        e.Graphics.DrawString("SEARCH RESULTS" & Chr(10) & Chr(10) & "System:  " & sTheSystem & Chr(10) & DTSCreen, fHeading, Brushes.Black, 55, 40)
                 End Select
                 ' Landscape uses a wider box, 1000 x 465 (10 x 4.65 inches), placed higher up than
                 ' in portrait.
                 e.Graphics.DrawImage(PictureBox1.Image, (60), (140), (1000), (465))
-                e.Graphics.DrawRectangle(New Pen(Color.LightSteelBlue, 0.1), (60), (140), (1000), (465))
+                e.Graphics.DrawRectangle(pBorder, (60), (140), (1000), (465))
             End If
         End If
+        fHeading.Dispose()
+        pBorder.Dispose()
     End Sub
 
     Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
@@ -120,7 +124,7 @@ Public Class DialogSearchScreenShot
             Try
                 Me.PictureBox1.Image.Save(SaveFileDialog1.FileName)
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
     End Sub
