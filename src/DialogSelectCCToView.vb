@@ -108,7 +108,7 @@ Public Class DialogSelectCCToView
 
     Private Sub SetYears()
         ' Offers the current year and the three years before and after it, seven entries in all.
-        ' The list is cleared first because this runs on every click of the month option or combo.
+        ' The list is cleared first because this can run more than once from the month option or combo.
         Dim currentYear As Integer = Year(Now)
         Dim Year1 As Int16 = currentYear - 3
         Dim Year2 As Int16 = currentYear - 2
@@ -465,6 +465,7 @@ Public Class DialogSelectCCToView
                                 MessageBox.Show("Please select a month!", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End Select
                         ComboBoxMonth.Focus()
+                        OleDbConnection1.Close()
                         Exit Sub
                     End If
                     strYear = ComboBoxYear.Text.ToString
@@ -478,6 +479,7 @@ Public Class DialogSelectCCToView
                                 MessageBox.Show("Please select a year!", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End Select
                         ComboBoxYear.Focus()
+                        OleDbConnection1.Close()
                         Exit Sub
                     End If
 
@@ -799,7 +801,9 @@ Public Class DialogSelectCCToView
     ''' </summary>
     Private Sub ComboBoxMonth_Click(sender As Object, e As EventArgs) Handles ComboBoxMonth.Click
         RadioButtonMonth.Checked = True
-        SetYears()
+        If ComboBoxYear.Text = String.Empty Then
+            SetYears()
+        End If
     End Sub
 
     Private Sub RadioButtonPeriod_Click(sender As Object, e As EventArgs) Handles RadioButtonPeriod.Click
@@ -860,7 +864,7 @@ Public Class DialogSelectCCToView
         ' The entry is first reduced to a bare number, and only then does the name lookup run on
         ' that number.
         ConvertCCNameToNumber()
-        If LabelCCName.Text = String.Empty Then
+        If TextBoxCCNumber.Text <> String.Empty Then
             SetCCNameToViewManually()
         End If
     End Sub
