@@ -42,6 +42,7 @@ Public Class DialogSelectCostCenter
 #Region "Selecting Path"
 
     Private Sub CostCentersDataGridView_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles CostCentersDataGridView.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         SelectCostCenter()
     End Sub
     Private Sub CostCentersDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CostCentersDataGridView.KeyDown
