@@ -47,7 +47,7 @@ Partial Class DialogShowAccountInfoJournal
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.Controls.Add(Me.LinkLabelAccountName)
         Me.Controls.Add(Me.LabelAccountClass)
-        Me.DataBindings.Add(New System.Windows.Forms.Binding("Location", My.MySettings.Default, "AccInfoLoc", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.DataBindings.Add(New System.Windows.Forms.Binding("Location", My.MySettings.Default, "AccInfoJournalLoc", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.Location = My.MySettings.Default.AccInfoJournalLoc
         Me.MaximizeBox = False
