@@ -22,7 +22,7 @@ Public Class DialogShowAccountInfoJournal
         Catch ex As ArgumentOutOfRangeException
             FormRDLAccount.Dispose()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
