@@ -16,6 +16,7 @@ Public Class DialogShowAccountInfoSearch
         Catch ex As ArgumentOutOfRangeException
             FormRDLAccount.Dispose()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
