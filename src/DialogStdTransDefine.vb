@@ -658,6 +658,7 @@ Public Class DialogStdTransDefine
             'if not a number or "," or "." then display error message and exit sub
             If Not res Then
                 MsgBox(msg, MsgBoxStyle.Exclamation)
+                e.Cancel = True
                 AmountTextBox.Focus()
                 AmountTextBox.SelectionStart = i
                 AmountTextBox.SelectionLength = 1
