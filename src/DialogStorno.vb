@@ -64,9 +64,9 @@ Public Class DialogStorno
         Dim GenMsgBoxAnswer = MessageBox.Show(Msg, "AccountServer", MessageBoxButtons.OKCancel, _
                                         MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
         If GenMsgBoxAnswer = Windows.Forms.DialogResult.OK Then
-            ' A failed read also returns False, so a connection error is reported as another user
+            ' A failed update also returns False, so a connection error is reported as another user
             ' posting.
-            If PostingAllowed() = False Then
+            If ClaimPosting() = False Then
                 MessageBox.Show(Msg2, Msg3, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             Else
@@ -74,6 +74,7 @@ Public Class DialogStorno
                 ' refused until PostingInProgress(0) runs.
                 PostingInProgress(1)
                 Me.Cursor = Cursors.WaitCursor
+                Try
                 'A) Post transactions directly to the journal                       
                 If CDec(AmountTextBox.Text) <> 0 Then
                     'Determine rowindex in the datagridview
@@ -100,6 +101,9 @@ Public Class DialogStorno
                     Catch ex As Exception
                     End Try
                 End If
+                Finally
+                    PostingInProgress(0)
+                End Try
             End If
         ElseIf GenMsgBoxAnswer = Windows.Forms.DialogResult.Cancel Then
             Exit Sub
@@ -148,12 +152,13 @@ Public Class DialogStorno
             End If
 
             ' There is no WHERE clause, so every SystemInfo row gets the value, while
-            ' PostingAllowed reads only ID 1. Callers pass only 0 or 1. A failure is swallowed,
+            ' PostingAllowed reads only ID 1. Callers pass only 0 or 1. A failure is reported,
             ' and the flag keeps its old value.
             Dim SzenePosting As String = "UPDATE SystemInfo SET Posting = " & EinsOderO
             OleDbCommand1.CommandText = SzenePosting
             OleDbCommand1.ExecuteNonQuery()
         Catch ex As Exception
+            MsgBox(ex.Message & vbLf & "PostingInProgress")
         Finally
             OleDbConnection1.Close()
         End Try
@@ -442,7 +447,8 @@ Public Class DialogStorno
     ''' Posts the reversal in this order: the journal row, then one row in each account table linked
     ''' by the new JournalDataID, then the table rebuild, running balances, reversed marks, cost
     ''' centre and profit and loss. Finally it releases the Posting flag and refreshes the caller.
-    ''' Each failure is reported or swallowed, and the following steps still run.
+    ''' Each failure is reported or swallowed, and the following steps still run, except that a
+    ''' failed journal insert ends the posting.
     ''' </summary>
     Private Sub PostStornoToJournal()
         'Open the Connection
@@ -545,6 +551,10 @@ Public Class DialogStorno
             OleDbCommand1.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox("1 'SQLPostToJournalStorno' failed!" & vbLf & ex.Message)
+            OleDbConnection1.Close()
+            PostingInProgress(0)
+            Me.Cursor = Cursors.Default
+            Exit Sub
         Finally
             OleDbCommand1.Parameters.Clear()
         End Try

@@ -210,4 +210,21 @@ Module Module1_DBInfo
         End Try
 
     End Function
+
+    ''' <summary>
+    ''' Sets Posting on row ID 1 of SystemInfo from 0 to 1 in one statement. Returns True only when
+    ''' this call changed the row; a busy flag or any error returns False.
+    ''' </summary>
+    Public Function ClaimPosting() As Boolean
+        Dim connPosting As New OleDbConnection(CStr(strConnPW()))
+        Try
+            connPosting.Open()
+            Dim cmdPosting As New OleDbCommand("UPDATE SystemInfo SET Posting = 1 WHERE ID = 1 AND Posting = 0", connPosting)
+            ClaimPosting = (cmdPosting.ExecuteNonQuery() = 1)
+        Catch ex As Exception
+            ClaimPosting = False
+        Finally
+            connPosting.Close()
+        End Try
+    End Function
 End Module
