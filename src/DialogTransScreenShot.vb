@@ -24,9 +24,11 @@ Public Class DialogTransScreenShot
         ' selection at print time.
         SystemSelected = FORM_MAIN.LabelAccSystem.Text
         Dim CurrentDate As Date = Now
-        ' Only the printer's default orientation decides the layout; the Landscape branch applies
+        Dim HeaderFont As New Font("Arial", 4, FontStyle.Regular, GraphicsUnit.Millimeter)
+        Dim FramePen As New Pen(Color.LightSteelBlue, 0.1)
+        ' The orientation of the page being drawn decides the layout; the Landscape branch applies
         ' whenever it is True, since Breaker never changes.
-        Dim LandscapeValue As Boolean = PrintDocument1.PrinterSettings.DefaultPageSettings.Landscape
+        Dim LandscapeValue As Boolean = e.PageSettings.Landscape
         Dim CultureSwitcher As String
         If LandscapeValue = False Then
             CultureSwitcher = FORM_MAIN.CurrentLanguage
@@ -35,37 +37,39 @@ Public Class DialogTransScreenShot
                     DocumentText = "TRANSACTIONS" & ChrW(10) & ChrW(10) & "System:  " & SystemSelected & ChrW(10) & CurrentDate
                     ' The font size is given in millimetres, so the header keeps its size whatever
                     ' page unit the coordinates use.
-                    e.Graphics.DrawString(DocumentText, New Font("Arial", 4, FontStyle.Regular, GraphicsUnit.Millimeter), Brushes.Black, 55, 60)
+                    e.Graphics.DrawString(DocumentText, HeaderFont, Brushes.Black, 55, 60)
                 Case "de", "de-DE"
                     DocumentText = "BUCHUNGEN" & ChrW(10) & ChrW(10) & "System:  " & SystemSelected & ChrW(10) & CurrentDate
-                    e.Graphics.DrawString(DocumentText, New Font("Arial", 4, FontStyle.Regular, GraphicsUnit.Millimeter), Brushes.Black, 55, 60)
+                    e.Graphics.DrawString(DocumentText, HeaderFont, Brushes.Black, 55, 60)
                 Case Else
                     DocumentText = "TRANSACTIONS" & ChrW(10) & ChrW(10) & "System:  " & SystemSelected & ChrW(10) & CurrentDate
-                    e.Graphics.DrawString(DocumentText, New Font("Arial", 4, FontStyle.Regular, GraphicsUnit.Millimeter), Brushes.Black, 55, 60)
+                    e.Graphics.DrawString(DocumentText, HeaderFont, Brushes.Black, 55, 60)
             End Select
             ' Print coordinates are in hundredths of an inch, so the picture is stretched to a
             ' fixed 7.1 x 4 inch box regardless of its own aspect ratio. PictureBox1.Image must be
             ' set before printing.
             e.Graphics.DrawImage(PictureBox1.Image, 55, 180, 710, 400)
-            e.Graphics.DrawRectangle(New Pen(Color.LightSteelBlue, 0.1), 55, 180, 710, 400)
+            e.Graphics.DrawRectangle(FramePen, 55, 180, 710, 400)
         ElseIf LandscapeValue = Breaker Then
             CultureSwitcher = FORM_MAIN.CurrentLanguage
             Select Case CultureSwitcher
                 Case "en", "en-EN"
                     DocumentText = "TRANSACTIONS" & ChrW(10) & ChrW(10) & "System:  " & SystemSelected & ChrW(10) & CurrentDate
-                    e.Graphics.DrawString(DocumentText, New Font("Arial", 4, FontStyle.Regular, GraphicsUnit.Millimeter), Brushes.Black, 55, 40)
+                    e.Graphics.DrawString(DocumentText, HeaderFont, Brushes.Black, 55, 40)
                 Case "de", "de-DE"
                     DocumentText = "BUCHUNGEN" & ChrW(10) & ChrW(10) & "System:  " & SystemSelected & ChrW(10) & CurrentDate
-                    e.Graphics.DrawString(DocumentText, New Font("Arial", 4, FontStyle.Regular, GraphicsUnit.Millimeter), Brushes.Black, 55, 40)
+                    e.Graphics.DrawString(DocumentText, HeaderFont, Brushes.Black, 55, 40)
                 Case Else
                     DocumentText = "TRANSACTIONS" & ChrW(10) & ChrW(10) & "System:  " & SystemSelected & ChrW(10) & CurrentDate
-                    e.Graphics.DrawString(DocumentText, New Font("Arial", 4, FontStyle.Regular, GraphicsUnit.Millimeter), Brushes.Black, 55, 40)
+                    e.Graphics.DrawString(DocumentText, HeaderFont, Brushes.Black, 55, 40)
             End Select
             ' In landscape the box is 10 x 6 inches, starting 0.6 inch from the left and 1.4
             ' inches from the top.
             e.Graphics.DrawImage(PictureBox1.Image, 60, 140, 1000, 600)
-            e.Graphics.DrawRectangle(New Pen(Color.LightSteelBlue, 0.1), 60, 140, 1000, 600)
+            e.Graphics.DrawRectangle(FramePen, 60, 140, 1000, 600)
         End If
+        HeaderFont.Dispose()
+        FramePen.Dispose()
 
     End Sub
 
@@ -75,9 +79,10 @@ Public Class DialogTransScreenShot
         If resultSave = Windows.Forms.DialogResult.OK Then
             Try
                 ' The file format is not taken from the chosen extension. Any failure while saving
-                ' is dropped without telling the user.
+                ' is shown to the user.
                 PictureBox1.Image.Save(SaveFileDialog1.FileName)
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
         End If
     End Sub
