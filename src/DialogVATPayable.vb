@@ -85,8 +85,8 @@ Public Class DialogVATPayable
     End Sub
     ''' <summary>
     ''' Saves first and cleans up second. The cleanup copies from the database table, so edits still
-    ''' held only in the DataSet would not be carried over. Errors in either step are ignored and
-    ''' the form closes anyway.
+    ''' held only in the DataSet would not be carried over. A failed save is reported and keeps the
+    ''' form open; cleanup errors are ignored.
     ''' </summary>
     Private Sub ButtonClose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonClose.Click
 
@@ -94,6 +94,8 @@ Public Class DialogVATPayable
             Me.TableAdapterManager.Connection.ConnectionString = strConnPW
             Me.VATPayableBindingNavigatorSaveItem.PerformClick()
         Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         Try
@@ -156,6 +158,8 @@ Public Class DialogVATPayable
             Me.TableAdapterManager.Connection.ConnectionString = strConnPW
             Me.VATPayableBindingNavigatorSaveItem.PerformClick()
         Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         Try
@@ -266,7 +270,13 @@ Public Class DialogVATPayable
             ' VATAccNumber, 3 Ctrl, 4 TurnoverAccNumber, 5 Linked, 6 Tag, 7 RowIndex. Reordering
             ' the columns changes what every Cells(n) in this class reads. CSng reads the percent
             ' with the current culture.
-            Me.VATPayableDataGridView.CurrentRow.Cells(1).Value = CSng(Me.TextBoxPercent.Text.ToString)
+            Try
+                Me.VATPayableDataGridView.CurrentRow.Cells(1).Value = CSng(Me.TextBoxPercent.Text.ToString)
+            Catch ex As InvalidCastException
+                MsgBox(ex.Message)
+                Me.TextBoxPercent.Focus()
+                Exit Sub
+            End Try
             Me.VATPayableDataGridView.CurrentRow.Cells(2).Value = Me.TextBoxVATPayable.Text.ToString
             Me.VATPayableDataGridView.CurrentRow.Cells(3).Value = Me.ComboBoxCtrl.Text.ToString
             Me.VATPayableDataGridView.CurrentRow.Cells(4).Value = Me.TextBoxSales.Text.ToString
@@ -855,7 +865,8 @@ Public Class DialogVATPayable
     ''' </summary>
     Private Sub TextBoxPercent_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxPercent.Validated
         Try
-            TextBoxPercent.Text = Format(CType(Me.TextBoxPercent.Text, Double), "F1")
+            Dim strDec As String = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
+            TextBoxPercent.Text = Format(CType(Me.TextBoxPercent.Text.Replace(",", strDec).Replace(".", strDec), Double), "F1")
         Catch ex As Exception
         End Try
     End Sub
