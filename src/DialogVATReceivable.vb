@@ -30,8 +30,8 @@ Public Class DialogVATReceivable
     End Sub
 
     ''' <summary>
-    ''' Save and clean-up each have their own Try, so a failed save still lets the table be rebuilt
-    ''' and the form always closes.
+    ''' Save and clean-up each have their own Try. A failed save is reported and the form stays
+    ''' open, so the pending edits are kept.
     ''' </summary>
     Private Sub ButtonClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonClose.Click
         Try
@@ -40,7 +40,8 @@ Public Class DialogVATReceivable
             ' Validate, EndEdit and UpdateAll sequence.
             VATReceivableBindingNavigatorSaveItem.PerformClick()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
         Try
             VATReceivableCleanUp()
