@@ -10,6 +10,7 @@ Public Class DialogVoucherText
 
             TableAdapterManager.UpdateAll(DataSetVoucher)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
 
         End Try
 
@@ -70,11 +71,14 @@ Public Class DialogVoucherText
         ButtonDeleteVoucher.Image = VoucherBindingNavigator.DeleteItem.Image
 
 
-        ' Needs at least two rows after Fill, otherwise Rows(1) throws out of Load. Row 0 is
-        ' highlighted.
-        VoucherDataGridView.Rows(0).Cells(1).Style.BackColor = Color.Lavender
-        VoucherDataGridView.Rows(0).Cells(2).Style.BackColor = Color.Lavender
-        VoucherDataGridView.Rows(1).Cells(1).Selected = True
+        ' Row 0 is highlighted and row 1 selected when the table holds enough rows after Fill.
+        If VoucherDataGridView.Rows.Count > 0 Then
+            VoucherDataGridView.Rows(0).Cells(1).Style.BackColor = Color.Lavender
+            VoucherDataGridView.Rows(0).Cells(2).Style.BackColor = Color.Lavender
+        End If
+        If VoucherDataGridView.Rows.Count > 1 Then
+            VoucherDataGridView.Rows(1).Cells(1).Selected = True
+        End If
 
     End Sub
     Private Sub ButtonDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonDeleteRow.Click
@@ -126,7 +130,8 @@ Public Class DialogVoucherText
             VoucherBindingNavigatorSaveItem.PerformClick()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Exit Sub
         End Try
 
         Try
