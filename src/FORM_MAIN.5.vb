@@ -403,9 +403,12 @@ Partial Public Class FORM_MAIN
 
         For Each dr As DataRow In dsChart1.Tables("Table1").Rows
             str = dr(9).ToString
-            ' A blank or non-numeric type makes CInt throw here, and nothing in this function
-            ' catches it.
-            AccType = CInt(str)
+            ' A blank or non-numeric type makes CInt throw here; such a chart is not complete.
+            Try
+                AccType = CInt(str)
+            Catch ex As Exception
+                Return False
+            End Try
 
             If AccType = 1 Then
                 HasType1 = True
