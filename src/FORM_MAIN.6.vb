@@ -72,7 +72,10 @@ Partial Public Class FORM_MAIN
         DialogBackUp.ShowDialog()
     End Sub
 
+    Private BackupCopySucceeded As Boolean
+
     Public Sub BackUp()
+        BackupCopySucceeded = False
 
         'FILE TO BACK UP OD ACC DB AND REPORTS DB:
         OriginalDBPathAndFileNameToSave = My.Settings.DBPathAndName
@@ -131,6 +134,7 @@ Partial Public Class FORM_MAIN
             Try
                 'STANDARD PROGRAM
                 System.IO.File.Copy(OriginalDBPathAndFileNameToSave, TargetDBPathAndFileName, OverwriteExistingDBBackup)
+                BackupCopySucceeded = True
             Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
@@ -318,27 +322,27 @@ Partial Public Class FORM_MAIN
 
         If OriginalDBPathAndFileNameToSave = String.Empty Then Exit Sub
 
-        ' Existence at the target path is all that is checked, so when overwriting, a file from an
-        ' earlier backup with the same name also counts as success.
+        ' Success needs both a completed copy in the last BackUp run and a file at the target path.
         Dim fb As New FileInfo(TargetDBPathAndFileName)
+        Dim BackupOk As Boolean = BackupCopySucceeded AndAlso fb.Exists
         Dim DBAppName As String = System.IO.Path.GetFileNameWithoutExtension(My.Settings.DBPathAndName)
         Select Case CurrentLanguage
             Case "en", "en-US"
-                If Not fb.Exists Then
+                If Not BackupOk Then
                     MessageBox.Show("Backup not created!", DBAppName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Else
                     MessageBox.Show("Backup has been created.", DBAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
 
             Case "de", "de-DE"
-                If Not fb.Exists Then
+                If Not BackupOk Then
                     MessageBox.Show("Datensicherung fehlgeschlagen!", DBAppName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Else
                     MessageBox.Show("Datensicherung erfolgreich durchgeführt.", DBAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
 
             Case Else
-                If Not fb.Exists Then
+                If Not BackupOk Then
                     MessageBox.Show("Backup not created!", DBAppName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Else
                     MessageBox.Show("Backup has been created.", DBAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -358,7 +362,7 @@ Partial Public Class FORM_MAIN
             End If
             ' Compaction writes into OriginalDB & ".BAK" and only that copy is swapped in. The
             ' original is deleted only once the compacted file exists, so a failed compaction
-            ' leaves it untouched. Every error is swallowed without a message.
+            ' leaves it untouched. Every error is shown as a message.
             objJetEngine.CompactDatabase("Data Source=" & OriginalDB & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD", "Data Source=" & OriginalDB & ".BAK" & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD")
             If File.Exists(OriginalDB & ".BAK") Then
                 File.Delete(OriginalDB)
@@ -366,6 +370,7 @@ Partial Public Class FORM_MAIN
             ' File.Move does not overwrite, which is why the original is deleted above.
             File.Move(OriginalDB & ".BAK", OriginalDB)
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
