@@ -78,7 +78,7 @@ Partial Public Class FORM_MAIN
         Try
             ' Opens whatever handler is registered for mailto: URIs. Process.Start throws if none
             ' is registered, and the Catch then shows an explanatory message.
-            Process.Start("mailto:info@melbevan.example?subject=" & clientName & " " & _
+            Process.Start("mailto:info@melbevan.example?subject=" & Uri.EscapeDataString(clientName) & " " & _
             rm.GetString("String10") & " MelbeVan" & "&Body=" & _
             rm.GetString("String22"))
         Catch ex As Exception
@@ -117,9 +117,11 @@ Partial Public Class FORM_MAIN
 
         Try
             ' ShowDialog blocks until the report form closes. Any exception it throws is
-            ' swallowed, and this handler does not call PleaseWait(False) afterward.
+            ' reported to the user, and the wait text is hidden again.
             FormRDLBalanceSheet.ShowDialog()
         Catch ex As Exception
+            PleaseWait(False)
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -145,6 +147,8 @@ Partial Public Class FORM_MAIN
         Try
             FormRDLIncomeStatement.ShowDialog()
         Catch ex As Exception
+            PleaseWait(False)
+            MsgBox(ex.Message)
         End Try
     End Sub
 
