@@ -204,11 +204,16 @@ Partial Public Class FormJournal
         End If
         If RadioButtonTransNumber.Checked = True Then
             ' From here on a runtime error skips to the next statement. If either box is not a
-            ' whole number, CInt fails, FillByID is skipped and the grid is still shown with the
-            ' rows it already held.
+            ' whole number, the table is emptied and the sub exits before FillByID.
             On Error Resume Next
             TransFrom = TextBoxTransFrom.Text
             TransTo = TextBoxTransTo.Text
+            Dim TransFromNumber As Integer
+            Dim TransToNumber As Integer
+            If Not Integer.TryParse(TransFrom, TransFromNumber) OrElse Not Integer.TryParse(TransTo, TransToNumber) Then
+                Me.DataSetJournal.JournalTable.Clear()
+                Exit Sub
+            End If
             Me.JournalTableTableAdapter1.FillByID(Me.DataSetJournal.JournalTable, CInt(TransFrom), CInt(TransTo))
             JournalTableDataGridView1.Visible = True
             JournalTableDataGridView1.ClearSelection()
@@ -746,7 +751,7 @@ Partial Public Class FormJournal
                     Next
                     ' Counts matching cells, not rows. A row with a hit in both Description and
                     ' Memo adds 2.
-                    Dim x As Short = JournalTableDataGridView1.SelectedCells.Count()
+                    Dim x As Integer = JournalTableDataGridView1.SelectedCells.Count()
                     If x = 1 Then
                         LabelSearchResults.Text = x & " Search Result"
                     ElseIf x > 1 Or x = 0 Then
@@ -785,7 +790,7 @@ Partial Public Class FormJournal
 
                         Next
                     Next
-                    Dim x As Short = JournalTableDataGridView1.SelectedCells.Count()
+                    Dim x As Integer = JournalTableDataGridView1.SelectedCells.Count()
                     If x = 1 Then
                         LabelSearchResults.Text = x & " Suchergebnis"
                     ElseIf x > 1 Or x = 0 Then
@@ -825,7 +830,7 @@ Partial Public Class FormJournal
                         Next
                     Next
 
-                    Dim x As Short = JournalTableDataGridView1.SelectedCells.Count()
+                    Dim x As Integer = JournalTableDataGridView1.SelectedCells.Count()
                     If x = 1 Then
                         LabelSearchResults.Text = x & " Search Result"
                     ElseIf x > 1 Or x = 0 Then
@@ -1048,9 +1053,9 @@ Partial Public Class FormJournal
             End If
 
             ' LabelNumber is filled only by a click on the grid, and emptied by Load and
-            ' ButtonCancelGrid. So it names the row last clicked, and that is the row the Tag
-            ' lookup below uses.
-            If LabelNumber.Text = String.Empty Then
+            ' ButtonCancelGrid. So it names the row last clicked; it must match the current row,
+            ' because it is the row the Tag lookup below uses.
+            If LabelNumber.Text = String.Empty OrElse LabelNumber.Text <> JournalTableDataGridView1.CurrentRow.Cells(7).Value.ToString Then
                 MsgBox(msg2, vbInformation)
                 Exit Sub
             End If

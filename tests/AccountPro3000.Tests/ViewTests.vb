@@ -67,7 +67,7 @@ Public Class ViewTests
     End Function
 
     ' J11: View > Journal lists the entries by date or by number, the search box counts the hits,
-    ' a number that is no number leaves the list as it was, and the report shows and saves the range.
+    ' a number that is no number empties the list, and the report shows and saves the range.
     <Fact>
     Public Sub JournalShowsEntriesByDateAndNumberAndSavesItsReport()
         Ui.Run(Sub()
@@ -102,7 +102,7 @@ Public Class ViewTests
                                      Return FileOrPrintDialog(f, csv)
                                  End Function
                    Forms.FORM_MAIN.JournalViewsToolStripMenuItem.PerformClick()
-                   Assert.Equal({5, 2, 2}, rows.ToArray())
+                   Assert.Equal({5, 2, 0}, rows.ToArray())
                    Assert.Equal("1 Search Result", hits)
                    Assert.Contains("    Transaction Number:  2 - 3", report)
                    Assert.Equal(2, report.Where(Function(l) l.StartsWith("2|") OrElse l.StartsWith("3|")).Count())
