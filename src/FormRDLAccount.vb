@@ -103,6 +103,7 @@ Public Class FormRDLAccount
                 Me.RdlViewerAccount.SaveAs(SaveFileDialog1.FileName, "pdf")
 
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
 
         End If
@@ -121,6 +122,7 @@ Public Class FormRDLAccount
                 Me.RdlViewerAccount.SaveAs(SaveFileDialog1.FileName, "html")
 
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
 
             End Try
 
@@ -140,6 +142,7 @@ Public Class FormRDLAccount
                 Me.RdlViewerAccount.SaveAs(SaveFileDialog1.FileName, "xml")
 
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
 
         End If
@@ -159,6 +162,7 @@ Public Class FormRDLAccount
                 Me.RdlViewerAccount.SaveAs(SaveFileDialog1.FileName, "csv")
 
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
 
         End If
@@ -215,8 +219,8 @@ Public Class FormRDLAccount
 
     Private Sub XPSToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles XPSToolStripMenuItem.Click
 
+        Dim myDoc As New System.Drawing.Printing.PrintDocument
         Try
-            Dim myDoc As New System.Drawing.Printing.PrintDocument
             PrintDialog1.Document = myDoc
             ' Only the printer is preselected here. The dialog still lets the user choose another
             ' printer.
@@ -227,6 +231,8 @@ Public Class FormRDLAccount
             End If
             myDoc.Dispose()
         Catch ex As Exception
+            myDoc.Dispose()
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -243,6 +249,7 @@ Public Class FormRDLAccount
                 Me.RdlViewerAccount.SaveAs(SaveFileDialog1.FileName, "xlsx")
 
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
 
         End If
@@ -262,6 +269,7 @@ Public Class FormRDLAccount
                 Me.RdlViewerAccount.SaveAs(SaveFileDialog1.FileName, "rtf")
 
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
 
             End Try
 
