@@ -134,6 +134,7 @@ Public Class FormRDLIncomeStatement
             FormRDLBalanceSheet.CreateAccountBalancesTable(tt)
             ShowRDLIncomeStatement(IncomeDate)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
         
     End Sub
@@ -314,6 +315,7 @@ Public Class FormRDLIncomeStatement
             Try
                 RdlViewerIncome.SaveAs(SaveFileDialog1.FileName, "pdf")
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End Try
         End If
     End Sub
@@ -403,7 +405,7 @@ Public Class FormRDLIncomeStatement
                         ButtonZeroValues.Text = "Hide 0"
                         ZeroValues = False
                 End Select
-            Case "de"
+            Case "de", "de-DE"
                 Select Case ButtonZeroValues.Text
                     Case "Ohne 0"
                         ButtonZeroValues.Text = "Mit 0"
@@ -523,8 +525,8 @@ Public Class FormRDLIncomeStatement
     End Sub
 
     Private Sub XPSToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XPSToolStripMenuItem.Click
+        Dim pdocument As New PrintDocument
         Try
-            Dim pdocument As New PrintDocument
             PrintDialog1.Document = pdocument
             ' The XPS writer is preselected by printer name; the dialog still lets the user change
             ' it before printing.
@@ -534,9 +536,10 @@ Public Class FormRDLIncomeStatement
             If PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                 RdlViewerIncome.Print(pdocument)
             End If
-            pdocument.Dispose()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        Finally
+            pdocument.Dispose()
         End Try
     End Sub
 
