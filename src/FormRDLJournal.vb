@@ -38,17 +38,17 @@ Public Class FormRDLJournal
     Public Sub FormRDLJournal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim loc As Drawing.Point = New Drawing.Point(0, 0)
 
+        ' The saved size is applied before centering, so CenterToScreen works from the saved
+        ' size.
+        Me.Height = My.Settings.JournalHeight
+        Me.Width = My.Settings.JournalWidth
+
         ' The designer binds Location to the JournalLoc setting, so a stored point of (0,0) counts
         ' as "no saved position" and the form is centered instead. A window really closed at the
         ' origin is centered again on the next open.
         If Me.Location = loc Then
             Me.CenterToScreen()
         End If
-
-        ' The saved size is applied after centering, so CenterToScreen works from the designer
-        ' size.
-        Me.Height = My.Settings.JournalHeight
-        Me.Width = My.Settings.JournalWidth
 
 
         ' Setting Text raises TextChanged, which sets the zoom. These strings must match the cases
@@ -181,6 +181,7 @@ Public Class FormRDLJournal
                 ' content and its extension will differ.
                 RdlViewerJournal.SaveAs(SaveFileDialog1.FileName, "html")
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
 
             End Try
 
@@ -199,6 +200,7 @@ Public Class FormRDLJournal
             Try
                 RdlViewerJournal.SaveAs(SaveFileDialog1.FileName, "csv")
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
 
             End Try
 
@@ -216,6 +218,7 @@ Public Class FormRDLJournal
             Try
                 RdlViewerJournal.SaveAs(SaveFileDialog1.FileName, "pdf")
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
 
             End Try
 
@@ -234,6 +237,7 @@ Public Class FormRDLJournal
             Try
                 RdlViewerJournal.SaveAs(SaveFileDialog1.FileName, "xml")
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
 
             End Try
 
@@ -312,6 +316,7 @@ Public Class FormRDLJournal
 
             doc.Dispose()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -327,6 +332,7 @@ Public Class FormRDLJournal
             Try
                 RdlViewerJournal.SaveAs(SaveFileDialog1.FileName, "xlsx")
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
 
             End Try
 
@@ -344,6 +350,7 @@ Public Class FormRDLJournal
             Try
                 RdlViewerJournal.SaveAs(SaveFileDialog1.FileName, "rtf")
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
 
             End Try
 
