@@ -108,7 +108,13 @@ Public Class FormSelectAccountForCur
                 ' EndEdit must come before Update, otherwise the new row is still pending and is
                 ' not written to ForCurAccounts.
                 DialogForeignCurrencies.ForCurAccountsBindingSource.EndEdit()
-                DialogForeignCurrencies.ForCurAccountsTableAdapter.Update(DialogForeignCurrencies.DataSetForeignCurrencies.ForCurAccounts)
+                Try
+                    DialogForeignCurrencies.ForCurAccountsTableAdapter.Update(DialogForeignCurrencies.DataSetForeignCurrencies.ForCurAccounts)
+                Catch exSave As Exception
+                    DialogForeignCurrencies.DataSetForeignCurrencies.ForCurAccounts.RejectChanges()
+                    MsgBox(exSave.Message, MsgBoxStyle.Exclamation, Nothing)
+                    Exit Sub
+                End Try
                 ' Clear Selections to avoid default selected first line showing in form
                 DialogForeignCurrencies.ForCurAccountsDataGridView.ClearSelection()
                 ' Closes only after the row has been saved.
@@ -395,9 +401,9 @@ Public Class FormSelectAccountForCur
         ' MIN over no rows gives DBNull. CInt then throws, and the outer Catch returns True, so a
         ' table with no rows counts as empty.
         Dim AccIdSQL As String = "SELECT MIN(AutoID) FROM [AC" + Replace(AccountNumber, "]", "]]") + "]"
-        ' Without ORDER BY, ExecuteScalar returns the Tag of whichever row the provider returns
-        ' first.
-        Dim LastTagSQL As String = "SELECT Tag FROM [AC" + Replace(AccountNumber, "]", "]]") + "]"
+        ' Rows whose Tag is not "1OBINSERT" are sorted first, so ExecuteScalar, which reads the
+        ' first row, returns such a Tag whenever one exists.
+        Dim LastTagSQL As String = "SELECT Tag FROM [AC" + Replace(AccountNumber, "]", "]]") + "] ORDER BY IIF(Tag = '1OBINSERT', 1, 0), AutoID"
         Try
             'check data integrity
             If OleDbConnection1.State = ConnectionState.Closed Then
