@@ -63,8 +63,9 @@ Public Class FormSelectAccountTrans
         Dim notFCT As Boolean = True
         Try
             ' Cells(4) is bound to AccountLevel, following the designer column order. Only level 3
-            ' rows do anything; levels 1 and 2 are ignored. Any exception, including a missing
-            ' CurrentRow, ends in the empty Catch with no change.
+            ' rows do anything; levels 1 and 2 are ignored. Without a CurrentRow nothing happens;
+            ' any exception ends in the Catch, which shows the error message.
+            If TableChartAccountsDataGridView.CurrentRow Is Nothing Then Exit Sub
             Select Case TableChartAccountsDataGridView.CurrentRow.Cells(4).Value
                 Case 3 'only select accounts that have 3 as AccountType (6-digits)
                     Dim AccountNumber, AccountName As String
@@ -168,7 +169,7 @@ Public Class FormSelectAccountTrans
                     End Select
             End Select
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 #End Region
