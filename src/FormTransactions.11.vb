@@ -248,7 +248,7 @@ Partial Public Class FormTransactions
                     Dim strYear As String = "SELECT MAX(CInt(Mid(Voucher, " + CStr(y) + ", 1000))) FROM JournalTable WHERE Voucher LIKE ? "
                     OleDbCommand1.CommandText = strYear
                     OleDbCommand1.Parameters.Clear()
-                    OleDbCommand1.Parameters.AddWithValue("Voucher", VoucherText + "%")
+                    OleDbCommand1.Parameters.AddWithValue("Voucher", VoucherText + " %")
                     ' This also writes the form field; ShowDefaultVoucher overwrites it with the
                     ' parsed value afterwards.
                     intJournalMaxVoucher = OleDbCommand1.ExecuteScalar
@@ -371,7 +371,7 @@ Partial Public Class FormTransactions
                 For Each CurrentRow As DataGridViewRow In JournalTableDataGridView.Rows
                     CellVoucherText = CurrentRow.Cells(8).Value.ToString()
 
-                    If CellVoucherText.StartsWith(VoucherText) Then
+                    If CellVoucherText.StartsWith(VoucherText & " ") Then
 
                         Dim VoucherComboBoxLenght As Integer = VoucherComboBox.Text.Length
                         Dim VoucherComboBoxLenghtAdd1 As Integer = VoucherComboBoxLenght + 1
@@ -482,6 +482,8 @@ Partial Public Class FormTransactions
             ' Draw a line on the screen
             myGraphics.DrawLine(myPen, 380, 14, 474, 14)
             myGraphics.DrawLine(myPen, 474, 14, 474, 40)
+            myPen.Dispose()
+            myGraphics.Dispose()
 
         End If
 
@@ -497,6 +499,8 @@ Partial Public Class FormTransactions
             ' Draw a line on the screen
             myGraphics.DrawLine(myPen, 380, 14, 570, 14)
             myGraphics.DrawLine(myPen, 570, 14, 570, 40)
+            myPen.Dispose()
+            myGraphics.Dispose()
 
         End If
 
