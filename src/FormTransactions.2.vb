@@ -237,6 +237,7 @@ Partial Public Class FormTransactions
                 sVATAccount = Row("VATAccNumber").ToString()
                 sTurnoverAccount = Row("TurnoverAccNumber").ToString()
                 ' A current grid row is required here, and this line is outside the Try.
+                If JournalTableDataGridView.CurrentRow Is Nothing Then Return
                 Dim idx As Integer = _
                 JournalTableDataGridView.CurrentRow.Index
                 ' A failure inside the entry routine is swallowed, and the search still counts as
@@ -260,6 +261,7 @@ Partial Public Class FormTransactions
                     sVatPercent = Format(CDbl(Row("VATPercent")), "F1")
                     sVATAccount = Row("VATAccNumber").ToString()
                     sTurnoverAccount = Row("TurnoverAccNumber").ToString()
+                    If JournalTableDataGridView.CurrentRow Is Nothing Then Return
                     Dim idx As Integer = _
                     JournalTableDataGridView.CurrentRow.Index
                     Try
