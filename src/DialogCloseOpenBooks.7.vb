@@ -666,7 +666,10 @@ Partial Public Class DialogCloseOpenBooks
                                      "JournalDataID LONG, " & _
                                      "CCenter VARCHAR(30), " & _
                                      "Voucher VARCHAR(20), " & _
-                                     "Tag VARCHAR(15))"
+                                     "Tag VARCHAR(15), " & _
+                                     "TagA VARCHAR(15), " & _
+                                     "TagB VARCHAR(15), " & _
+                                     "TagDate DATE)"
         OleDbCommandAC.Connection = OleDbConnectionNY
 
         'Fill the new AC-Table with an Opening Balance row

@@ -45,7 +45,7 @@ Partial Public Class FormTransactions
             OleDbCommand1.CommandText = SQLCreateAccTemp
             OleDbCommand1.ExecuteNonQuery()
             ' insert the data from the original account
-            SQLInsertDataTemp = "INSERT INTO tempACSort" & AccountNumber & " (TransDate, Description, Memorandum, CounterAcc, Debit, Credit, Balance, FCDebit, FCCredit, FCBalance, JournalDataID, CCenter, Voucher, Tag) SELECT TransDate, Description, Memorandum, CounterAcc, Debit, Credit, Balance, FCDebit, FCCredit, FCBalance, JournalDataID, CCenter, Voucher, Tag FROM AC" & AccountNumber & " ORDER BY TransDate, JournalDataID"
+            SQLInsertDataTemp = "INSERT INTO tempACSort" & AccountNumber & " (TransDate, Description, Memorandum, CounterAcc, Debit, Credit, Balance, FCDebit, FCCredit, FCBalance, JournalDataID, CCenter, Voucher, Tag, TagA, TagB, TagDate) SELECT TransDate, Description, Memorandum, CounterAcc, Debit, Credit, Balance, FCDebit, FCCredit, FCBalance, JournalDataID, CCenter, Voucher, Tag, TagA, TagB, TagDate FROM AC" & AccountNumber & " ORDER BY TransDate, JournalDataID"
             OleDbCommand1.CommandText = SQLInsertDataTemp
             OleDbCommand1.ExecuteNonQuery()
             ' delete the original account data table, so the records are not duplicated
@@ -57,7 +57,7 @@ Partial Public Class FormTransactions
             OleDbCommand1.CommandText = SQLCreateNewAccTable
             OleDbCommand1.ExecuteNonQuery()
             ' insert the data from the temporary table to the new only ordered table
-            Dim SQLInsertAccData As String = "INSERT INTO AC" & AccountNumber & " (TransDate, Description, Memorandum, CounterAcc, Debit, Credit, Balance, FCDebit, FCCredit, FCBalance, JournalDataID, CCenter, Voucher, Tag) SELECT TransDate, Description, Memorandum, CounterAcc, Debit, Credit, Balance, FCDebit, FCCredit, FCBalance, JournalDataID, CCenter, Voucher, Tag FROM tempACSort" & AccountNumber & " ORDER BY Tag, TransDate, JournalDataID"
+            Dim SQLInsertAccData As String = "INSERT INTO AC" & AccountNumber & " (TransDate, Description, Memorandum, CounterAcc, Debit, Credit, Balance, FCDebit, FCCredit, FCBalance, JournalDataID, CCenter, Voucher, Tag, TagA, TagB, TagDate) SELECT TransDate, Description, Memorandum, CounterAcc, Debit, Credit, Balance, FCDebit, FCCredit, FCBalance, JournalDataID, CCenter, Voucher, Tag, TagA, TagB, TagDate FROM tempACSort" & AccountNumber & " ORDER BY Tag, TransDate, JournalDataID"
             OleDbCommand1.CommandText = SQLInsertAccData
             OleDbCommand1.ExecuteNonQuery()
             ' delete temp table
