@@ -170,26 +170,26 @@ Partial Public Class FormTransactions
                 Try
                     VATPayableCreditAccEntry(CreditAccount)
                 Catch ex As Exception
-
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation, "AccountServer")
                 End Try
                 ' VAT Payable Debit Account
                 Try
                     VATPayableDebitAccEntry(DebitAccount)
                 Catch ex As Exception
-
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation, "AccountServer")
                 End Try
 
                 ' VAT Receivable Debit Account
                 Try
                     VATReceivableDebitAccEntry(DebitAccount)
                 Catch ex As Exception
-
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation, "AccountServer")
                 End Try
                 ' VAT Receivable Credit Account
                 Try
                     VATReceivableCreditAccEntry(CreditAccount)
                 Catch ex As Exception
-
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation, "AccountServer")
                 End Try
 
                 ' A fresh blank row becomes current for the next entry. Any VAT lines added above
@@ -361,17 +361,6 @@ Partial Public Class FormTransactions
                         DebitLineOn = False : CreditLineOn = False
                         Refresh()
 
-                        UpdateRowID()
-                        JournalDataIDTextBox.Text = JournalTableDataGridView.CurrentRow.Cells(0).Value
-                        ButtonEnter.BackColor = Nothing
-                        ButtonPostToJournal.Enabled = True 'Then after a complete entry this button shall be enabled
-                        ButtonPostToJournal.BackColor = System.Drawing.Color.GreenYellow
-                        ' The voucher/date Focus further down runs later and takes the focus away
-                        ' from the post button again.
-                        If My.Settings.SkipPostYes = False Then
-                            ButtonPostToJournal.Focus()
-                        End If
-
                         ' Returns to the blank last row after the edit.
                         JournalTableBindingSource.MoveLast()
 
@@ -381,6 +370,17 @@ Partial Public Class FormTransactions
                             VoucherComboBox.Focus()
                         Else
                             DateDateTimePicker.Focus()
+                        End If
+
+                        UpdateRowID()
+                        JournalDataIDTextBox.Text = JournalTableDataGridView.CurrentRow.Cells(0).Value
+                        ButtonEnter.BackColor = Nothing
+                        ButtonPostToJournal.Enabled = True 'Then after a complete entry this button shall be enabled
+                        ButtonPostToJournal.BackColor = System.Drawing.Color.GreenYellow
+                        ' This Focus runs after the voucher/date Focus above, so unless posting is
+                        ' skipped the post button ends up focused.
+                        If My.Settings.SkipPostYes = False Then
+                            ButtonPostToJournal.Focus()
                         End If
 
                         Try
