@@ -584,6 +584,10 @@ Partial Public Class FormTransactions
             ' Must run before ShowDebitAccountBalance, whose branch depends on the
             ' LabelDebitFCSymbol.Visible this sets.
             CheckIfDebitAccountIsFCAccount()
+            If DebitAccountTextBox.Text = "" Then
+                e.Cancel = True
+                Exit Sub
+            End If
             ShowDebitAccountBalance()
             If Not FCAmountTextBox.Text = String.Empty Then
                 AdjustFCLabelBalances()
@@ -677,6 +681,7 @@ Partial Public Class FormTransactions
                         MessageBox.Show(strErrorMessage1, strErrorMessage2 & DebitFCSymbol, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         DebitAccountTextBox.Text = ""
                         LabelDebitFCSymbol.Text = ""
+                        LabelDebitFCSymbol.Visible = False
                         LabelDebitBalance.Text = ""
                         LinkLabelDebitAcc.Text = ""
                         DebitLineOn = False
