@@ -66,16 +66,18 @@ Public Class LoginFormStart
 
         strCurrentUserSecurity = ""
         Try
-            Dim key As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Pelnorix\Security", False)
-            strCurrentUserSecurity = key.GetValue(UserName)
+            Using key As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Pelnorix\Security", False)
+                strCurrentUserSecurity = key.GetValue(UserName)
+            End Using
         Catch ex As Exception
         End Try
 
 
         strSecurityAS = ""
         Try
-            Dim key As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Pelnorix\SecurityASAuditor", False)
-            strSecurityAS = key.GetValue(UserName)
+            Using key As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Pelnorix\SecurityASAuditor", False)
+                strSecurityAS = key.GetValue(UserName, "")
+            End Using
         Catch ex As Exception
         End Try
 
