@@ -86,9 +86,12 @@ Module ModuleDataSets
         myCommand = New OleDbDataAdapter(mySQL, myConnection)
         ' Any error from opening is dropped, and Fill then tries to open the connection itself.
         Try : myConnection.Open() : Catch ex As Exception : End Try
-        myCommand.Fill(dsCostCenter, "Table1")
-        ' Fill leaves an already opened connection open, so it has to be closed here.
-        myConnection.Close()
+        Try
+            myCommand.Fill(dsCostCenter, "Table1")
+        Finally
+            ' Fill leaves an already opened connection open, so it has to be closed here.
+            myConnection.Close()
+        End Try
     End Sub
 
 '#Fill dsCtrl
