@@ -89,7 +89,8 @@ Public Class DialogVATReceivable
             TableAdapterManager.Connection.ConnectionString = strConnPW
             VATReceivableBindingNavigatorSaveItem.PerformClick()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
         Try
             VATReceivableTableAdapter.FillByRowIndex(Me.DataSetVATReceivable.VATReceivable)
@@ -191,7 +192,13 @@ Public Class DialogVATReceivable
                 Exit Sub
             End If
         Else
-            VATReceivableDataGridView.CurrentRow.Cells(1).Value = CSng(TextBoxPercent.Text.ToString)
+            Try
+                VATReceivableDataGridView.CurrentRow.Cells(1).Value = CSng(TextBoxPercent.Text.ToString)
+            Catch ex As InvalidCastException
+                MsgBox(ex.Message)
+                TextBoxPercent.Focus()
+                Exit Sub
+            End Try
             VATReceivableDataGridView.CurrentRow.Cells(2).Value = TextBoxVATPayable.Text.ToString
             VATReceivableDataGridView.CurrentRow.Cells(3).Value = ComboBoxCtrl.Text.ToString
             VATReceivableDataGridView.CurrentRow.Cells(4).Value = TextBoxSales.Text.ToString
@@ -755,7 +762,8 @@ Public Class DialogVATReceivable
         Try
             ' Runs only after Validating passed. Where the decimal separator is a period, "19"
             ' becomes "19.0"; text CDbl cannot read is left as typed.
-            Me.TextBoxPercent.Text = Format(CDbl(Me.TextBoxPercent.Text), "F1")
+            Dim strDec As String = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
+            Me.TextBoxPercent.Text = Format(CDbl(Me.TextBoxPercent.Text.Replace(",", strDec).Replace(".", strDec)), "F1")
         Catch ex As Exception
 
         End Try
