@@ -374,7 +374,8 @@ Public Class DialogStdTransDefine
             Me.TableAdapterManager.Connection.ConnectionString = strConnPW
             Me.StdTransBindingNavigatorSaveItem.PerformClick()
         Catch ex As Exception
-
+            MsgBox(String.Concat("ButtonInsertLine_Click()" & vbLf & vbLf & ex.Message))
+            Exit Sub
         End Try
 
         'refill the table
@@ -676,8 +677,9 @@ Public Class DialogStdTransDefine
                 Me.AmountTextBox.Text = Format(amtConv, "N2")
             End If
         Catch ex As Exception
-            ' e.Cancel is not set here, so after this message the user can still leave the field.
+            ' e.Cancel is set here too, so the user cannot leave the field with unreadable text.
             MsgBox(msg2, MsgBoxStyle.Information)
+            e.Cancel = True
             Me.AmountTextBox.Focus()
         End Try
 
