@@ -113,7 +113,12 @@ Public Class DialogForeignCurrencies
             ' qualify. A missing current row throws and is ignored.
             If ForCurDefinitionDataGridView.CurrentRow.Cells(2).Value.ToString = "" Then
                 ForCurDefinitionBindingSource.RemoveCurrent()
-                ForCurDefinitionBindingNavigatorSaveItem.PerformClick()
+                Try
+                    ForCurDefinitionBindingNavigatorSaveItem.PerformClick()
+                Catch exSave As Exception
+                    DataSetForeignCurrencies.ForCurDefinition.RejectChanges()
+                    MsgBox("ButtonDeleteLine_Click" & Chr(10) & Chr(10) & exSave.Message, MsgBoxStyle.Exclamation)
+                End Try
             Else
                 Select Case FORM_MAIN.CurrentLanguage
                     Case "en", "en-US"
