@@ -118,6 +118,7 @@ Public Class DialogSelectStdTrans
 
 
     Private Sub StdTransDataGridView_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles StdTransDataGridView.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         PostStdTrans()
 
         ' The dialog closes even when posting failed.
