@@ -58,6 +58,7 @@ Public Class DialogSelectAccountToView
         Try
             FilldsChartAllAcc()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         CreateAccountsKeyList()
 
