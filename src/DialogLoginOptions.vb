@@ -92,6 +92,7 @@ Public Class DialogLoginOptions
         Try
             regSoftware = Registry.CurrentUser.OpenSubKey("Software\Pelnorix\SecurityASAuditor", False)
             valueAD = regSoftware.GetValue(valueUser)
+            regSoftware.Close()
         Catch ex As Exception
 
         End Try

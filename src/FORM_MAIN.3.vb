@@ -181,6 +181,7 @@ Partial Public Class FORM_MAIN
         Dim ObjReg As Microsoft.Win32.RegistryKey
         ObjReg = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Pelnorix\Security", False)
         strRegParameter = ObjReg.GetValue(strValueName)
+        ObjReg.Close()
       Catch ex As Exception
       End Try
     Catch ex As Exception
@@ -206,6 +207,7 @@ Partial Public Class FORM_MAIN
         Dim ObjReg As Microsoft.Win32.RegistryKey
         ObjReg = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Pelnorix\SecurityASAuditor", False)
         strRegParameter = ObjReg.GetValue(strValueName)
+        ObjReg.Close()
       Catch ex As Exception
       End Try
     Catch ex As Exception
