@@ -195,6 +195,8 @@ Partial Public Class FORM_MAIN
         Try
             FormRDLBalanceSheet.ShowDialog()
         Catch ex As Exception
+            PleaseWait(False)
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -211,6 +213,8 @@ Partial Public Class FORM_MAIN
         Try
             FormRDLIncomeStatement.ShowDialog()
         Catch ex As Exception
+            PleaseWait(False)
+            MsgBox(ex.Message)
         End Try
 
     End Sub

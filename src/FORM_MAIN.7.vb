@@ -549,6 +549,7 @@ Partial Public Class FORM_MAIN
         Catch exArg As ArgumentOutOfRangeException
             FormRDLAccount.Dispose()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
 
