@@ -965,7 +965,7 @@ Public Class DialogDefineClients
             ' The subject is the company name (or 'AccountServer'), a resource word and the client
             ' name. Process.Start hands the link to the registered mail program; if that fails,
             ' the user gets a message instead.
-            Process.Start("mailto:" & strEMailTo & "?subject=" & strSubject & " " & FORM_MAIN.rm.GetString("String10") & " " & strMandant & "&Body=")
+            Process.Start("mailto:" & strEMailTo & "?subject=" & Uri.EscapeDataString(strSubject) & " " & FORM_MAIN.rm.GetString("String10") & " " & strMandant & "&Body=")
         Catch ex As Exception
             MsgBox(FORM_MAIN.rm.GetString("String20") & vbLf & FORM_MAIN.rm.GetString("String21"), MsgBoxStyle.Information)
             Exit Sub

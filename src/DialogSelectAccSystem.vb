@@ -565,7 +565,7 @@ GoAway:
         Try
             ' Process.Start hands the mailto URI to the registered mail handler. If it throws, the
             ' message below is shown instead.
-            System.Diagnostics.Process.Start("mailto:" & EmailAddress & "?subject=" & CompanyName & " " & FORM_MAIN.rm.GetString("String10") & " " & ClientName & "&Body=")
+            System.Diagnostics.Process.Start("mailto:" & EmailAddress & "?subject=" & Uri.EscapeDataString(CompanyName) & " " & FORM_MAIN.rm.GetString("String10") & " " & ClientName & "&Body=")
         Catch ex As Exception
             MsgBox(FORM_MAIN.rm.GetString("String20") & vbLf & FORM_MAIN.rm.GetString("String21"), MsgBoxStyle.Information)
         End Try
