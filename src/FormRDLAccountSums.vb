@@ -270,6 +270,7 @@ Public Class FormRDLAccountSums
             Try
                 RdlViewerSums.SaveAs(SaveFileDialog1.FileName, strType)
             Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub
@@ -309,6 +310,7 @@ Public Class FormRDLAccountSums
             End If
             pdocument.Dispose()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 

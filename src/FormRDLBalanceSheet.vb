@@ -375,6 +375,7 @@ Public Class FormRDLBalanceSheet
             Try
                 RdlViewerBalance.SaveAs(SaveFileDialog1.FileName, strType)
             Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub
@@ -414,6 +415,7 @@ Public Class FormRDLBalanceSheet
             End If
             pdocument.Dispose()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -93,6 +93,7 @@ Public Class FormRDLCostCenter
             Try
                 RdlViewerCC.SaveAs(SaveFileDialog1.FileName, strType)
             Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
         End If
 
@@ -134,6 +135,7 @@ Public Class FormRDLCostCenter
             End If
             myDoc.Dispose()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
     End Sub

@@ -329,6 +329,7 @@ Public Class FormRDLIncomeStatement
             Try
                 RdlViewerIncome.SaveAs(SaveFileDialog1.FileName, "csv")
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End Try
 
 
@@ -344,6 +345,7 @@ Public Class FormRDLIncomeStatement
             Try
                 RdlViewerIncome.SaveAs(SaveFileDialog1.FileName, "html")
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End Try
 
         End If
@@ -358,6 +360,7 @@ Public Class FormRDLIncomeStatement
             Try
                 RdlViewerIncome.SaveAs(SaveFileDialog1.FileName, "xml")
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End Try
 
         End If
@@ -558,6 +561,7 @@ Public Class FormRDLIncomeStatement
             Try
                 RdlViewerIncome.SaveAs(SaveFileDialog1.FileName, "xlsx")
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End Try
 
 
@@ -573,6 +577,7 @@ Public Class FormRDLIncomeStatement
             Try
                 RdlViewerIncome.SaveAs(SaveFileDialog1.FileName, "rtf")
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End Try
 
 
