@@ -32,14 +32,14 @@ Public Class DialogPrintAllAccInOne
     Private Sub DialogPrintAllAccInOne_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim nullPoint As New Point(0, 0)
+        Me.Height = CInt(My.Settings.DPrintAllAccInOneHeight)
+        Me.Width = CInt(My.Settings.DPrintAllAccInOneWidth)
+
         ' Location is bound to a setting; (0, 0) is treated as never saved, and the dialog is
         ' centred.
         If Me.Location = nullPoint Then
             Me.CenterToScreen()
         End If
-
-        Me.Height = CInt(My.Settings.DPrintAllAccInOneHeight)
-        Me.Width = CInt(My.Settings.DPrintAllAccInOneWidth)
 
         strConnPW = CStr(Module1_DBInfo.strConnPW())
         Me.OleDbConnection1.ConnectionString = strConnPW

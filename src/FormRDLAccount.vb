@@ -30,16 +30,15 @@ Public Class FormRDLAccount
                 strAccount = "Account"
         End Select
 
+        ' The saved size is applied before centring, so centring uses the saved size.
+        Height = My.Settings.FormRDLAccountHeight
+        Width = My.Settings.FormRDLAccountWidth
+
         ' Location is bound to the FormRDLAccountLoc setting, so (0, 0) is taken to mean no saved
         ' position. A window really placed at (0, 0) is also re-centred.
         If Location = New Point(0, 0) Then
             CenterToScreen()
         End If
-
-        ' The saved size is applied after centring, so centring uses the designer size and a
-        ' larger saved size grows to the right and down from there.
-        Height = My.Settings.FormRDLAccountHeight
-        Width = My.Settings.FormRDLAccountWidth
 
         ' This runs after the size is restored, so the viewer is rebuilt at the final window size.
         RdlViewerAccount.Refresh()

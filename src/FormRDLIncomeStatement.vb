@@ -26,14 +26,14 @@ Public Class FormRDLIncomeStatement
     Private Sub DialogIncomeStatement_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         OleDbConnection1.ConnectionString = strConnPW
 
+        Me.Height = My.Settings.IncomeStatementHeight
+        Me.Width = My.Settings.IncomeStatementWidth
+
         ' (0,0) is taken to mean no saved location yet, so the window is centred instead of
         ' sitting in the screen corner.
         If Me.Location = New Point(0, 0) Then
             Me.CenterToScreen()
         End If
-
-        Me.Height = My.Settings.IncomeStatementHeight
-        Me.Width = My.Settings.IncomeStatementWidth
 
         ' Setting ComboBoxZoom.Text fires ComboBoxZoom_TextChanged, which applies the matching
         ' zoom mode; the text must be one of the names handled there.
