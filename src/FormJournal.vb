@@ -841,10 +841,9 @@ Partial Public Class FormJournal
 
         If i > -1 Then
             Try
-                ' Scrolls so the row above the first hit is at the top. For a hit in row 0 the
-                ' index is -1; the setter throws and the catch leaves the scroll position
-                ' unchanged.
-                JournalTableDataGridView1.FirstDisplayedScrollingRowIndex = i - 1
+                ' Scrolls so the row above the first hit is at the top. A hit in row 0 puts row 0
+                ' at the top.
+                JournalTableDataGridView1.FirstDisplayedScrollingRowIndex = Math.Max(i - 1, 0)
             Catch ex As Exception
 
             End Try
