@@ -579,7 +579,7 @@ Public Class DialogAccountSheet
                             Next
                         Next
                         '------- Count the number of cells selected and print to LabelSearchResults.Text-
-                        Dim STR1 As Int16 = Me.AccountSheetTempDataGridView.SelectedCells.Count
+                        Dim STR1 As Integer = Me.AccountSheetTempDataGridView.SelectedCells.Count
                         ' Zero and more than one both use the plural text.
                         If STR1 = 1 Then
                             LabelSearchResults.Text = STR1 & " Result"
@@ -662,7 +662,7 @@ Public Class DialogAccountSheet
                             Next
                         Next
                         '------- Count the number of cells selected and print to LabelSearchResults.Text-
-                        Dim STR1 As Int16 = Me.AccountSheetTempDataGridView.SelectedCells.Count
+                        Dim STR1 As Integer = Me.AccountSheetTempDataGridView.SelectedCells.Count
                         If STR1 = 1 Then
                             LabelSearchResults.Text = STR1 & " Ergebnis"
                         ElseIf STR1 > 1 Or STR1 = 0 Then
@@ -726,7 +726,7 @@ Public Class DialogAccountSheet
                             Next
                         Next
                         '------- Count the number of cells selected and print to LabelSearchResults.Text-
-                        Dim STR1 As Int16 = Me.AccountSheetTempDataGridView.SelectedCells.Count
+                        Dim STR1 As Integer = Me.AccountSheetTempDataGridView.SelectedCells.Count
                         If STR1 = 1 Then
                             LabelSearchResults.Text = STR1 & " Result"
                         ElseIf STR1 > 1 Or STR1 = 0 Then
