@@ -344,7 +344,7 @@ Public Class DialogAccountSheet
 
                         Case "en"
                             DialogMemo.Text = "Memo attached to transaction " & IDjrNo
-                        Case "de"
+                        Case "de", "de-DE"
                             DialogMemo.Text = "Memo zu Buchung Nr. " & IDjrNo
                         Case Else
                             DialogMemo.Text = "Memo attached to transaction " & IDjrNo

@@ -585,7 +585,7 @@ Partial Public Class DialogChartDefinition
 
                         Case "en"
                             MessageBox.Show("This account contains transactions and cannot be removed!", "Account: " & AccountNumberToDelete, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Case "de"
+                        Case "de", "de-DE"
                             MessageBox.Show("Dieses Konto enthält Buchungen und kann nicht gelöscht werden!", "Konto: " & AccountNumberToDelete, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Case Else 'en
                             MessageBox.Show("This account contains transactions and cannot be removed!", "Account: " & AccountNumberToDelete, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -29,7 +29,7 @@ Partial Public Class DialogCloseOpenBooks
         ' Other languages get the German texts for Msg01 to Msg06 and the English ones for Msg07
         ' to Msg10.
         Select Case FORM_MAIN.CurrentLanguage
-            Case "en", "en-EN"
+            Case "en", "en-EN", "en-US"
                 Msg01 = "Please enter a system name!"
                 Msg02 = "Please select Database Server Directory Path!"
                 Msg03 = "This system is not available to update!"
