@@ -240,7 +240,7 @@ Partial Public Class FormTransactions
                 If JournalTableDataGridView.CurrentRow Is Nothing Then Return
                 Dim idx As Integer = _
                 JournalTableDataGridView.CurrentRow.Index
-                ' A failure inside the entry routine is swallowed, and the search still counts as
+                ' A failure inside the entry routine is shown, and the search still counts as
                 ' matched.
                 Try
                     VATPayableCtrlEntry( _
@@ -248,6 +248,7 @@ Partial Public Class FormTransactions
                     sVATAccount, sTurnoverAccount)
                     Exit For
                 Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation, "AccountServer")
                     Exit For
                 End Try
             End If
@@ -270,6 +271,7 @@ Partial Public Class FormTransactions
                         sVATAccount, sTurnoverAccount)
                         Exit For
                     Catch ex As Exception
+                        MsgBox(ex.Message, MsgBoxStyle.Exclamation, "AccountServer")
                         Exit For
                     End Try
                 End If
