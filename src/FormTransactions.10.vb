@@ -82,6 +82,7 @@ Partial Public Class FormTransactions
                     MessageBox.Show(MsgBoxTextForeignCurrencyError, MsgBoxTitleForeignCurrencyError & CreditCurName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     CreditAccountTextBox.Text = ""
                     LabelCreditFCSymbol.Text = ""
+                    LabelCreditFCSymbol.Visible = False
                     LabelCreditBalance.Text = ""
                     LinkLabelCreditAcc.Text = ""
                     CreditLineOn = False
@@ -213,6 +214,10 @@ Partial Public Class FormTransactions
                 ' FC detection runs before the balance is shown, so the symbol, rate and
                 ' FCAmountTextBox state are already set for this account.
                 CheckIfCreditAccountIsFCAccount()
+                If CreditAccountTextBox.Text = "" Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
 
                 ShowCreditAccountBalance()
                 If FCAmountTextBox.Text <> String.Empty Then
