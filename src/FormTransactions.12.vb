@@ -327,6 +327,8 @@ Partial Public Class FormTransactions
         ' again.
         AppGraphic.ReleaseHdc(srcDC)
         SnapShotGraphic.ReleaseHdc(desDC)
+        SnapShotGraphic.Dispose()
+        AppGraphic.Dispose()
 
 
         Try
