@@ -1239,12 +1239,13 @@ Public Class DialogStorno
         Dim GenMsgBoxAnswer = MessageBox.Show(Msg, "AccountServer", MessageBoxButtons.OKCancel, _
                                         MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
         If GenMsgBoxAnswer = Windows.Forms.DialogResult.OK Then
-            If PostingAllowed() = False Then
+            If ClaimPosting() = False Then
                 MessageBox.Show(Msg2, Msg3, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             Else
                 PostingInProgress(1)
                 Me.Cursor = Cursors.WaitCursor
+                Try
 
                 Dim intGridRowIndex As Integer
                 Try
@@ -1265,6 +1266,9 @@ Public Class DialogStorno
                     ' DeleteTransaction clears the flag itself; this writes 0 again.
                     PostingInProgress(0)
                 Catch ex As Exception
+                End Try
+                Finally
+                    PostingInProgress(0)
                 End Try
             End If
         ElseIf GenMsgBoxAnswer = Windows.Forms.DialogResult.Cancel Then
