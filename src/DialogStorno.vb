@@ -949,8 +949,8 @@ Public Class DialogStorno
             OleDbCommand1.ExecuteNonQuery()
 
             'SQLInsertTempID: Insert Data Into the temporary table
-            SQLInsertDataTemp = "INSERT INTO " & TableName("tempACSort", AccountNumber) & " (TransDate, Description, Memorandum, CounterAcc, Debit, Credit, Balance, FCDebit, FCCredit, FCBalance, JournalDataID, CCenter, Voucher, Tag)" & _
-                " SELECT TransDate, Description, Memorandum, CounterAcc, Debit, Credit, Balance, FCDebit, FCCredit, FCBalance, JournalDataID, CCenter, Voucher, Tag FROM " & TableName("AC", AccountNumber) & _
+            SQLInsertDataTemp = "INSERT INTO " & TableName("tempACSort", AccountNumber) & " (TransDate, Description, Memorandum, CounterAcc, Debit, Credit, Balance, FCDebit, FCCredit, FCBalance, JournalDataID, CCenter, Voucher, Tag, TagA, TagB, TagDate)" & _
+                " SELECT TransDate, Description, Memorandum, CounterAcc, Debit, Credit, Balance, FCDebit, FCCredit, FCBalance, JournalDataID, CCenter, Voucher, Tag, TagA, TagB, TagDate FROM " & TableName("AC", AccountNumber) & _
                 " ORDER BY TransDate, JournalDataID"
             OleDbCommand1.CommandText = SQLInsertDataTemp
             OleDbCommand1.ExecuteNonQuery()
@@ -969,11 +969,9 @@ Public Class DialogStorno
             OleDbCommand1.ExecuteNonQuery()
 
             'SQLInsertDataAcc: Insert Data Into the table
-            Dim SQLInsertDataAcc As String = "INSERT INTO " & TableName("AC", AccountNumber) & " (TransDate, Description, Memorandum, CounterAcc, Debit, Credit, Balance, FCDebit, FCCredit, FCBalance, JournalDataID, CCenter, Voucher, Tag)" & _
-                " SELECT TransDate, Description, Memorandum, CounterAcc, Debit, Credit, Balance, FCDebit, FCCredit, FCBalance, JournalDataID, CCenter, Voucher, Tag FROM " & TableName("tempACSort", AccountNumber) & _
+            Dim SQLInsertDataAcc As String = "INSERT INTO " & TableName("AC", AccountNumber) & " (TransDate, Description, Memorandum, CounterAcc, Debit, Credit, Balance, FCDebit, FCCredit, FCBalance, JournalDataID, CCenter, Voucher, Tag, TagA, TagB, TagDate)" & _
+                " SELECT TransDate, Description, Memorandum, CounterAcc, Debit, Credit, Balance, FCDebit, FCCredit, FCBalance, JournalDataID, CCenter, Voucher, Tag, TagA, TagB, TagDate FROM " & TableName("tempACSort", AccountNumber) & _
                 " ORDER BY TransDate, JournalDataID"
-            ' The column lists of both copies leave out TagA, TagB and TagDate, so each rebuild
-            ' leaves those columns empty.
             OleDbCommand1.CommandText = SQLInsertDataAcc
             OleDbCommand1.ExecuteNonQuery()
 
