@@ -196,6 +196,7 @@ DeleteTempTable:
 
         Catch exp As System.Exception
             MsgBox("'SQLCreateSysInfo' failed!" & vbLf & exp.Message)
+            Throw
         Finally
             OleDbConnectionNewYear.Close()
         End Try
@@ -236,6 +237,7 @@ DeleteTempTable:
             ' does nothing.
             OleDbConnectionNewYear.Close()
             MsgBox("'SetSystemInfo' in new system failed!" & vbLf & vbLf & exp.Message)
+            Throw
         Finally
             OleDbConnectionNewYear.Close()
         End Try
@@ -434,6 +436,7 @@ DeleteTempTable:
 
         Catch exp As System.Exception
             MsgBox("'CreateTableJournal' failed!" & vbLf & exp.Message)
+            Throw
         Finally
             OleDbConnectionNewYear.Close()
         End Try
