@@ -83,7 +83,12 @@ Public Class DialogMaintenance
             Dim CtrlToRelease As String = String.Empty
             If ComboBoxCtrl.Text.ToString <> String.Empty Then
                 CtrlToRelease = ComboBoxCtrl.Text.ToString
-                ReleaseCharInUse(CtrlToRelease)
+                Try
+                    ReleaseCharInUse(CtrlToRelease)
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                    ResetFailed = True
+                End Try
                 ComboBoxCtrl.Text = String.Empty
             End If
             ' Rebuilds the list after CharInUse is reset, so the released key drops out. This
@@ -282,7 +287,7 @@ Public Class DialogMaintenance
             OleDbCommand1.Parameters.AddWithValue("@KeyChar", If(KeyChar, String.Empty))
             OleDbCommand1.ExecuteNonQuery()
         Catch ex As Exception
-            MsgBox(ex.Message)
+            Throw
         Finally
             OleDbCommand1.Parameters.Clear()
             OleDbConnection1.Close()
