@@ -56,8 +56,9 @@ Public Class FormSelectAccountForCur
     ''' </summary>
     Private Sub SelectAccount()
         Try
-            ' A missing CurrentRow or a DBNull level throws, and the empty Catch swallows it, so
-            ' the click does nothing.
+            ' Without a CurrentRow the click does nothing; a DBNull level throws, and the Catch
+            ' shows the error message.
+            If TableChartAccountsDataGridView.CurrentRow Is Nothing Then Exit Sub
             If TableChartAccountsDataGridView.CurrentRow.Cells(4).Value = 3 Then
                 FCSymbol = DialogForeignCurrencies.CurrentFCSymbol
                 SelAccNumber = TableChartAccountsDataGridView.CurrentRow.Cells(2).Value.ToString
@@ -121,6 +122,7 @@ Public Class FormSelectAccountForCur
                 Me.Close()
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
