@@ -53,6 +53,7 @@ Public Class FormSelectAccountTrans
     ''' SelectAccount reads CurrentRow, not e, so one click both makes a row current and picks it.
     ''' </summary>
     Private Sub TableChartAccountsDataGridView_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles TableChartAccountsDataGridView.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         SelectAccount() 'select account
     End Sub
 #End Region
