@@ -123,9 +123,9 @@ Partial Public Class DialogChartDefinition
             ' name is translated.
             If TableChartAccountsDataGridView.CurrentRow.Cells(6).Value.ToString = "" Then
 
-                Dim AccountNumber As String
-                Dim AccountLavel As String
-                Dim Lavel As String
+                Dim AccountClass As String
+                Dim AccountLevel As String
+                Dim AccountType As String
                 Dim ClassNumber As String
 
                 Dim AccountNumberTextValue As String = ""
@@ -140,31 +140,31 @@ Partial Public Class DialogChartDefinition
                     AccountNameTextValue = AccountNameTextBox.Text.ToString
                 End If
 
-                AccountNumber = String.Empty
+                AccountClass = String.Empty
                 ClassNumber = String.Empty
-                AccountLavel = String.Empty
-                Lavel = String.Empty
+                AccountLevel = String.Empty
+                AccountType = String.Empty
 
                 ' "en-EN" does not match this first Case but reaches Case Else, which sets the
                 ' same English values.
                 Select Case FORM_MAIN.CurrentLanguage
                     Case "en", "en-US"
                         If RadioButtonDA.Checked Then
-                            ' AccountLavel is the level code stored in cell 4, and Lavel is the
-                            ' display label stored in cell 5. The class name held in AccountNumber
+                            ' AccountLevel is the level code stored in cell 4, and AccountType is the
+                            ' display label stored in cell 5. The class name held in AccountClass
                             ' goes to cell 6.
-                            AccountLavel = CONTROL_LEVEL3_OR_DETAILLEVEL
-                            Lavel = "Detail"
+                            AccountLevel = CONTROL_LEVEL3_OR_DETAILLEVEL
+                            AccountType = "Detail"
                         End If
 
                         If RadioButtonSA2.Checked Then
-                            AccountLavel = CONTROL_LEVEL2
-                            Lavel = "Control 2"
+                            AccountLevel = CONTROL_LEVEL2
+                            AccountType = "Control 2"
                         End If
 
                         If RadioButtonSA1.Checked Then
-                            AccountLavel = CONTROL_LEVEL1
-                            Lavel = "Control 1"
+                            AccountLevel = CONTROL_LEVEL1
+                            AccountType = "Control 1"
                         End If
 
                         ' Class numbers as stored in the grid: "1" assets and receivables, "2"
@@ -172,176 +172,176 @@ Partial Public Class DialogChartDefinition
                         ' "80" and "90" are the single special accounts. The checks below compare
                         ' against this text.
                         If RadioButtonAA.Checked Then
-                            AccountNumber = "Asset"
+                            AccountClass = "Asset"
                             ClassNumber = "1"
                         End If
 
                         If RadioButtonAR.Checked Then
-                            AccountNumber = "Receivable"
+                            AccountClass = "Receivable"
                             ClassNumber = "1"
                         End If
 
                         If RadioButtonLA.Checked Then
-                            AccountNumber = "Liability"
+                            AccountClass = "Liability"
                             ClassNumber = "2"
                         End If
 
                         If RadioButtonAP.Checked Then
-                            AccountNumber = "Payable"
+                            AccountClass = "Payable"
                             ClassNumber = "2"
                         End If
 
                         If RadioButtonEQA.Checked Then
-                            AccountNumber = "Equity"
+                            AccountClass = "Equity"
                             ClassNumber = "3"
                         End If
 
                         If RadioButtonRA.Checked Then
-                            AccountNumber = "Revenue"
+                            AccountClass = "Revenue"
                             ClassNumber = "4"
                         End If
 
                         If RadioButtonEA.Checked Then
-                            AccountNumber = "Expense"
+                            AccountClass = "Expense"
                             ClassNumber = "5"
                         End If
                         If RadioButtonCA.Checked Then
-                            AccountNumber = "OBS-Account"
+                            AccountClass = "OBS-Account"
                             ClassNumber = "70"
                         End If
                         If RadioButtonPL.Checked Then
-                            AccountNumber = "P+L-Account"
+                            AccountClass = "P+L-Account"
                             ClassNumber = "80"
                         End If
                         If RadioButtonIA.Checked Then
-                            AccountNumber = "Interim-Account"
+                            AccountClass = "Interim-Account"
                             ClassNumber = "90"
                         End If
 
                     Case "de", "de-DE"
                         If RadioButtonDA.Checked Then
-                            AccountLavel = CONTROL_LEVEL3_OR_DETAILLEVEL
-                            Lavel = "Detail"
+                            AccountLevel = CONTROL_LEVEL3_OR_DETAILLEVEL
+                            AccountType = "Detail"
                         End If
 
                         If RadioButtonSA2.Checked Then
-                            AccountLavel = CONTROL_LEVEL2
-                            Lavel = "Gruppe 2"
+                            AccountLevel = CONTROL_LEVEL2
+                            AccountType = "Gruppe 2"
                         End If
 
                         If RadioButtonSA1.Checked Then
-                            AccountLavel = CONTROL_LEVEL1
-                            Lavel = "Gruppe 1"
+                            AccountLevel = CONTROL_LEVEL1
+                            AccountType = "Gruppe 1"
                         End If
 
                         If RadioButtonAA.Checked Then
-                            AccountNumber = "Aktiva"
+                            AccountClass = "Aktiva"
                             ClassNumber = "1"
                         End If
 
                         If RadioButtonAR.Checked Then
-                            AccountNumber = "Debitoren"
+                            AccountClass = "Debitoren"
                             ClassNumber = "1"
                         End If
 
                         If RadioButtonLA.Checked Then
-                            AccountNumber = "Passiva"
+                            AccountClass = "Passiva"
                             ClassNumber = "2"
                         End If
 
                         If RadioButtonAP.Checked Then
-                            AccountNumber = "Kreditoren"
+                            AccountClass = "Kreditoren"
                             ClassNumber = "2"
                         End If
 
                         If RadioButtonEQA.Checked Then
-                            AccountNumber = "Eigenkapital"
+                            AccountClass = "Eigenkapital"
                             ClassNumber = "3"
                         End If
 
                         If RadioButtonRA.Checked Then
-                            AccountNumber = "Ertrag"
+                            AccountClass = "Ertrag"
                             ClassNumber = "4"
                         End If
 
                         If RadioButtonEA.Checked Then
-                            AccountNumber = "Aufwand"
+                            AccountClass = "Aufwand"
                             ClassNumber = "5"
                         End If
 
                         If RadioButtonCA.Checked Then
-                            AccountNumber = "EBK"
+                            AccountClass = "EBK"
                             ClassNumber = "70"
                         End If
                         If RadioButtonPL.Checked Then
-                            AccountNumber = "G+V-Konto"
+                            AccountClass = "G+V-Konto"
                             ClassNumber = "80"
                         End If
                         If RadioButtonIA.Checked Then
-                            AccountNumber = "Sammelkonto"
+                            AccountClass = "Sammelkonto"
                             ClassNumber = "90"
                         End If
 
                     Case Else
                         If RadioButtonDA.Checked Then
-                            AccountLavel = CONTROL_LEVEL3_OR_DETAILLEVEL
-                            Lavel = "Detail"
+                            AccountLevel = CONTROL_LEVEL3_OR_DETAILLEVEL
+                            AccountType = "Detail"
                         End If
 
                         If RadioButtonSA2.Checked Then
-                            AccountLavel = CONTROL_LEVEL2
-                            Lavel = "Control 2"
+                            AccountLevel = CONTROL_LEVEL2
+                            AccountType = "Control 2"
                         End If
 
                         If RadioButtonSA1.Checked Then
-                            AccountLavel = CONTROL_LEVEL1
-                            Lavel = "Control 1"
+                            AccountLevel = CONTROL_LEVEL1
+                            AccountType = "Control 1"
                         End If
 
                         If RadioButtonAA.Checked Then
-                            AccountNumber = "Asset"
+                            AccountClass = "Asset"
                             ClassNumber = "1"
                         End If
 
                         If RadioButtonAR.Checked Then
-                            AccountNumber = "Receivable"
+                            AccountClass = "Receivable"
                             ClassNumber = "1"
                         End If
 
                         If RadioButtonLA.Checked Then
-                            AccountNumber = "Liability"
+                            AccountClass = "Liability"
                             ClassNumber = "2"
                         End If
 
                         If RadioButtonAP.Checked Then
-                            AccountNumber = "Payable"
+                            AccountClass = "Payable"
                             ClassNumber = "2"
                         End If
 
                         If RadioButtonEQA.Checked Then
-                            AccountNumber = "Equity"
+                            AccountClass = "Equity"
                             ClassNumber = "3"
                         End If
 
                         If RadioButtonRA.Checked Then
-                            AccountNumber = "Revenue"
+                            AccountClass = "Revenue"
                             ClassNumber = "4"
                         End If
 
                         If RadioButtonEA.Checked Then
-                            AccountNumber = "Expense"
+                            AccountClass = "Expense"
                             ClassNumber = "5"
                         End If
                         If RadioButtonCA.Checked Then
-                            AccountNumber = "OBS-Account"
+                            AccountClass = "OBS-Account"
                             ClassNumber = "70"
                         End If
                         If RadioButtonPL.Checked Then
-                            AccountNumber = "P+L-Account"
+                            AccountClass = "P+L-Account"
                             ClassNumber = "80"
                         End If
                         If RadioButtonIA.Checked Then
-                            AccountNumber = "Interim-Account"
+                            AccountClass = "Interim-Account"
                             ClassNumber = "90"
                         End If
 
@@ -349,13 +349,13 @@ Partial Public Class DialogChartDefinition
 
                 ' When number, name, level and class are all empty there is nothing to define. The
                 ' jump goes straight to the label, skipping every message.
-                If Not (Not AccountNumberTextValue Is "" Or Not AccountNameTextValue Is "" Or Not Lavel Is "" Or Not AccountNumber Is "") Then
+                If Not (Not AccountNumberTextValue Is "" Or Not AccountNameTextValue Is "" Or Not AccountType Is "" Or Not AccountClass Is "") Then
                     GoTo CONTINUE_WITH_OTHER_PROCEDURE
                 End If
 
                 ' Name, level and class are required together. The number is warned about only for
                 ' detail level.
-                If Not AccountNameTextValue Is "" And Not Lavel Is "" And Not AccountNumber Is "" Then
+                If Not AccountNameTextValue Is "" And Not AccountType Is "" And Not AccountClass Is "" Then
                     If AccountNumberTextValue = "" And RadioButtonDA.Checked Then
                         MessageBox.Show(WarningMessage2, WarningMessage3, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         AccountNumberTextBox.Focus()
@@ -436,7 +436,7 @@ Partial Public Class DialogChartDefinition
                     ' Classes "70", "80" and "90" are kept only as single detail accounts.
                     ' Choosing one of them at control level 1 or 2 is refused, and the level and
                     ' special class inputs are cleared.
-                    Select Case AccountLavel
+                    Select Case AccountLevel
                         Case CONTROL_LEVEL1, CONTROL_LEVEL2
                             Select Case ClassNumber
                                 Case "70"
@@ -482,9 +482,9 @@ Partial Public Class DialogChartDefinition
                     ' class cells are cleared again further down.
                     TableChartAccountsDataGridView.CurrentRow.Cells(2).Value = AccountNumberTextValue
                     TableChartAccountsDataGridView.CurrentRow.Cells(3).Value = AccountNameTextValue
-                    TableChartAccountsDataGridView.CurrentRow.Cells(4).Value = AccountLavel
-                    TableChartAccountsDataGridView.CurrentRow.Cells(5).Value = Lavel
-                    TableChartAccountsDataGridView.CurrentRow.Cells(6).Value = AccountNumber
+                    TableChartAccountsDataGridView.CurrentRow.Cells(4).Value = AccountLevel
+                    TableChartAccountsDataGridView.CurrentRow.Cells(5).Value = AccountType
+                    TableChartAccountsDataGridView.CurrentRow.Cells(6).Value = AccountClass
                     TableChartAccountsDataGridView.CurrentRow.Cells(7).Value = ClassNumber
 
                     Dim IsChartStructureOK As Boolean = ChartStructureIsOK()
