@@ -645,28 +645,28 @@ Partial Public Class DialogChartDefinition
         Dim row As DataRow
 
         Dim AutoID As Integer = 0
-        Dim Month_Saldo1 As Double = 0
-        Dim Month_Saldo2 As Double = 0
-        Dim Month_Saldo3 As Double = 0
-        Dim CurrencyCode As String = String.Empty
+        Dim Debit As Double = 0
+        Dim Credit As Double = 0
+        Dim Balance As Double = 0
+        Dim TagValue As String = String.Empty
 
-        ' Only the first row decides. Any nonzero value among the three month balances returns
+        ' Only the first row decides. Any nonzero value among debit, credit and balance returns
         ' False; otherwise the AutoID check sets the result and the loop ends. With no rows at
         ' all, the function returns True.
         For Each row In dsAccountEmptyCheck.Tables("AccountTable").Rows
 
-            ' Columns are read by position: AutoID, three month balances, then currency code.
+            ' Columns are read by position: AutoID, debit, credit, balance, then tag.
             AutoID = CInt(row.ItemArray(0).ToString) 'New_BuHa_Umstellung
-            Month_Saldo1 = CDbl(row.ItemArray(1).ToString) 'New_BuHa_Umstellung
-            Month_Saldo2 = CDbl(row.ItemArray(2).ToString) 'New_BuHa_Umstellung
-            Month_Saldo3 = CDbl(row.ItemArray(3).ToString) 'New_BuHa_Umstellung
-            CurrencyCode = row.ItemArray(4).ToString   'New_BuHa_Umstellung
+            Debit = CDbl(row.ItemArray(1).ToString) 'New_BuHa_Umstellung
+            Credit = CDbl(row.ItemArray(2).ToString) 'New_BuHa_Umstellung
+            Balance = CDbl(row.ItemArray(3).ToString) 'New_BuHa_Umstellung
+            TagValue = row.ItemArray(4).ToString   'New_BuHa_Umstellung
 
             'Check first if row has balance
-            If Month_Saldo1 <> 0 Or Month_Saldo2 <> 0 Or Month_Saldo3 <> 0 Then
+            If Debit <> 0 Or Credit <> 0 Or Balance <> 0 Then
                 AccountEmpty = False
                 Exit Function
-            ElseIf Month_Saldo1 = 0 And Month_Saldo2 = 0 And Month_Saldo3 = 0 Then
+            ElseIf Debit = 0 And Credit = 0 And Balance = 0 Then
 
                 Dim AdditionalTransactionsAfterDeletion As Integer = 1
 
