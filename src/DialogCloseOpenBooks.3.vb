@@ -284,14 +284,14 @@ DeleteTempTable:
         Dim DataTableCC As DataTable = DataSetCCAcc.CostCenters
         ' The condition excludes cost centres with an empty CCNumber and, because a comparison
         ' with NULL is never true, those with a NULL one too.
-        Dim AdapterChartOfAccounts As New OleDb.OleDbDataAdapter("SELECT CCNumber FROM CostCenters WHERE CCNumber <>''", OleDbConnectionNewYear)
+        Dim AdapterCostCenters As New OleDb.OleDbDataAdapter("SELECT CCNumber FROM CostCenters WHERE CCNumber <>''", OleDbConnectionNewYear)
 
         Try
             If OleDbConnectionNewYear.State = ConnectionState.Closed Then
                 OleDbConnectionNewYear.Open()
             End If
 
-            AdapterChartOfAccounts.Fill(DataSetCCAcc.CostCenters)
+            AdapterCostCenters.Fill(DataSetCCAcc.CostCenters)
 
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -299,7 +299,7 @@ DeleteTempTable:
             OleDbConnectionNewYear.Close()
         End Try
 
-        Dim CCOldYearDBPath As String = My.Settings.DBPathAndName
+        Dim NewYearDBPath As String = My.Settings.DBPathAndName
         Dim CCnm As String = String.Empty
 
         Try
@@ -317,7 +317,7 @@ DeleteTempTable:
                 Try
                     ' Each CC table is copied with its Tag column set to 'HD' on every row.
                     Dim strSqlCCTable As String = "SELECT AutoID, TransDate, AccountNumber, AccountName, Debit, Credit, 'HD' AS Tag INTO CC" _
-                        & CCnm & " IN '" & CCOldYearDBPath & "' 'Access' FROM CC" & CCnm
+                        & CCnm & " IN '" & NewYearDBPath & "' 'Access' FROM CC" & CCnm
 
                     OleDbCommandOldYear.CommandText = strSqlCCTable
                     OleDbCommandOldYear.ExecuteNonQuery()

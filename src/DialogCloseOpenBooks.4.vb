@@ -2,15 +2,15 @@ Partial Public Class DialogCloseOpenBooks
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Carries each class-3 account of type 1, 2, 3 or 80 into the new year. It reads the
+    ''' Carries each level-3 account of class 1, 2, 3 or 80 into the new year. It reads the
     ''' old-year sums, writes an opening row into the new-year AC table, posts a '1OB' journal
     ''' entry and writes the mirror row into the opening-balance account.
     ''' </summary>
     Private Sub CopyAccBalancesInNewYear()
         Dim intJournalDataID As Integer
         Dim dblBalance As Double
-        Dim strAccType As String
-        Dim strAccClass As String
+        Dim strAccClassID As String
+        Dim strAccLevel As String
         Dim strAccNo As String
         Dim dblFCBalance As Double
         Dim dblOBBalance As Double
@@ -58,16 +58,16 @@ Partial Public Class DialogCloseOpenBooks
         ' The chart must be loaded before either pass over its rows.
         ModuleDataSets.LoadModuleDataSetChart1()
         strOBAccNo = String.Empty
-        strAccClass = String.Empty
-        strAccType = String.Empty
+        strAccLevel = String.Empty
+        strAccClassID = String.Empty
 
         Try
             For Each row As DataRow In ModuleDataSets.dsChart1.Tables("Table1").Rows
-                strAccClass = row(4).ToString()
-                strAccType = row(9).ToString()
+                strAccLevel = row(4).ToString()
+                strAccClassID = row(9).ToString()
                 ' If several rows match, the last one wins. If none match, strOBAccNo stays
-                ' empty. A non-numeric class or type ends the scan through the Catch.
-                If CDbl(strAccClass) = 3 And CDbl(strAccType) = 70 Then
+                ' empty. A non-numeric level or class ends the scan through the Catch.
+                If CDbl(strAccLevel) = 3 And CDbl(strAccClassID) = 70 Then
                     strOBAccNo = row(2).ToString()
                 End If
             Next
@@ -87,17 +87,17 @@ Partial Public Class DialogCloseOpenBooks
         Try
             For Each row As DataRow In ModuleDataSets.dsChart1.Tables("Table1").Rows
                 strAccNo = row(2).ToString()
-                strAccClass = row(4).ToString()
-                strAccType = row(9).ToString()
-                ' Only these class-3 account types are carried into the new year. All other
+                strAccLevel = row(4).ToString()
+                strAccClassID = row(9).ToString()
+                ' Only these level-3 account classes are carried into the new year. All other
                 ' rows are skipped.
-                If CDbl(strAccClass) = 3 And (CDbl(strAccType) = 1 Or CDbl(strAccType) = 2 Or CDbl(strAccType) = 3 Or CDbl(strAccType) = 80) Then
+                If CDbl(strAccLevel) = 3 And (CDbl(strAccClassID) = 1 Or CDbl(strAccClassID) = 2 Or CDbl(strAccClassID) = 3 Or CDbl(strAccClassID) = 80) Then
                     strAccNo = row(2).ToString()
-                    strAccType = row(9).ToString()
+                    strAccClassID = row(9).ToString()
 
-                    ' Types 1 to 3 get an opening-balance text and type 80 a carried-forward
+                    ' Classes 1 to 3 get an opening-balance text and class 80 a carried-forward
                     ' income text. Any other language falls back to English.
-                    Select Case strAccType
+                    Select Case strAccClassID
                         Case 1, 2, 3
                             Select Case My.Forms.FORM_MAIN.CurrentLanguage
                                 Case "en", "en-EN"
@@ -207,10 +207,10 @@ Partial Public Class DialogCloseOpenBooks
                             OleDbCommandNewYear.ExecuteNonQuery()
 
                         ' A zero balance still posts an entry with amount 0, so every account
-                        ' gets an opening row linked to a journal entry. Type 1 goes on the
-                        ' debit side; types 2, 3 and 80 go on the credit side.
+                        ' gets an opening row linked to a journal entry. Class 1 goes on the
+                        ' debit side; classes 2, 3 and 80 go on the credit side.
                         Case 0
-                            Select Case strAccType
+                            Select Case strAccClassID
                                 Case "1"
                                     strSQLJournal = "INSERT INTO JournalTable ([Date], Description, DebitAccount, CreditAccount, Amount, PostedBy, Tag) VALUES (" & strOpeningBalanceDate & ", '" & BALANCEFORWARD & "', '" & strAccNo & "', '" & strOBAccNo & "', " & strBalance & ", '" & Replace(User, "'", "''") & "', '1OB')"
                                     OleDbCommandNewYear.CommandText = strSQLJournal

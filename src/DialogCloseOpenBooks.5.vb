@@ -71,21 +71,21 @@ Partial Public Class DialogCloseOpenBooks
         ModuleDataSets.LoadDataSetForCurAccounts()
         Dim CLBalAccOldYear As String = String.Empty
         Dim strAccNumber As String
-        Dim strAccountType As String = String.Empty
+        Dim strAccountLevel As String = String.Empty
 
         'Get the CLBalAcc for the !newyear
-        Dim TAccount As String = String.Empty
+        Dim strAccClassID As String = String.Empty
         Dim rowchart1tbl As DataRow
         Dim intJournalDataIDCDOBTable As Integer
 
-        ' Only rows with type 3 and TAccount 70 set CLBalAccOldYear; if several match, the last
+        ' Only rows with level 3 and strAccClassID 70 set CLBalAccOldYear; if several match, the last
         ' one wins. If none match, it stays empty and every statement below addresses a table
         ' named just "AC".
         For Each rowchart1tbl In ModuleDataSets.dsChart1.Tables("Table1").Rows
 
-            strAccountType = rowchart1tbl(4).ToString()
-            TAccount = rowchart1tbl(9).ToString()
-            If strAccountType = 3 And TAccount = 70 Then
+            strAccountLevel = rowchart1tbl(4).ToString()
+            strAccClassID = rowchart1tbl(9).ToString()
+            If strAccountLevel = 3 And strAccClassID = 70 Then
                 CLBalAccOldYear = rowchart1tbl(2).ToString()
             End If
         Next
@@ -142,19 +142,19 @@ Partial Public Class DialogCloseOpenBooks
 
         For Each rowchart1tbl In ModuleDataSets.dsChart1.Tables("Table1").Rows
             strAccNumber = rowchart1tbl(2).ToString()
-            strAccountType = rowchart1tbl(4).ToString()
-            TAccount = rowchart1tbl(9).ToString()
+            strAccountLevel = rowchart1tbl(4).ToString()
+            strAccClassID = rowchart1tbl(9).ToString()
 
-            ' Only type 3 accounts with TAccount 1, 2, 3 or 80 are carried forward. The opening
-            ' balance account itself (TAccount 70) is not one of them.
-            If strAccountType = 3 And (TAccount = 1 Or TAccount = 2 Or TAccount = 3 Or _
-                                                        TAccount = 80) Then
+            ' Only level 3 accounts with strAccClassID 1, 2, 3 or 80 are carried forward. The opening
+            ' balance account itself (strAccClassID 70) is not one of them.
+            If strAccountLevel = 3 And (strAccClassID = 1 Or strAccClassID = 2 Or strAccClassID = 3 Or _
+                                                        strAccClassID = 80) Then
 
                 strAccNumber = rowchart1tbl(2).ToString()
-                TAccount = rowchart1tbl(9).ToString()
-                Select Case TAccount
-                    ' The label depends on the account group. Groups 1 to 3 get the opening
-                    ' balance text, and group 80 gets the income brought forward text.
+                strAccClassID = rowchart1tbl(9).ToString()
+                Select Case strAccClassID
+                    ' The label depends on the account class. Classes 1 to 3 get the opening
+                    ' balance text, and class 80 gets the income brought forward text.
                     Case 1, 2, 3
                         Select Case FORM_MAIN.CurrentLanguage
                             Case "en", "en-EN"
@@ -362,9 +362,9 @@ Partial Public Class DialogCloseOpenBooks
 
                     ' A zero balance still produces a journal entry and a counter line, so every
                     ' carried-forward account keeps a 1OB row in the opening balance account.
-                    ' TAccount 1 is booked on the debit side; 2, 3 and 80 on the credit side.
+                    ' strAccClassID 1 is booked on the debit side; 2, 3 and 80 on the credit side.
                     Case 0.0
-                        Select Case TAccount
+                        Select Case strAccClassID
                             Case "1"
                                 Select Case strOldTag
                                     Case "1OB"
