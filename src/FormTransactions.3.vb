@@ -130,7 +130,7 @@ Partial Public Class FormTransactions
         Dim DebitAccountNumber As String
         Dim CreditAccountNumber As String
         Dim BookingTextVat As String
-        Dim Templine8 As String = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(8).Value.ToString
+        Dim MainBookVoucher As String = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(8).Value.ToString
         ' The foreign-currency amount is read from cell 11, the column on the turnover account's
         ' side of the main entry. The tax is written to cell 10 because the turnover account
         ' changes side in the new entry. An empty cell skips the foreign tax.
@@ -172,7 +172,7 @@ Partial Public Class FormTransactions
                 BookingTextVat = VATPercent & "% Tax-Payable on No. " & MainBookEntryNumber
         End Select
 
-        Dim DocumentDate As String = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(9).Value.ToString
+        Dim MainBookCostCenter As String = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(9).Value.ToString
         ' The values go into the grid's current row, which must be the blank row at
         ' CurrentDGVRowIndex. The main entry is only read, never changed.
         JournalTableDataGridView.CurrentRow.Cells(2).Value = EntryDate
@@ -180,10 +180,10 @@ Partial Public Class FormTransactions
         JournalTableDataGridView.CurrentRow.Cells(5).Value = DebitAccountNumber
         JournalTableDataGridView.CurrentRow.Cells(6).Value = CreditAccountNumber
         JournalTableDataGridView.CurrentRow.Cells(7).Value = VatAmount2Decimal
-        JournalTableDataGridView.CurrentRow.Cells(8).Value = Templine8
-        ' An empty document date leaves the new row's own value in cell 9.
-        If DocumentDate <> String.Empty Then
-            JournalTableDataGridView.CurrentRow.Cells(9).Value = DocumentDate
+        JournalTableDataGridView.CurrentRow.Cells(8).Value = MainBookVoucher
+        ' An empty cost center leaves the new row's own value in cell 9.
+        If MainBookCostCenter <> String.Empty Then
+            JournalTableDataGridView.CurrentRow.Cells(9).Value = MainBookCostCenter
         End If
         If BookedAmountStrNative <> String.Empty Then
             JournalTableDataGridView.CurrentRow.Cells(10).Value = TaxAmountNative
@@ -221,7 +221,7 @@ Partial Public Class FormTransactions
         Dim DebitAccountNumber As String
         Dim CreditAccountNumber As String
         Dim BookingTextVat As String
-        Dim Templine8 As String = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(8).Value.ToString
+        Dim MainBookVoucher As String = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(8).Value.ToString
         ' This mirrors VATPayableCreditAccCtrlEntry: the foreign amount is read from cell 10 and
         ' the foreign tax goes to cell 11.
         BookedAmountStrNative = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(10).Value.ToString
@@ -254,15 +254,15 @@ Partial Public Class FormTransactions
                 BookingTextVat = VATPercent & "% Tax on No. " & MainBookEntryNumber
         End Select
 
-        Dim DocumentDate As String = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(9).Value.ToString
+        Dim MainBookCostCenter As String = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(9).Value.ToString
         JournalTableDataGridView.CurrentRow.Cells(2).Value = EntryDate
         JournalTableDataGridView.CurrentRow.Cells(3).Value = BookingTextVat ' Buchungstext
         JournalTableDataGridView.CurrentRow.Cells(5).Value = DebitAccountNumber
         JournalTableDataGridView.CurrentRow.Cells(6).Value = CreditAccountNumber
         JournalTableDataGridView.CurrentRow.Cells(7).Value = VatAmount2Decimal
-        JournalTableDataGridView.CurrentRow.Cells(8).Value = Templine8
-        If DocumentDate <> String.Empty Then
-            JournalTableDataGridView.CurrentRow.Cells(9).Value = DocumentDate
+        JournalTableDataGridView.CurrentRow.Cells(8).Value = MainBookVoucher
+        If MainBookCostCenter <> String.Empty Then
+            JournalTableDataGridView.CurrentRow.Cells(9).Value = MainBookCostCenter
         End If
 
         If BookedAmountStrNative <> String.Empty Then
@@ -298,7 +298,7 @@ Partial Public Class FormTransactions
         Dim DebitAccountNumber As String
         Dim CreditAccountNumber As String
         Dim BookingTextVat As String
-        Dim Templine8 As String = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(8).Value.ToString
+        Dim MainBookVoucher As String = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(8).Value.ToString
         BookedAmountStrNative = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(10).Value.ToString
         ' ----------------------------------------------------------------------------------------------------------------
         BookingAmountStrFormated = CDbl(Format(CDbl(BookedAmount), "F2"))
@@ -328,16 +328,16 @@ Partial Public Class FormTransactions
                 BookingTextVat = VATPercent & "% Tax-Receivable on No. " & MainBookEntryNumber
         End Select
 
-        Dim DocumentDate As String = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(9).Value.ToString
+        Dim MainBookCostCenter As String = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(9).Value.ToString
         JournalTableDataGridView.CurrentRow.Cells(2).Value = EntryDate
         JournalTableDataGridView.CurrentRow.Cells(3).Value = BookingTextVat ' Buchungstext
         JournalTableDataGridView.CurrentRow.Cells(5).Value = DebitAccountNumber
         JournalTableDataGridView.CurrentRow.Cells(6).Value = CreditAccountNumber
         JournalTableDataGridView.CurrentRow.Cells(7).Value = VatAmount2Decimal
-        JournalTableDataGridView.CurrentRow.Cells(8).Value = Templine8
+        JournalTableDataGridView.CurrentRow.Cells(8).Value = MainBookVoucher
 
-        If DocumentDate <> String.Empty Then
-            JournalTableDataGridView.CurrentRow.Cells(9).Value = DocumentDate
+        If MainBookCostCenter <> String.Empty Then
+            JournalTableDataGridView.CurrentRow.Cells(9).Value = MainBookCostCenter
         End If
         If BookedAmountStrNative <> String.Empty Then
             JournalTableDataGridView.CurrentRow.Cells(11).Value = TaxAmountNative
@@ -372,7 +372,7 @@ Partial Public Class FormTransactions
         Dim DebitAccountNumber As String
         Dim CreditAccountNumber As String
         Dim BookingTextVat As String
-        Dim Templine8 As String = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(8).Value.ToString
+        Dim MainBookVoucher As String = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(8).Value.ToString
         BookedAmountStrNative = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(11).Value.ToString
         ' ----------------------------------------------------------------------------------------------------------------
         BookingAmountStrFormated = CDbl(Format(CDbl(BookedAmount), "F2"))
@@ -404,16 +404,16 @@ Partial Public Class FormTransactions
         End Select
 
 
-        Dim DocumentDate As String = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(9).Value.ToString
+        Dim MainBookCostCenter As String = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(9).Value.ToString
         JournalTableDataGridView.CurrentRow.Cells(2).Value = EntryDate
         JournalTableDataGridView.CurrentRow.Cells(3).Value = BookingTextVat ' Buchungstext
         JournalTableDataGridView.CurrentRow.Cells(5).Value = DebitAccountNumber
         JournalTableDataGridView.CurrentRow.Cells(6).Value = CreditAccountNumber
         JournalTableDataGridView.CurrentRow.Cells(7).Value = VatAmount2Decimal
-        JournalTableDataGridView.CurrentRow.Cells(8).Value = Templine8
+        JournalTableDataGridView.CurrentRow.Cells(8).Value = MainBookVoucher
 
-        If DocumentDate <> String.Empty Then
-            JournalTableDataGridView.CurrentRow.Cells(9).Value = DocumentDate
+        If MainBookCostCenter <> String.Empty Then
+            JournalTableDataGridView.CurrentRow.Cells(9).Value = MainBookCostCenter
         End If
         If BookedAmountStrNative <> String.Empty Then
             JournalTableDataGridView.CurrentRow.Cells(10).Value = TaxAmountNative
