@@ -579,12 +579,12 @@ Public Class DialogAccountSheet
                             Next
                         Next
                         '------- Count the number of cells selected and print to LabelSearchResults.Text-
-                        Dim STR1 As Integer = Me.AccountSheetTempDataGridView.SelectedCells.Count
+                        Dim SelectedCellCount As Integer = Me.AccountSheetTempDataGridView.SelectedCells.Count
                         ' Zero and more than one both use the plural text.
-                        If STR1 = 1 Then
-                            LabelSearchResults.Text = STR1 & " Result"
-                        ElseIf STR1 > 1 Or STR1 = 0 Then
-                            LabelSearchResults.Text = STR1 & " Results"
+                        If SelectedCellCount = 1 Then
+                            LabelSearchResults.Text = SelectedCellCount & " Result"
+                        ElseIf SelectedCellCount > 1 Or SelectedCellCount = 0 Then
+                            LabelSearchResults.Text = SelectedCellCount & " Results"
                         End If
                     End If
                     ' The button text doubles as the state: after any click in search mode it
@@ -662,11 +662,11 @@ Public Class DialogAccountSheet
                             Next
                         Next
                         '------- Count the number of cells selected and print to LabelSearchResults.Text-
-                        Dim STR1 As Integer = Me.AccountSheetTempDataGridView.SelectedCells.Count
-                        If STR1 = 1 Then
-                            LabelSearchResults.Text = STR1 & " Ergebnis"
-                        ElseIf STR1 > 1 Or STR1 = 0 Then
-                            LabelSearchResults.Text = STR1 & " Ergebnisse"
+                        Dim SelectedCellCount As Integer = Me.AccountSheetTempDataGridView.SelectedCells.Count
+                        If SelectedCellCount = 1 Then
+                            LabelSearchResults.Text = SelectedCellCount & " Ergebnis"
+                        ElseIf SelectedCellCount > 1 Or SelectedCellCount = 0 Then
+                            LabelSearchResults.Text = SelectedCellCount & " Ergebnisse"
                         End If
                     End If
                     ButtonSearch.Text = "Löschen"
@@ -726,11 +726,11 @@ Public Class DialogAccountSheet
                             Next
                         Next
                         '------- Count the number of cells selected and print to LabelSearchResults.Text-
-                        Dim STR1 As Integer = Me.AccountSheetTempDataGridView.SelectedCells.Count
-                        If STR1 = 1 Then
-                            LabelSearchResults.Text = STR1 & " Result"
-                        ElseIf STR1 > 1 Or STR1 = 0 Then
-                            LabelSearchResults.Text = STR1 & " Results"
+                        Dim SelectedCellCount As Integer = Me.AccountSheetTempDataGridView.SelectedCells.Count
+                        If SelectedCellCount = 1 Then
+                            LabelSearchResults.Text = SelectedCellCount & " Result"
+                        ElseIf SelectedCellCount > 1 Or SelectedCellCount = 0 Then
+                            LabelSearchResults.Text = SelectedCellCount & " Results"
                         End If
                     End If
                     ButtonSearch.Text = "Cancel"

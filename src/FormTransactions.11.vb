@@ -228,11 +228,11 @@ Partial Public Class FormTransactions
                     ' vouchers never enter the unprefixed maximum.
                     Dim strYear As String = "SELECT MAX(CINT(TRIM(Voucher))) FROM JournalTable WHERE LEFT(TRIM(Voucher), 1) BETWEEN '0' AND '9' "
                     OleDbCommand1.CommandText = strYear
-                    Dim intVoucher As String = OleDbCommand1.ExecuteScalar
+                    Dim strVoucher As String = OleDbCommand1.ExecuteScalar
                     OleDbConnection1.Close()
                     ' Any failure, including the query itself, is swallowed; the function then
                     ' ends at Return Nothing. Finally closes the connection on every path.
-                    Return CStr(intVoucher)
+                    Return CStr(strVoucher)
                 Catch ex As Exception
                 Finally
                     OleDbConnection1.Close()
