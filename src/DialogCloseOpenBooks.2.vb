@@ -488,19 +488,19 @@ Partial Public Class DialogCloseOpenBooks
 
         Dim drRow As DataRow
         Dim strAccount As String = String.Empty
-        Dim strAccType As String = String.Empty
+        Dim strAccLevel As String = String.Empty
         Dim strSQL As String = String.Empty
 
-        ' Item 2 supplies the table name suffix and item 4 the type, and only type 3 rows get a
+        ' Item 2 supplies the table name suffix and item 4 the level, and only level 3 rows get a
         ' sheet.
         For Each drRow In dsChart1.Tables("Table1").Rows
             strAccount = drRow.Item(2).ToString
-            strAccType = drRow.Item(4).ToString
-            ' strAccType is text compared against the number 3, so it is converted to a number.
+            strAccLevel = drRow.Item(4).ToString
+            ' strAccLevel is text compared against the number 3, so it is converted to a number.
             ' "3" matches, and non-numeric text makes the comparison throw out of the loop.
-            Select Case strAccType
+            Select Case strAccLevel
                 Case 3
-                    ' Each type-3 row gets its own sheet named AC plus item 2, so account 1000
+                    ' Each level-3 row gets its own sheet named AC plus item 2, so account 1000
                     ' becomes table AC1000. A repeated item 2 makes CREATE TABLE fail on the table
                     ' that already exists.
                     strSQL = "CREATE TABLE AC" & strAccount & _
