@@ -76,7 +76,7 @@ Partial Public Class DialogChartDefinition
             TableChartAccountsDataGridView.CurrentRow.Cells(3).Style.Padding = _
             New Padding(20, 0, 0, 0)
 
-            TableChartAccountsDataGridView.CurrentRow.Cells(4).Value = CInt(2)
+            TableChartAccountsDataGridView.CurrentRow.Cells(4).Value = 2
             TableChartAccountsDataGridView.CurrentRow.Cells(5).Value = "Control 2"
 
             Select Case FORM_MAIN.CurrentLanguage
@@ -186,7 +186,7 @@ Partial Public Class DialogChartDefinition
             TableChartAccountsDataGridView.CurrentRow.Cells(3).Style.Padding = _
             New Padding(0, 0, 0, 0)
 
-            TableChartAccountsDataGridView.CurrentRow.Cells(4).Value = CInt(1)
+            TableChartAccountsDataGridView.CurrentRow.Cells(4).Value = 1
 
             Select Case FORM_MAIN.CurrentLanguage
                 Case "en", "en-EN"
@@ -377,7 +377,7 @@ Partial Public Class DialogChartDefinition
 
                         ' Each wheel notch moves the grid by 3 rows. Going above the first row
                         ' throws, and the handler then pins the grid to row 0.
-                        TableChartAccountsDataGridView.FirstDisplayedScrollingRowIndex = CInt(TableChartAccountsDataGridView.FirstDisplayedScrollingRowIndex - 3)
+                        TableChartAccountsDataGridView.FirstDisplayedScrollingRowIndex = TableChartAccountsDataGridView.FirstDisplayedScrollingRowIndex - 3
 
                     Catch ex As Exception
 
@@ -393,7 +393,7 @@ Partial Public Class DialogChartDefinition
 
                         ' Scrolling past the last row throws and is ignored, so the grid stays
                         ' where it is.
-                        TableChartAccountsDataGridView.FirstDisplayedScrollingRowIndex = CInt(TableChartAccountsDataGridView.FirstDisplayedScrollingRowIndex + 3)
+                        TableChartAccountsDataGridView.FirstDisplayedScrollingRowIndex = TableChartAccountsDataGridView.FirstDisplayedScrollingRowIndex + 3
 
                     Catch ex As Exception
 
@@ -773,9 +773,7 @@ Done:
         Dim Account_Category As Integer = 0
         Dim Account_PreviousCategory As Integer = 1
 
-        Dim rows As DataGridViewRowCollection = TableChartAccountsDataGridView.Rows
-
-        For Each selectedRow As DataGridViewRow In rows
+        For Each selectedRow As DataGridViewRow In TableChartAccountsDataGridView.Rows
             Account_GroupLevel = selectedRow.Cells("Level").Value.ToString
             Account_ClassID = selectedRow.Cells("AccountClassID").Value.ToString
 

@@ -525,13 +525,13 @@ Public Class DialogDefineCostCenters
                     Select Case FORM_MAIN.CurrentLanguage
                         Case "en", "en-EN"
                             MessageBox.Show(String.Concat("Cost Center number exists already!   " & vbLf & "Please choose another number.   "), _
-                                            CType((TextBoxCCNumber.Text), String), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                            TextBoxCCNumber.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Case "de", "de-DE"
                             MessageBox.Show(String.Concat("Diese Kostenstelle ist bereits vorhanden!   " & vbLf & "Bitte wählen Sie eine andere Nummer.   "), _
-                                            CType((TextBoxCCNumber.Text), String), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                            TextBoxCCNumber.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Case Else
                             MessageBox.Show(String.Concat("Cost Center number exists already!   " & vbLf & "Please choose another number.   "), _
-                                            CType((TextBoxCCNumber.Text), String), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                            TextBoxCCNumber.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     End Select
                     ' The duplicate is cleared in both the grid row and the text box.
                     CostCentersDataGridView.CurrentRow.Cells(2).Value = String.Concat("")

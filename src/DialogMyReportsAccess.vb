@@ -202,7 +202,7 @@ Public Class DialogMyReportsAccess
 
     Private Sub LoadDataSetChart()
 
-        daChartAccounts.Fill(CType(dsChartAccounts.TableChartAccounts, DataTable))
+        daChartAccounts.Fill(dsChartAccounts.TableChartAccounts)
 
     End Sub
 

@@ -521,8 +521,7 @@ GoAway:
 
     Private Sub ClientNameComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClientNameComboBox.SelectedIndexChanged
         Try
-            Dim s As String = Trim(ClientNameComboBox.Text)
-            My.Settings.ClientNameSelected = s
+            My.Settings.ClientNameSelected = Trim(ClientNameComboBox.Text)
 
             ClientsTableAdapter.Connection.ConnectionString = My.Settings.strConnMetaDataMDB
             ' With ClearBeforeFill on, this replaces the Clients table with the chosen client's

@@ -267,7 +267,7 @@ Public Class DialogSelectCCToView
         ' Cleared first so rows from an earlier report aren't kept.
         dsCCViewD.Clear()
         Dim oleAdapterCCL As New OleDb.OleDbDataAdapter(strSQLCCView, OleDbConnection1)
-        oleAdapterCCL.Fill(CType(dsCCViewD.CCTable, DataTable))
+        oleAdapterCCL.Fill(dsCCViewD.CCTable)
         dtCCViewD = dsCCViewD.CCTable
     End Sub
 
@@ -829,8 +829,7 @@ Public Class DialogSelectCCToView
         ' Jet/ACE SQL reads date literals between # signs as month/day/year. The date is therefore
         ' formatted with the fixed en-US short pattern (M/d/yyyy) instead of the user's culture,
         ' and only the date part is kept.
-        Dim an1 As String = "#" & dat.ToString("d", New CultureInfo("en-US")) & "#"
-        Return an1
+        Return "#" & dat.ToString("d", New CultureInfo("en-US")) & "#"
     End Function
 
     Private Function IsKnownCostCenter(ByVal ccNumber As String) As Boolean

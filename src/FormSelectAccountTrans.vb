@@ -185,13 +185,13 @@ Public Class FormSelectAccountTrans
                     Select Case row.Cells(4).Value.ToString()
 
 
-                        Case CInt(3)
+                        Case 3
                             row.Cells(3).Style.Padding = New Padding(40, 0, 0, 0)
 
-                        Case CInt(2)
+                        Case 2
                             row.Cells(3).Style.Padding = New Padding(20, 0, 0, 0)
 
-                        Case CInt(1)
+                        Case 1
                             row.Cells(3).Style.Padding = New Padding(0, 0, 0, 0)
 
                     End Select

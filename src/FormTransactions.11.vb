@@ -232,7 +232,7 @@ Partial Public Class FormTransactions
                     OleDbConnection1.Close()
                     ' Any failure, including the query itself, is swallowed; the function then
                     ' ends at Return Nothing. Finally closes the connection on every path.
-                    Return CStr(strVoucher)
+                    Return strVoucher
                 Catch ex As Exception
                 Finally
                     OleDbConnection1.Close()
@@ -386,7 +386,7 @@ Partial Public Class FormTransactions
                 Next
 
                 If intBatchMaxVoucher > 0 Then
-                    Return CStr(VoucherText & " " & CStr(intBatchMaxVoucher))
+                    Return VoucherText & " " & CStr(intBatchMaxVoucher)
                 End If
 
         End Select

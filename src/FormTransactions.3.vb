@@ -136,7 +136,7 @@ Partial Public Class FormTransactions
         ' changes side in the new entry. An empty cell skips the foreign tax.
         BookedAmountStrNative = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(11).Value.ToString
         ' ----------------------------------------------------------------------------------------------------------------
-        BookingAmountStrFormated = CDbl(Format(CDbl(BookedAmount), "F2"))
+        BookingAmountStrFormated = CDbl(Format(BookedAmount, "F2"))
         ' The tax is extracted from the gross amount, not added to it. Gross 119.00 at 19 gives
         ' 119 * 19 / 119 = 19.00, leaving 100.00 net. Gross 50.00 at 7 gives 3.2710..., which is
         ' stored as 3.27. A rate of 0 still posts an entry of 0.
@@ -153,7 +153,7 @@ Partial Public Class FormTransactions
         ' the current row. CInt throws if the text box is empty or not numeric.
         MainBookEntryNumber = CInt(JournalDataIDTextBox.Text.ToString) - 1
         ' ----------------------------------------------------------------------------------------------------------------
-        VatAmount2Decimal = CDbl(Format(CDbl(TaxAmount), "N2"))
+        VatAmount2Decimal = CDbl(Format(TaxAmount, "N2"))
 
         DebitAccountNumber = VATTurnoverAccNumber
         CreditAccountNumber = VATAccNumber
@@ -226,7 +226,7 @@ Partial Public Class FormTransactions
         ' the foreign tax goes to cell 11.
         BookedAmountStrNative = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(10).Value.ToString
         ' ----------------------------------------------------------------------------------------------------------------
-        BookingAmountStrFormated = CDbl(Format(CDbl(BookedAmount), "F2"))
+        BookingAmountStrFormated = CDbl(Format(BookedAmount, "F2"))
         TaxAmount = BookingAmountStrFormated * VATPercent / (100 + VATPercent)
         TaxAmountNative = 0.0
         If BookedAmountStrNative <> String.Empty Then
@@ -236,7 +236,7 @@ Partial Public Class FormTransactions
         End If
         MainBookEntryNumber = CInt(JournalDataIDTextBox.Text.ToString) - 1
         ' ----------------------------------------------------------------------------------------------------------------
-        VatAmount2Decimal = CDbl(Format(CDbl(TaxAmount), "N2"))
+        VatAmount2Decimal = CDbl(Format(TaxAmount, "N2"))
 
         DebitAccountNumber = VATAccNumber
         CreditAccountNumber = VATTurnoverAccNumber
@@ -301,7 +301,7 @@ Partial Public Class FormTransactions
         Dim MainBookVoucher As String = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(8).Value.ToString
         BookedAmountStrNative = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(10).Value.ToString
         ' ----------------------------------------------------------------------------------------------------------------
-        BookingAmountStrFormated = CDbl(Format(CDbl(BookedAmount), "F2"))
+        BookingAmountStrFormated = CDbl(Format(BookedAmount, "F2"))
         ' Same extraction as for output tax: gross 107.00 at 7 gives 7.00 tax.
         TaxAmount = BookingAmountStrFormated * VATPercent / (100 + VATPercent)
         TaxAmountNative = 0.0
@@ -312,7 +312,7 @@ Partial Public Class FormTransactions
         End If
         MainBookEntryNumber = CInt(JournalDataIDTextBox.Text.ToString) - 1
         ' ----------------------------------------------------------------------------------------------------------------
-        VatAmount2Decimal = CDbl(Format(CDbl(TaxAmount), "N2"))
+        VatAmount2Decimal = CDbl(Format(TaxAmount, "N2"))
 
         DebitAccountNumber = VATAccNumber
         CreditAccountNumber = VATTurnoverAccNumber
@@ -375,7 +375,7 @@ Partial Public Class FormTransactions
         Dim MainBookVoucher As String = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(8).Value.ToString
         BookedAmountStrNative = Me.JournalTableDataGridView.Rows(CurrentDGVRowIndex - 1).Cells(11).Value.ToString
         ' ----------------------------------------------------------------------------------------------------------------
-        BookingAmountStrFormated = CDbl(Format(CDbl(BookedAmount), "F2"))
+        BookingAmountStrFormated = CDbl(Format(BookedAmount, "F2"))
         TaxAmount = BookingAmountStrFormated * VATPercent / (100 + VATPercent)
         TaxAmountNative = 0.0
         If BookedAmountStrNative <> String.Empty Then
@@ -385,7 +385,7 @@ Partial Public Class FormTransactions
         End If
         MainBookEntryNumber = CInt(JournalDataIDTextBox.Text.ToString) - 1
         ' ----------------------------------------------------------------------------------------------------------------
-        VatAmount2Decimal = CDbl(Format(CDbl(TaxAmount), "N2"))
+        VatAmount2Decimal = CDbl(Format(TaxAmount, "N2"))
 
         DebitAccountNumber = VATTurnoverAccNumber
         CreditAccountNumber = VATAccNumber

@@ -183,7 +183,7 @@ Partial Public Class FormTransactions
             End Try
 
             Try
-                My.Settings.MaxJournalDataID = CInt(JournalMaxID)
+                My.Settings.MaxJournalDataID = JournalMaxID
             Catch ex As Exception
 
             End Try
