@@ -369,7 +369,7 @@ Partial Public Class DialogChartDefinition
                             ' at level "3". Exit For stops at the first match, so the flag ends
                             ' True only if such a row exists. A row whose class or level cell is
                             ' Nothing throws here and ends the click through the outer Catch.
-                            If row.Cells(7).Value.ToString = "70" And row.Cells(4).Value.ToString() = "3" Then
+                            If row.Cells(7).Value.ToString = "70" And row.Cells(4).Value.ToString() = CONTROL_LEVEL3_OR_DETAILLEVEL Then
                                 IsOpeningBalSheetAccountCreated = True
                                 Exit For
                             Else
@@ -393,7 +393,7 @@ Partial Public Class DialogChartDefinition
                         For Each row As DataGridViewRow In TableChartAccountsDataGridView.Rows
                             ' Same single-instance rule as for class "70", here for the
                             ' profit-and-loss class "80" at level "3".
-                            If row.Cells(7).Value.ToString = "80" And row.Cells(4).Value.ToString() = "3" Then
+                            If row.Cells(7).Value.ToString = "80" And row.Cells(4).Value.ToString() = CONTROL_LEVEL3_OR_DETAILLEVEL Then
                                 IsProfitAndLossAccountCreated = True
                                 Exit For
                             Else
@@ -415,7 +415,7 @@ Partial Public Class DialogChartDefinition
                         For Each row As DataGridViewRow In TableChartAccountsDataGridView.Rows
                             ' Same single-instance rule, here for the interim class "90" at level
                             ' "3".
-                            If row.Cells(7).Value.ToString = "90" And row.Cells(4).Value.ToString() = "3" Then
+                            If row.Cells(7).Value.ToString = "90" And row.Cells(4).Value.ToString() = CONTROL_LEVEL3_OR_DETAILLEVEL Then
                                 IsInterimAccountCreated = True
                                 Exit For
                             Else
@@ -537,7 +537,7 @@ Partial Public Class DialogChartDefinition
                         SaveAccountsInDatabaseTable()
                         ' Only rows stored with level "3" get their own ledger table.
                         ' Control-level rows are saved to the chart but get no table.
-                        If TableChartAccountsDataGridView.CurrentRow.Cells(4).Value.ToString = "3" Then
+                        If TableChartAccountsDataGridView.CurrentRow.Cells(4).Value.ToString = CONTROL_LEVEL3_OR_DETAILLEVEL Then
                             CreateAccount(AccountNumberTextValue)
                             Try
                                 ' Setting the index throws when it is no longer valid for the

@@ -24,7 +24,7 @@ Partial Public Class DialogChartDefinition
                     ' need only name, class ID and class. A row missing a required field has all
                     ' its fields blanked rather than being removed, leaving an empty row.
                     Select Case row.Cells(4).Value.ToString
-                        Case "3"
+                        Case CONTROL_LEVEL3_OR_DETAILLEVEL
                             If row.Cells(2).Value.ToString = "" _
                             Or row.Cells(3).Value.ToString = "" _
                             Or row.Cells(5).Value.ToString = "" _
@@ -465,9 +465,9 @@ Partial Public Class DialogChartDefinition
                 Exit Sub
             ' Control accounts (levels 1 and 2) are erased without a transaction check.
             ' AccountNumber stays empty for them, so the confirmation title shows only the header.
-            Case "1", "2"
+            Case CONTROL_LEVEL1, CONTROL_LEVEL2
                 'OK Proceed
-            Case "3"
+            Case CONTROL_LEVEL3_OR_DETAILLEVEL
 
                 AccountNumber = TableChartAccountsDataGridView.CurrentRow.Cells(2).Value.ToString
 
@@ -489,7 +489,7 @@ Partial Public Class DialogChartDefinition
 
                     Try
                         Select Case Cell4Value
-                            Case "3"
+                            Case CONTROL_LEVEL3_OR_DETAILLEVEL
                                 ' Only level 3 rows reach DeleteAccountTable.
                                 DeleteAccountTable(AccountNumber)
                         End Select
@@ -724,8 +724,8 @@ Partial Public Class DialogChartDefinition
             If TableChartAccountsDataGridView.CurrentRow.Cells(4).Value.ToString = "" Then
                 Exit Sub
 
-            ElseIf TableChartAccountsDataGridView.CurrentRow.Cells(4).Value = "2" Or _
-            TableChartAccountsDataGridView.CurrentRow.Cells(4).Value = "1" Then
+            ElseIf TableChartAccountsDataGridView.CurrentRow.Cells(4).Value = CONTROL_LEVEL2 Or _
+            TableChartAccountsDataGridView.CurrentRow.Cells(4).Value = CONTROL_LEVEL1 Then
 
 
                 Select Case FORM_MAIN.CurrentLanguage
@@ -748,10 +748,10 @@ Partial Public Class DialogChartDefinition
 
 
                 ' Sets the radio button back to the row's actual control level after the refusal.
-                If TableChartAccountsDataGridView.CurrentRow.Cells(4).Value = "2" Then
+                If TableChartAccountsDataGridView.CurrentRow.Cells(4).Value = CONTROL_LEVEL2 Then
                     Me.RadioButtonSA2.Checked = True
 
-                ElseIf TableChartAccountsDataGridView.CurrentRow.Cells(4).Value = "1" Then
+                ElseIf TableChartAccountsDataGridView.CurrentRow.Cells(4).Value = CONTROL_LEVEL1 Then
                     Me.RadioButtonSA1.Checked = True
                 End If
 

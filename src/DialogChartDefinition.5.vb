@@ -284,7 +284,7 @@ Partial Public Class DialogChartDefinition
 
             Dim Level As String = Convert.ToString(TableChartAccountsDataGridView.CurrentRow.Cells(4).Value)
             TableChartAccountsDataGridView.CurrentRow.Cells(3).Style.Padding = _
-            New Padding(If(Level = "2", 20, If(Level = "1", 0, 40)), 0, 0, 0)
+            New Padding(If(Level = CONTROL_LEVEL2, 20, If(Level = CONTROL_LEVEL1, 0, 40)), 0, 0, 0)
 
         Catch ex As Exception
 
@@ -304,7 +304,7 @@ Partial Public Class DialogChartDefinition
 
             ' The number of a level 3 row is read-only in the text box. Rows at other levels stay
             ' editable.
-            If TableChartAccountsDataGridView.CurrentRow.Cells(4).Value.ToString = "3" Then
+            If TableChartAccountsDataGridView.CurrentRow.Cells(4).Value.ToString = CONTROL_LEVEL3_OR_DETAILLEVEL Then
 
                 AccountNumberTextBox.ReadOnly = True
 

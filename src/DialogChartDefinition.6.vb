@@ -441,7 +441,7 @@ Partial Public Class DialogChartDefinition
             ' The flag ends True only if some row matches, because Exit For keeps the first hit.
             ' The Else branch just re-sets False on rows that do not match. Both comparisons are
             ' evaluated on every row, since And does not short-circuit.
-            If myRow.Cells("AccountClassID").Value.ToString = "1" And myRow.Cells(4).Value.ToString = "3" Then
+            If myRow.Cells("AccountClassID").Value.ToString = "1" And myRow.Cells(4).Value.ToString = CONTROL_LEVEL3_OR_DETAILLEVEL Then
                 blnCheck1 = True
                 Exit For
             Else
@@ -463,7 +463,7 @@ Partial Public Class DialogChartDefinition
         'Fremdkapitalkonto vorhanden?
         For Each myRow As DataGridViewRow In Me.TableChartAccountsDataGridView.Rows
             ' Same test with class ID "2".
-            If myRow.Cells("AccountClassID").Value.ToString = "2" And myRow.Cells(4).Value.ToString = "3" Then
+            If myRow.Cells("AccountClassID").Value.ToString = "2" And myRow.Cells(4).Value.ToString = CONTROL_LEVEL3_OR_DETAILLEVEL Then
                 blnCheck2 = True
                 Exit For
             Else
@@ -481,7 +481,7 @@ Partial Public Class DialogChartDefinition
         'Eigenkapitalkonto vorhanden?
         For Each myRow As DataGridViewRow In Me.TableChartAccountsDataGridView.Rows
             ' Same test with class ID "3".
-            If myRow.Cells("AccountClassID").Value.ToString = "3" And myRow.Cells(4).Value.ToString = "3" Then
+            If myRow.Cells("AccountClassID").Value.ToString = "3" And myRow.Cells(4).Value.ToString = CONTROL_LEVEL3_OR_DETAILLEVEL Then
                 blnCheck3 = True
                 Exit For
             Else
@@ -499,7 +499,7 @@ Partial Public Class DialogChartDefinition
         'Ertragskonto vorhanden?
         For Each myRow As DataGridViewRow In Me.TableChartAccountsDataGridView.Rows
             ' Same test with class ID "4".
-            If myRow.Cells("AccountClassID").Value.ToString = "4" And myRow.Cells(4).Value.ToString = "3" Then
+            If myRow.Cells("AccountClassID").Value.ToString = "4" And myRow.Cells(4).Value.ToString = CONTROL_LEVEL3_OR_DETAILLEVEL Then
                 blnCheck4 = True
                 Exit For
             Else
@@ -517,7 +517,7 @@ Partial Public Class DialogChartDefinition
         'Aufwandskonto vorhanden?
         For Each myRow As DataGridViewRow In Me.TableChartAccountsDataGridView.Rows
             ' Same test with class ID "5".
-            If myRow.Cells("AccountClassID").Value.ToString = "5" And myRow.Cells(4).Value.ToString = "3" Then
+            If myRow.Cells("AccountClassID").Value.ToString = "5" And myRow.Cells(4).Value.ToString = CONTROL_LEVEL3_OR_DETAILLEVEL Then
                 blnCheck5 = True
                 Exit For
             Else
@@ -537,7 +537,7 @@ Partial Public Class DialogChartDefinition
         For Each myRow As DataGridViewRow In Me.TableChartAccountsDataGridView.Rows
             ' Same test with class ID "70". Class IDs are compared as strings, so "70" does not
             ' match "7" or "070".
-            If myRow.Cells("AccountClassID").Value.ToString = "70" And myRow.Cells(4).Value.ToString = "3" Then
+            If myRow.Cells("AccountClassID").Value.ToString = "70" And myRow.Cells(4).Value.ToString = CONTROL_LEVEL3_OR_DETAILLEVEL Then
                 blnCheck6 = True
                 Exit For
             Else
@@ -555,7 +555,7 @@ Partial Public Class DialogChartDefinition
         'GUV-Konto vorhanden?
         For Each myRow As DataGridViewRow In Me.TableChartAccountsDataGridView.Rows
             ' Same test with class ID "80".
-            If myRow.Cells("AccountClassID").Value.ToString = "80" And myRow.Cells(4).Value.ToString = "3" Then
+            If myRow.Cells("AccountClassID").Value.ToString = "80" And myRow.Cells(4).Value.ToString = CONTROL_LEVEL3_OR_DETAILLEVEL Then
                 blnCheck7 = True
                 Exit For
             Else
@@ -573,7 +573,7 @@ Partial Public Class DialogChartDefinition
         'Sammelkonto vorhanden?
         For Each myRow As DataGridViewRow In Me.TableChartAccountsDataGridView.Rows
             ' Same test with class ID "90".
-            If myRow.Cells("AccountClassID").Value.ToString = "90" And myRow.Cells(4).Value.ToString = "3" Then
+            If myRow.Cells("AccountClassID").Value.ToString = "90" And myRow.Cells(4).Value.ToString = CONTROL_LEVEL3_OR_DETAILLEVEL Then
                 blnCheck8 = True
                 Exit For
             Else

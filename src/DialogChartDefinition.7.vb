@@ -65,7 +65,7 @@ Partial Public Class DialogChartDefinition
             ' Cells(4) and Cells(7) are read by position, while the group-order check reads
             ' columns by name. Moving or inserting a column changes what is compared here. Values
             ' are compared as text, so "2" matches but "02" or " 2" do not.
-            If r.Cells(4).Value.ToString = "2" Then
+            If r.Cells(4).Value.ToString = CONTROL_LEVEL2 Then
                 HasRecords = True
                 Exit For
             End If
@@ -82,7 +82,7 @@ Partial Public Class DialogChartDefinition
 
             For Each r In TableChartAccountsDataGridView.Rows
                 ' Cell 7 holds the account class; "1" here is assets, matching ErrorText_Level1.
-                If r.Cells(4).Value.ToString = "2" AndAlso r.Cells(7).Value.ToString = "1" Then
+                If r.Cells(4).Value.ToString = CONTROL_LEVEL2 AndAlso r.Cells(7).Value.ToString = "1" Then
                     HasAssets = True
                     Exit For
                 End If
@@ -110,7 +110,7 @@ Partial Public Class DialogChartDefinition
             For Each r In TableChartAccountsDataGridView.Rows
                 ' Class "2" is liabilities. The ErrorText_LevelN names number the classes, not the
                 ' account levels.
-                If r.Cells(4).Value.ToString = "2" AndAlso r.Cells(7).Value.ToString = "2" Then
+                If r.Cells(4).Value.ToString = CONTROL_LEVEL2 AndAlso r.Cells(7).Value.ToString = "2" Then
                     HasLiabilities = True
                     Exit For
                 End If
@@ -132,7 +132,7 @@ Partial Public Class DialogChartDefinition
             HasEquity = False
 
             For Each r In TableChartAccountsDataGridView.Rows
-                If r.Cells(4).Value.ToString = "2" AndAlso r.Cells(7).Value.ToString = "3" Then
+                If r.Cells(4).Value.ToString = CONTROL_LEVEL2 AndAlso r.Cells(7).Value.ToString = "3" Then
                     HasEquity = True
                     Exit For
                 End If
@@ -154,7 +154,7 @@ Partial Public Class DialogChartDefinition
             HasRevenues = False
 
             For Each r In TableChartAccountsDataGridView.Rows
-                If r.Cells(4).Value.ToString = "2" AndAlso r.Cells(7).Value.ToString = "4" Then
+                If r.Cells(4).Value.ToString = CONTROL_LEVEL2 AndAlso r.Cells(7).Value.ToString = "4" Then
                     HasRevenues = True
                     Exit For
                 End If
@@ -176,7 +176,7 @@ Partial Public Class DialogChartDefinition
             HasExpenses = False
 
             For Each r In TableChartAccountsDataGridView.Rows
-                If r.Cells(4).Value.ToString = "2" AndAlso r.Cells(7).Value.ToString = "5" Then
+                If r.Cells(4).Value.ToString = CONTROL_LEVEL2 AndAlso r.Cells(7).Value.ToString = "5" Then
                     HasExpenses = True
                     Exit For
                 End If
@@ -273,7 +273,7 @@ Partial Public Class DialogChartDefinition
             ' Level-1 rows are skipped, and the next row must be level "2". Example: levels 1, 2,
             ' 3 pass, while levels 1, 3, 2 stop at "3" and warn. This uses And, not AndAlso, so
             ' the Level cell of every visited row is read and must hold a value.
-            If AccountClass = "1" And r.Cells("Level").Value.ToString <> "1" Then
+            If AccountClass = "1" And r.Cells("Level").Value.ToString <> CONTROL_LEVEL1 Then
                 LevelString = r.Cells("Level").Value.ToString
                 Exit For
             End If
@@ -281,7 +281,7 @@ Partial Public Class DialogChartDefinition
 
         ' A deciding row on level 3 or deeper warns. So does no deciding row at all while
         ' LevelString is still empty.
-        If LevelString <> "2" Then
+        If LevelString <> CONTROL_LEVEL2 Then
 
             MessageBox.Show(ErrorText_Level1, _
             ErrorCaption, _
@@ -302,13 +302,13 @@ Partial Public Class DialogChartDefinition
             AccountClass = r.Cells("AccountClassID").Value.ToString
             ' Same rule for class "2", liabilities. A level-1 liabilities row may come first, but
             ' the first deeper row must be level 2.
-            If AccountClass = "2" And r.Cells("Level").Value.ToString <> "1" Then
+            If AccountClass = "2" And r.Cells("Level").Value.ToString <> CONTROL_LEVEL1 Then
                 LevelString = r.Cells("Level").Value.ToString
                 Exit For
             End If
         Next r
 
-        If LevelString <> "2" Then
+        If LevelString <> CONTROL_LEVEL2 Then
 
             MessageBox.Show(ErrorText_Level2, _
             ErrorCaption, _
@@ -325,13 +325,13 @@ Partial Public Class DialogChartDefinition
         For Each r In TableChartAccountsDataGridView.Rows
             AccountClass = r.Cells("AccountClassID").Value.ToString
             ' Same rule for class "3", equity.
-            If AccountClass = "3" And r.Cells("Level").Value.ToString <> "1" Then
+            If AccountClass = "3" And r.Cells("Level").Value.ToString <> CONTROL_LEVEL1 Then
                 LevelString = r.Cells("Level").Value.ToString
                 Exit For
             End If
         Next r
 
-        If LevelString <> "2" Then
+        If LevelString <> CONTROL_LEVEL2 Then
 
             MessageBox.Show(ErrorText_Level3, _
             ErrorCaption, _
@@ -348,13 +348,13 @@ Partial Public Class DialogChartDefinition
         For Each r In TableChartAccountsDataGridView.Rows
             AccountClass = r.Cells("AccountClassID").Value.ToString
             ' Same rule for class "4", revenues.
-            If AccountClass = "4" And r.Cells("Level").Value.ToString <> "1" Then
+            If AccountClass = "4" And r.Cells("Level").Value.ToString <> CONTROL_LEVEL1 Then
                 LevelString = r.Cells("Level").Value.ToString
                 Exit For
             End If
         Next r
 
-        If LevelString <> "2" Then
+        If LevelString <> CONTROL_LEVEL2 Then
 
             MessageBox.Show(ErrorText_Level4, _
             ErrorCaption, _
@@ -371,13 +371,13 @@ Partial Public Class DialogChartDefinition
         For Each r In TableChartAccountsDataGridView.Rows
             AccountClass = r.Cells("AccountClassID").Value.ToString
             ' Same rule for class "5", expenses.
-            If AccountClass = "5" And r.Cells("Level").Value.ToString <> "1" Then
+            If AccountClass = "5" And r.Cells("Level").Value.ToString <> CONTROL_LEVEL1 Then
                 LevelString = r.Cells("Level").Value.ToString
                 Exit For
             End If
         Next r
 
-        If LevelString <> "2" Then
+        If LevelString <> CONTROL_LEVEL2 Then
 
             MessageBox.Show(ErrorText_Level5, _
             ErrorCaption, _
@@ -450,7 +450,7 @@ Partial Public Class DialogChartDefinition
         ' Same positional read of cell 4 as the level-2 check. A Nothing value in any row throws
         ' here.
         For Each r In TableChartAccountsDataGridView.Rows
-            If r.Cells(4).Value.ToString = "1" Then
+            If r.Cells(4).Value.ToString = CONTROL_LEVEL1 Then
                 HasRecords = True
                 Exit For
             End If
@@ -468,7 +468,7 @@ Partial Public Class DialogChartDefinition
             For Each r In TableChartAccountsDataGridView.Rows
                 ' The level must be "1" and the class must match in the same row. A level-1 row of
                 ' another class does not count.
-                If r.Cells(4).Value.ToString = "1" AndAlso r.Cells(7).Value.ToString = "1" Then
+                If r.Cells(4).Value.ToString = CONTROL_LEVEL1 AndAlso r.Cells(7).Value.ToString = "1" Then
                     HasAssets = True
                     Exit For
                 End If
@@ -492,7 +492,7 @@ Partial Public Class DialogChartDefinition
             HasLiabilities = False
 
             For Each r In TableChartAccountsDataGridView.Rows
-                If r.Cells(4).Value.ToString = "1" AndAlso r.Cells(7).Value.ToString = "2" Then
+                If r.Cells(4).Value.ToString = CONTROL_LEVEL1 AndAlso r.Cells(7).Value.ToString = "2" Then
                     HasLiabilities = True
                     Exit For
                 End If
@@ -514,7 +514,7 @@ Partial Public Class DialogChartDefinition
             HasEquity = False
 
             For Each r In TableChartAccountsDataGridView.Rows
-                If r.Cells(4).Value.ToString = "1" AndAlso r.Cells(7).Value.ToString = "3" Then
+                If r.Cells(4).Value.ToString = CONTROL_LEVEL1 AndAlso r.Cells(7).Value.ToString = "3" Then
                     HasEquity = True
                     Exit For
                 End If
@@ -536,7 +536,7 @@ Partial Public Class DialogChartDefinition
             HasRevenues = False
 
             For Each r In TableChartAccountsDataGridView.Rows
-                If r.Cells(4).Value.ToString = "1" AndAlso r.Cells(7).Value.ToString = "4" Then
+                If r.Cells(4).Value.ToString = CONTROL_LEVEL1 AndAlso r.Cells(7).Value.ToString = "4" Then
                     HasRevenues = True
                     Exit For
                 End If
@@ -558,7 +558,7 @@ Partial Public Class DialogChartDefinition
             HasExpenses = False
 
             For Each r In TableChartAccountsDataGridView.Rows
-                If r.Cells(4).Value.ToString = "1" AndAlso r.Cells(7).Value.ToString = "5" Then
+                If r.Cells(4).Value.ToString = CONTROL_LEVEL1 AndAlso r.Cells(7).Value.ToString = "5" Then
                     HasExpenses = True
                     Exit For
                 End If
@@ -609,7 +609,7 @@ Partial Public Class DialogChartDefinition
                 End If
             Next r
 
-            If LevelString <> "1" Then
+            If LevelString <> CONTROL_LEVEL1 Then
 
                 Select Case FORM_MAIN.CurrentLanguage
                     Case "de", "de-DE"
