@@ -360,7 +360,7 @@ Public Class TransactionTests
                End Sub)
     End Sub
 
-    ' Rule: a memo's open-item marker (issue 9) goes to the line it was entered for only; a memo
+    ' Rule: a memo's open-item marker goes to the line it was entered for only; a memo
     ' without marker gives "M"; the marker reaches the journal and both account tables.
     <Fact>
     Public Sub MemoMarkerAppliesToOneLineOnly()
@@ -398,7 +398,7 @@ Public Class TransactionTests
 
     ' Rule: a cost centre is posted on the revenue or expense side only, and an account debited and
     ' credited on the same cost centre is written under one name, so the cost-centre view, grouped by
-    ' number and name, lists it once (issue 9).
+    ' number and name, lists it once.
     <Fact>
     Public Sub CostCentrePostingListsEachAccountOnce()
         Ui.Run(Sub()
