@@ -86,7 +86,7 @@ Public Class DialogDefineCostCenters
             Me.TableAdapterManager.Connection.ConnectionString = strConnPW
             Me.CostCentersBindingNavigatorSaveItem.PerformClick()
         Catch ex As Exception
-            MsgBox(String.Concat("ButtonInsertLine_Click()" & vbLf & vbLf & ex.Message))
+            MsgBox("ButtonInsertLine_Click()" & vbLf & vbLf & ex.Message)
             Exit Sub
         End Try
         Try
@@ -142,11 +142,11 @@ Public Class DialogDefineCostCenters
             Else
                 Select Case FORM_MAIN.CurrentLanguage
                     Case "en", "en-US"
-                        MsgBox(String.Concat("Only empty rows can be deleted!"), MsgBoxStyle.Information)
+                        MsgBox("Only empty rows can be deleted!", MsgBoxStyle.Information)
                     Case "de", "de-DE"
-                        MsgBox(String.Concat("Nur leere Zeilen können gelöscht werden!"), MsgBoxStyle.Information)
+                        MsgBox("Nur leere Zeilen können gelöscht werden!", MsgBoxStyle.Information)
                     Case Else
-                        MsgBox(String.Concat("Only empty rows can be deleted!"), MsgBoxStyle.Information)
+                        MsgBox("Only empty rows can be deleted!", MsgBoxStyle.Information)
                 End Select
             End If
         Catch ex As Exception
@@ -253,7 +253,7 @@ Public Class DialogDefineCostCenters
             Try
                 Me.CostCentersTableAdapter.FillByRowIndex(Me.DataSetCostCenters.CostCenters)
             Catch ex As Exception
-                MsgBox(String.Concat("SaveCCInDatabaseTable()" & vbLf & vbLf & ex.Message))
+                MsgBox("SaveCCInDatabaseTable()" & vbLf & vbLf & ex.Message)
                 Exit Sub
             End Try
             CostCentersBindingSource.Position = Row
@@ -262,11 +262,11 @@ Public Class DialogDefineCostCenters
         Else
             Select Case FORM_MAIN.CurrentLanguage
                 Case "en", "en-US"
-                    MsgBox(String.Concat("Please enter a cost center number and a description!"), MsgBoxStyle.Information)
+                    MsgBox("Please enter a cost center number and a description!", MsgBoxStyle.Information)
                 Case "de", "de-DE"
-                    MsgBox(String.Concat("Bitte geben Sie eine Kostenstellennummer und eine Bezeichnung ein!"), MsgBoxStyle.Information)
+                    MsgBox("Bitte geben Sie eine Kostenstellennummer und eine Bezeichnung ein!", MsgBoxStyle.Information)
                 Case Else
-                    MsgBox(String.Concat("Please enter a cost center number and a description!"), MsgBoxStyle.Information)
+                    MsgBox("Please enter a cost center number and a description!", MsgBoxStyle.Information)
             End Select
             ' Focus goes to the first empty field.
             If TextBoxCCNumber.Text = "" Then 'Focus auf die Number
@@ -524,18 +524,18 @@ Public Class DialogDefineCostCenters
                 If TextBoxCCNumber.Text.ToString = DGVrow.Cells(2).Value.ToString And DGVrow IsNot CostCentersDataGridView.CurrentRow Then 'Zeile ist vorhanden
                     Select Case FORM_MAIN.CurrentLanguage
                         Case "en", "en-EN"
-                            MessageBox.Show(String.Concat("Cost Center number exists already!   " & vbLf & "Please choose another number.   "), _
+                            MessageBox.Show("Cost Center number exists already!   " & vbLf & "Please choose another number.   ", _
                                             TextBoxCCNumber.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Case "de", "de-DE"
-                            MessageBox.Show(String.Concat("Diese Kostenstelle ist bereits vorhanden!   " & vbLf & "Bitte wählen Sie eine andere Nummer.   "), _
+                            MessageBox.Show("Diese Kostenstelle ist bereits vorhanden!   " & vbLf & "Bitte wählen Sie eine andere Nummer.   ", _
                                             TextBoxCCNumber.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Case Else
-                            MessageBox.Show(String.Concat("Cost Center number exists already!   " & vbLf & "Please choose another number.   "), _
+                            MessageBox.Show("Cost Center number exists already!   " & vbLf & "Please choose another number.   ", _
                                             TextBoxCCNumber.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     End Select
                     ' The duplicate is cleared in both the grid row and the text box.
-                    CostCentersDataGridView.CurrentRow.Cells(2).Value = String.Concat("")
-                    TextBoxCCNumber.Text = String.Concat("")
+                    CostCentersDataGridView.CurrentRow.Cells(2).Value = ""
+                    TextBoxCCNumber.Text = ""
                     TextBoxCCNumber.Focus()
                     Exit Sub
                 End If
@@ -556,11 +556,11 @@ Public Class DialogDefineCostCenters
             If Not isMatch Then 'Ungueltige Eingabe
                 Select Case FORM_MAIN.CurrentLanguage
                     Case "en", "en-EN"
-                        MsgBox(String.Concat("Use only 0-9."), MsgBoxStyle.Information)
+                        MsgBox("Use only 0-9.", MsgBoxStyle.Information)
                     Case "de", "de-DE"
-                        MsgBox(String.Concat("Die Zahlen 0-9 können verwendet werden."), MsgBoxStyle.Information)
+                        MsgBox("Die Zahlen 0-9 können verwendet werden.", MsgBoxStyle.Information)
                     Case Else
-                        MsgBox(String.Concat("Use only 0-9."), MsgBoxStyle.Information)
+                        MsgBox("Use only 0-9.", MsgBoxStyle.Information)
                 End Select
                 ' Cancelling keeps the focus in the number box until only digits remain.
                 e.Cancel = True
