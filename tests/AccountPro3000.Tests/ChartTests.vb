@@ -275,7 +275,8 @@ Public Class ChartTests
     End Sub
 
     ' J23: input-tax and sales-tax lines are saved with their control letters taken and turnover
-    ' accounts linked; a revenue account as VAT account is refused.
+    ' accounts linked; a rate typed with a comma keeps its decimal; a revenue account as VAT
+    ' account is refused.
     <Fact>
     Public Sub VATDefinitionsAreSaved()
         Ui.Run(Sub()
@@ -283,7 +284,7 @@ Public Class ChartTests
                    StartWithSystem(name)
                    DefineChart()
                    DefineVAT(True, "19", "1500", "V", "5000")
-                   DefineVAT(False, "19", "2200", "U", "4000")
+                   DefineVAT(False, "7,5", "2200", "U", "4000") ' a comma where the point is the decimal mark
                    InDialog(Of DialogVATPayable)(Sub(d)
                                                      TypeInto(d.TextBoxVATPayable, "4000")
                                                      d.TextBoxSales.Focus()
@@ -293,7 +294,7 @@ Public Class ChartTests
                    Assert.True(Said("This is no valid 'Asset', 'Receivable', 'Liability' or 'Payable' account!"))
                    Dim line = Function(table As String) String.Join(",", Query(name, "SELECT VATPercent, VATAccNumber, Ctrl, TurnoverAccNumber FROM " & table & " WHERE VATAccNumber <> ''").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)))
                    Assert.Equal("19|1500|V|5000", line("VATReceivable"))
-                   Assert.Equal("19|2200|U|4000", line("VATPayable"))
+                   Assert.Equal("7.5|2200|U|4000", line("VATPayable"))
                    Assert.Equal("U,V", String.Join(",", Query(name, "SELECT KeyChar FROM Ctrl WHERE CharInUse <> 0 ORDER BY KeyChar").Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString)))
                    Assert.Equal("4000,5000", String.Join(",", Query(name, "SELECT AccountNumber FROM LinkedAccounts ORDER BY AccountNumber").Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString)))
                End Sub)
