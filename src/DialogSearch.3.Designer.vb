@@ -1,4 +1,0 @@
-Partial Class DialogSearch
-    Inherits System.Windows.Forms.Form
-
-End Class
