@@ -54,7 +54,7 @@ Partial Public Class FormTransactions
             Select Case MessageBox.Show(PostEntriesToJournal, "AccountServer", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                 ' If another user is posting, Exit Sub leaves the window open with the entries
                 ' untouched.
-                Case DialogResult.Yes : If PostingAllowed() = False Then
+                Case DialogResult.Yes : If ClaimPosting() = False Then
                         MessageBox.Show(WaitUntilPostingFinished, _
                                         PleaseWait, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Exit Sub
@@ -63,7 +63,7 @@ Partial Public Class FormTransactions
                     JournalTableDataGridView.Refresh()
                     Refresh()
 
-                    ' The posting flag is set only after PostingAllowed succeeded, and it is
+                    ' The posting flag is set only after ClaimPosting succeeded, and it is
                     ' cleared at the end of this branch before the window closes.
                     PostingInProgress(1)
 

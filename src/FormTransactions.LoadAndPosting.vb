@@ -282,7 +282,7 @@ Partial Public Class FormTransactions
         ' OK is the default button, so pressing Enter confirms the post.
         Select Case MessageBox.Show(MsgBoxPostText, "AccountServer", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
             Case DialogResult.OK
-                If PostingAllowed() = False Then
+                If ClaimPosting() = False Then
                     MessageBox.Show(MsgBoxAlreadyPostingInProgressText, MsgBoxWaitCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
@@ -291,7 +291,7 @@ Partial Public Class FormTransactions
                 ' post.
                 JournalTableDataGridView.Refresh()
                 Me.Refresh()
-                ' The flag is set only after PostingAllowed has seen 0. From here on, other
+                ' The flag is set only after ClaimPosting has set it. From here on, other
                 ' clients are refused until PostingInProgress(0) runs.
                 PostingInProgress(1) 'Update DataBase to indicate PostingInProgress
                 Me.Cursor = Cursors.WaitCursor
