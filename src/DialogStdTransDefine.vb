@@ -374,7 +374,7 @@ Public Class DialogStdTransDefine
             Me.TableAdapterManager.Connection.ConnectionString = strConnPW
             Me.StdTransBindingNavigatorSaveItem.PerformClick()
         Catch ex As Exception
-            MsgBox(String.Concat("ButtonInsertLine_Click()" & vbLf & vbLf & ex.Message))
+            MsgBox("ButtonInsertLine_Click()" & vbLf & vbLf & ex.Message)
             Exit Sub
         End Try
 

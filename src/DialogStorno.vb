@@ -70,9 +70,8 @@ Public Class DialogStorno
                 MessageBox.Show(Msg2, Msg3, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             Else
-                ' The flag is set before any write, so other instances reading SystemInfo are
-                ' refused until PostingInProgress(0) runs.
-                PostingInProgress(1)
+                ' ClaimPosting has set the flag before any write, so other instances reading
+                ' SystemInfo are refused until PostingInProgress(0) runs.
                 Me.Cursor = Cursors.WaitCursor
                 Try
                 'A) Post transactions directly to the journal                       
@@ -93,15 +92,9 @@ Public Class DialogStorno
                         FormJournal.JournalTableDataGridView1.FirstDisplayedScrollingRowIndex = intGridRowIndex
                     Catch ex As Exception
                     End Try
-                    'Reset Posting
-                    Try
-                        ' PostStornoToJournal clears the flag itself; this writes the same 0
-                        ' again.
-                        PostingInProgress(0)
-                    Catch ex As Exception
-                    End Try
                 End If
                 Finally
+                    ' Reset Posting, also when the reversal failed part way.
                     PostingInProgress(0)
                 End Try
             End If
@@ -552,7 +545,6 @@ Public Class DialogStorno
         Catch ex As Exception
             MsgBox("1 'SQLPostToJournalStorno' failed!" & vbLf & ex.Message)
             OleDbConnection1.Close()
-            PostingInProgress(0)
             Me.Cursor = Cursors.Default
             Exit Sub
         Finally
@@ -1241,7 +1233,6 @@ Public Class DialogStorno
                 MessageBox.Show(Msg2, Msg3, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             Else
-                PostingInProgress(1)
                 Me.Cursor = Cursors.WaitCursor
                 Try
 
@@ -1259,13 +1250,8 @@ Public Class DialogStorno
                     FormJournal.JournalTableDataGridView1.FirstDisplayedScrollingRowIndex = intGridRowIndex
                 Catch ex As Exception
                 End Try
-
-                Try
-                    ' DeleteTransaction clears the flag itself; this writes 0 again.
-                    PostingInProgress(0)
-                Catch ex As Exception
-                End Try
                 Finally
+                    ' Reset Posting, also when the delete failed part way.
                     PostingInProgress(0)
                 End Try
             End If

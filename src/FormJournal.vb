@@ -214,7 +214,7 @@ Partial Public Class FormJournal
                 Me.DataSetJournal.JournalTable.Clear()
                 Exit Sub
             End If
-            Me.JournalTableTableAdapter1.FillByID(Me.DataSetJournal.JournalTable, CInt(TransFrom), CInt(TransTo))
+            Me.JournalTableTableAdapter1.FillByID(Me.DataSetJournal.JournalTable, TransFromNumber, TransToNumber)
             JournalTableDataGridView1.Visible = True
             JournalTableDataGridView1.ClearSelection()
             ButtonCancelGrid.Focus()

@@ -63,9 +63,8 @@ Partial Public Class FormTransactions
                     JournalTableDataGridView.Refresh()
                     Refresh()
 
-                    ' The posting flag is set only after ClaimPosting succeeded, and it is
-                    ' cleared at the end of this branch before the window closes.
-                    PostingInProgress(1)
+                    ' ClaimPosting has set the posting flag, and it is cleared at the end of this
+                    ' branch before the window closes.
 
                     Me.Cursor = Cursors.WaitCursor
 

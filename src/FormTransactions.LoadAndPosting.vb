@@ -291,9 +291,8 @@ Partial Public Class FormTransactions
                 ' post.
                 JournalTableDataGridView.Refresh()
                 Me.Refresh()
-                ' The flag is set only after ClaimPosting has set it. From here on, other
-                ' clients are refused until PostingInProgress(0) runs.
-                PostingInProgress(1) 'Update DataBase to indicate PostingInProgress
+                ' ClaimPosting has set the flag. From here on, other clients are refused until
+                ' PostingInProgress(0) runs.
                 Me.Cursor = Cursors.WaitCursor
                 '________________________________Remove Empty Row From DataGridView___________________________________
                 ' A copy of the rows, removed through the binding source: under Mono the row enumerator
