@@ -111,8 +111,8 @@ Partial Public Class FormTransactions
 
             strMemoText = Replace(GridRow.Cells(12).Value.ToString, "'", "''")
 
-            ' Each INSERT has its own Try. A failure is only shown, and the remaining steps for
-            ' the row still run.
+            ' Each INSERT has its own Try. A failed journal or debit insert is shown and the rest of
+            ' the row is skipped, so no ledger gets one side of an entry alone.
             Try
                 SQLPostToJournal = "INSERT INTO JournalTable ([Date], " & _
                         "Description, " & _
@@ -148,6 +148,7 @@ Partial Public Class FormTransactions
 
             Catch ex As Exception
                 MsgBox("'SQLPostToJournal' failed!" & vbLf & ex.Message)
+                Continue For
             End Try
 
             'Datum des aktuell letzten Eintrags ermitteln
@@ -231,6 +232,7 @@ Partial Public Class FormTransactions
 
             Catch ex As Exception
                 MsgBox("'SQLDebitEntry' failed!" & vbLf & ex.Message)
+                Continue For
             End Try
 
             Try
