@@ -930,7 +930,7 @@ Public Class DialogStorno
     ''' Rebuilds the account table through tempACSort so that AutoID restarts at 1, has no gaps and
     ''' follows TransDate, then JournalDataID. It relies on INSERT ... SELECT ... ORDER BY assigning
     ''' the AUTOINCREMENT values in the selected order. The balance routines depend on this
-    ''' numbering. Any failure ends the sequence at that step without a message.
+    ''' numbering. Any failure ends the sequence at that step and shows a message.
     ''' </summary>
     Private Sub AccountTableCleanUp(ByVal AccountNumber As String)
         'B1: Sort the account table by date, primary key
@@ -973,6 +973,7 @@ Public Class DialogStorno
             OleDbCommand1.ExecuteNonQuery()
 
         Catch ex As Exception
+            MsgBox("'AccountTableCleanUp' failed! " & AccountNumber & vbLf & ex.Message)
         End Try
 
     End Sub
