@@ -196,6 +196,7 @@ Partial Public Class FormTransactions
             ' skipped and that character is selected.
             If CorrectInput = False Then
                 MsgBox(WrongCharacter, MsgBoxStyle.Exclamation)
+                e.Cancel = True
                 FCRateTextBox.Focus()
                 FCRateTextBox.SelectionStart = CharacterAddress
                 FCRateTextBox.SelectionLength = 1
@@ -216,6 +217,7 @@ Partial Public Class FormTransactions
         Catch ex As Exception
             MsgBox(PleaseConsiderNumericFormatting, _
                    MsgBoxStyle.Information)
+            e.Cancel = True
             FCRateTextBox.Focus()
         End Try
 
