@@ -310,7 +310,7 @@ DeleteTempTable:
             MsgBox(ex.Message.ToString)
         End Try
 
-        ' A failure on one cost centre is swallowed and the loop continues with the next.
+        ' A failure on one cost centre is shown and the loop continues with the next.
         For Each row As DataRow In DataTableCC.Rows
             CCnm = row(2).ToString
             If CCnm <> String.Empty Then
@@ -322,6 +322,7 @@ DeleteTempTable:
                     OleDbCommandOldYear.CommandText = strSqlCCTable
                     OleDbCommandOldYear.ExecuteNonQuery()
                 Catch ex As Exception
+                    MsgBox(ex.Message)
                 End Try
             End If
         Next
