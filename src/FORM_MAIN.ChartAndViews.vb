@@ -42,9 +42,15 @@ Partial Public Class FORM_MAIN
             Dim SqlPLBalance As String = "SELECT SUM(Debit - Credit) FROM AC" & ProfitLossAccNumber
             OleDbCommand1.CommandText = SqlPLBalance
             ' Rounding through Format "F2" before CDbl drops floating-point residue, so a sum such
-            ' as 0.0000001 becomes 0.00 and counts as balanced. Any error in the query or the
-            ' conversion also yields 0, which lets closing proceed.
+            ' as 0.0000001 becomes 0.00 and counts as balanced. An account without rows has no
+            ' sum, which Format refuses, and counts as 0. A failing query leaves the balance
+            ' unknown, so closing is not allowed.
             PLAccTotalBalance = CDbl(Format(OleDbCommand1.ExecuteScalar, "F2"))
+        Catch ex As Data.Common.DbException
+            AllowClosingBooks = False
+            OleDbConnection1.Close()
+            MsgBox("Balance of Profit-Loss Account not found!" & vbLf & vbLf & ex.Message)
+            Exit Sub
         Catch ex As Exception
             PLAccTotalBalance = 0
         End Try
