@@ -442,7 +442,7 @@ Public Class DialogNewSystem
                         ThisSystemName = My.Settings.SelectedDBPath & "\" & Trim(Me.TextBoxSystemName.Text.ToString) & ".mdb"
 
                         Try
-                            xlApp.Create("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & ThisSystemName)
+                            xlApp.Create("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & ThisSystemName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD;User ID=Admin")
 
                         Catch ex As Exception
                             MsgBox(ex.Message)
