@@ -514,6 +514,7 @@ Partial Public Class FormTransactions
         Catch ex As Exception
 
             MsgBox("Please use proper amount format!" & Chr(10) & "Consider language specific settings.", MsgBoxStyle.Information)
+            e.Cancel = True
             FCAmountTextBox.Focus()
         End Try
 

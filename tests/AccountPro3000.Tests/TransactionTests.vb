@@ -417,8 +417,8 @@ Public Class TransactionTests
 
     ' Rules: on an account assigned to a foreign currency the form takes the FC amount and computes
     ' Amount = FC amount * rate, rounded to cents; the FC amount goes to the FC column of the FC
-    ' account's side in the journal, and the account table keeps a running FC balance; a rate that
-    ' is not a number is refused.
+    ' account's side in the journal, and the account table keeps a running FC balance; a rate or an
+    ' FC amount that is not a number is refused.
     <Fact>
     Public Sub ForeignCurrencyAmountsAreConvertedAndKept()
         Ui.Run(Sub()
@@ -433,20 +433,27 @@ Public Class TransactionTests
                    Assert.Equal({"90|100|0", "9.01|0|10.01"}, j.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
                    Dim bank = Query(name, "SELECT Debit, Credit, Balance, FCDebit, FCCredit, FCBalance FROM AC1100 ORDER BY AutoID")
                    Assert.Equal({"90|0|90|100|0|100", "0|9.01|80.99|0|10.01|89.99"}, bank.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
-                   ' A rate with a letter in it is refused, and the form's Validated handlers do not take it.
-                   Dim passedOn As Integer = 0, passedOnAtRefusal As Integer = -1
+                   ' A rate or an FC amount that is not a number is refused, and the form's Validated
+                   ' handlers do not take it on.
+                   Dim rateTaken As Integer = 0, amountTaken As Integer = 0, refusedUntaken As Boolean = False
                    InTransactions(Sub(t)
                                       TypeInto(t.DebitAccountTextBox, "1100")
                                       TypeInto(t.CreditAccountTextBox, "4000")
                                       t.SelectNextControl(t.CreditAccountTextBox, True, True, True, True)
                                       TypeInto(t.FCRateTextBox, "1x5")
-                                      AddHandler t.FCRateTextBox.Validated, Sub() passedOn += 1
+                                      AddHandler t.FCRateTextBox.Validated, Sub() rateTaken += 1
                                       t.ButtonEnter.Focus()
-                                      passedOnAtRefusal = passedOn
+                                      Dim rateRefused As Boolean = rateTaken = 0
                                       t.FCRateTextBox.Text = ""
+                                      TypeInto(t.FCAmountTextBox, "1.2.3")
+                                      AddHandler t.FCAmountTextBox.Validated, Sub() amountTaken += 1
+                                      t.ButtonEnter.Focus()
+                                      refusedUntaken = rateRefused AndAlso amountTaken = 0
+                                      t.FCAmountTextBox.Text = ""
                                   End Sub)
                    Assert.Contains("Please enter a valid exchange rate!", String.Join(" / ", Ui.Messages))
-                   Assert.Equal(0, passedOnAtRefusal)
+                   Assert.Contains("Please use proper amount format!", String.Join(" / ", Ui.Messages))
+                   Assert.True(refusedUntaken)
                End Sub)
     End Sub
 
