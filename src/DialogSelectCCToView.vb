@@ -1010,6 +1010,7 @@ Public Class DialogSelectCCToView
             FORM_MAIN.ShowReversedEntries = False
             FORM_MAIN.ShowCCEntries = True
             DialogSearch.ShowDialog()
+            FORM_MAIN.ShowCCEntries = False
         Catch ex As Exception
         End Try
 

@@ -194,7 +194,8 @@ Public Class ChartTests
 
     ' J21: a cost centre defined in Cost center > Define gets its row and CC table (a second one with
     ' the same number is refused); a posting to it appears in View > Cost center (RDL and RDLC report,
-    ' Details with the centre's info on clicking its cell).
+    ' Details with the centre's info on clicking its cell); a later open-items search in the journal
+    ' does not show the centre again.
     <Fact>
     Public Sub CostCenterIsDefinedAndViewed()
         Ui.Run(Sub()
@@ -242,6 +243,20 @@ Public Class ChartTests
                    Assert.Contains("Status: Open", parameters)
                    Assert.Equal("Cost Center Report", rdlcTitle)
                    Assert.Equal("1 Name:  Sales dept Status:  Open", info)
+                   ' A journal search for open receivables afterwards lists those, not the cost centre.
+                   Dim openItems As String = ""
+                   Ui.OnDialog = Function(f As Form)
+                                     If TypeOf f Is FormJournal Then
+                                         CType(f, FormJournal).ComboBoxSearch.Text = "Receivables - Open Items"
+                                         CType(f, FormJournal).ButtonSearch.PerformClick()
+                                     ElseIf TypeOf f Is DialogSearch Then
+                                         openItems = f.Text & " " & CType(f, DialogSearch).JournalTableDataGridView.Rows.Count
+                                     End If
+                                     f.Close()
+                                     Return True
+                                 End Function
+                   Forms.FORM_MAIN.JournalViewsToolStripMenuItem.PerformClick()
+                   Assert.Equal("Open Items - Receivables 0", openItems)
                End Sub)
     End Sub
 
